@@ -1,0 +1,1569 @@
+Partial Class FrmProformas
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmProformas))
+        Dim ColumnHeader1 As System.Windows.Forms.ColumnHeader
+        Dim ColumnHeader3 As System.Windows.Forms.ColumnHeader
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.cbfpago = New System.Windows.Forms.ComboBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtfactura = New System.Windows.Forms.TextBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.txtRuc = New System.Windows.Forms.TextBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.txtcodC = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.txtcliente = New System.Windows.Forms.TextBox()
+        Me.btnncliente = New System.Windows.Forms.Button()
+        Me.cbproducto = New System.Windows.Forms.ComboBox()
+        Me.cbcliente = New System.Windows.Forms.ComboBox()
+        Me.txtvendedor = New System.Windows.Forms.TextBox()
+        Me.cbvendedor = New System.Windows.Forms.ComboBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.txtDescripcion = New System.Windows.Forms.TextBox()
+        Me.dtpfecha = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtcomision = New System.Windows.Forms.TextBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.cbserie = New System.Windows.Forms.ComboBox()
+        Me.txtporcentaje = New System.Windows.Forms.TextBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.txtobservacion = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.cbimpuesto = New System.Windows.Forms.ComboBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.txtivaex = New System.Windows.Forms.TextBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.dtpvencimiento = New System.Windows.Forms.DateTimePicker()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.btnBuscar = New System.Windows.Forms.Button()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.txtSubTotal = New System.Windows.Forms.TextBox()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.txtMGan = New System.Windows.Forms.TextBox()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.txtTotalCostos = New System.Windows.Forms.TextBox()
+        Me.dgvCProduccion = New System.Windows.Forms.DataGridView()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.btguardar = New System.Windows.Forms.Button()
+        Me.btimprimir = New System.Windows.Forms.Button()
+        Me.btsalir = New System.Windows.Forms.Button()
+        Me.btncmodificar = New System.Windows.Forms.Button()
+        Me.ListVServicios = New System.Windows.Forms.ListView()
+        Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.cbTipoRegistro = New System.Windows.Forms.ComboBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.lbprecios = New System.Windows.Forms.Label()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.txtprecio3 = New System.Windows.Forms.TextBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.txtprecio2 = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtprecio1 = New System.Windows.Forms.TextBox()
+        Me.gbProducto = New System.Windows.Forms.GroupBox()
+        Me.btnNServicio = New System.Windows.Forms.Button()
+        Me.btnagregar = New System.Windows.Forms.Button()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.txtcantidad = New System.Windows.Forms.TextBox()
+        Me.txtTC = New System.Windows.Forms.TextBox()
+        Me.lbTC = New System.Windows.Forms.Label()
+        Me.Productos = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.cantidad = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.Precio = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.Monto = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.Costo = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.iva = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ivangrabado = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ivaexento = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.comision = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ListViewDfactura = New System.Windows.Forms.ListView()
+        Me.dgvFacturacion = New System.Windows.Forms.DataGridView()
+        Me.gbmontos = New System.Windows.Forms.GroupBox()
+        Me.txtPDesc = New System.Windows.Forms.TextBox()
+        Me.txtMonto = New System.Windows.Forms.TextBox()
+        Me.txtDescuento = New System.Windows.Forms.TextBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.txttotal = New System.Windows.Forms.TextBox()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.txtiva = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtstotal = New System.Windows.Forms.TextBox()
+        Me.txtivang = New System.Windows.Forms.TextBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.cbdiasF = New System.Windows.Forms.ComboBox()
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox7 = New System.Windows.Forms.GroupBox()
+        Me.cbestado2 = New System.Windows.Forms.ComboBox()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.BtnCRem = New System.Windows.Forms.Button()
+        Me.Label43 = New System.Windows.Forms.Label()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.btnCOT = New System.Windows.Forms.Button()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.btnCOV = New System.Windows.Forms.Button()
+        Me.btnCFact = New System.Windows.Forms.Button()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.txtPorcentajeC = New System.Windows.Forms.TextBox()
+        Me.cbestado = New System.Windows.Forms.ComboBox()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.LMontos = New System.Windows.Forms.Label()
+        Me.Label22 = New System.Windows.Forms.Label()
+        ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.dgvCProduccion, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox4.SuspendLayout()
+        Me.gbProducto.SuspendLayout()
+        CType(Me.dgvFacturacion, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gbmontos.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox6.SuspendLayout()
+        Me.GroupBox7.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ColumnHeader1
+        '
+        ColumnHeader1.Text = "Cod"
+        ColumnHeader1.Width = 84
+        '
+        'ColumnHeader3
+        '
+        ColumnHeader3.Text = "Costo"
+        ColumnHeader3.Width = 65
+        '
+        'cbfpago
+        '
+        Me.cbfpago.FormattingEnabled = True
+        Me.cbfpago.Items.AddRange(New Object() {"Credito", "Contado", "Cheque"})
+        Me.cbfpago.Location = New System.Drawing.Point(571, 22)
+        Me.cbfpago.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbfpago.Name = "cbfpago"
+        Me.cbfpago.Size = New System.Drawing.Size(129, 24)
+        Me.cbfpago.TabIndex = 1
+        Me.cbfpago.Text = "Credito"
+        Me.cbfpago.Visible = False
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(169, 22)
+        Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(57, 17)
+        Me.Label3.TabIndex = 7
+        Me.Label3.Text = "Fecha:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(172, 54)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(64, 17)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "N° Doc:"
+        '
+        'txtfactura
+        '
+        Me.txtfactura.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtfactura.Location = New System.Drawing.Point(248, 54)
+        Me.txtfactura.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtfactura.Name = "txtfactura"
+        Me.txtfactura.Size = New System.Drawing.Size(132, 34)
+        Me.txtfactura.TabIndex = 20
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.ForeColor = System.Drawing.Color.Black
+        Me.Label9.Location = New System.Drawing.Point(461, 22)
+        Me.Label9.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(100, 17)
+        Me.Label9.TabIndex = 61
+        Me.Label9.Text = "Forma Pago:"
+        Me.Label9.Visible = False
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox3.Controls.Add(Me.txtRuc)
+        Me.GroupBox3.Controls.Add(Me.Label21)
+        Me.GroupBox3.Controls.Add(Me.txtcodC)
+        Me.GroupBox3.Controls.Add(Me.Label5)
+        Me.GroupBox3.Controls.Add(Me.Label29)
+        Me.GroupBox3.Controls.Add(Me.Label4)
+        Me.GroupBox3.Controls.Add(Me.Label28)
+        Me.GroupBox3.Controls.Add(Me.txtcliente)
+        Me.GroupBox3.Controls.Add(Me.btnncliente)
+        Me.GroupBox3.Controls.Add(Me.cbproducto)
+        Me.GroupBox3.Controls.Add(Me.cbcliente)
+        Me.GroupBox3.Controls.Add(Me.txtvendedor)
+        Me.GroupBox3.Controls.Add(Me.cbvendedor)
+        Me.GroupBox3.Location = New System.Drawing.Point(287, 50)
+        Me.GroupBox3.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox3.Size = New System.Drawing.Size(631, 111)
+        Me.GroupBox3.TabIndex = 3
+        Me.GroupBox3.TabStop = False
+        '
+        'txtRuc
+        '
+        Me.txtRuc.Enabled = False
+        Me.txtRuc.Location = New System.Drawing.Point(324, 80)
+        Me.txtRuc.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtRuc.Name = "txtRuc"
+        Me.txtRuc.Size = New System.Drawing.Size(253, 22)
+        Me.txtRuc.TabIndex = 76
+        '
+        'Label21
+        '
+        Me.Label21.AutoSize = True
+        Me.Label21.BackColor = System.Drawing.Color.Transparent
+        Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label21.Location = New System.Drawing.Point(267, 82)
+        Me.Label21.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(45, 17)
+        Me.Label21.TabIndex = 75
+        Me.Label21.Text = "RUC:"
+        '
+        'txtcodC
+        '
+        Me.txtcodC.Enabled = False
+        Me.txtcodC.Location = New System.Drawing.Point(133, 167)
+        Me.txtcodC.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtcodC.Name = "txtcodC"
+        Me.txtcodC.Size = New System.Drawing.Size(80, 22)
+        Me.txtcodC.TabIndex = 49
+        Me.txtcodC.Visible = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(52, 140)
+        Me.Label5.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(71, 17)
+        Me.Label5.TabIndex = 48
+        Me.Label5.Text = "Servicio:"
+        Me.Label5.Visible = False
+        '
+        'Label29
+        '
+        Me.Label29.AutoSize = True
+        Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label29.Location = New System.Drawing.Point(8, 49)
+        Me.Label29.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(63, 17)
+        Me.Label29.TabIndex = 47
+        Me.Label29.Text = "Cliente:"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(16, 160)
+        Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(104, 17)
+        Me.Label4.TabIndex = 46
+        Me.Label4.Text = "Clasificación "
+        Me.Label4.Visible = False
+        '
+        'Label28
+        '
+        Me.Label28.AutoSize = True
+        Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label28.Location = New System.Drawing.Point(7, 16)
+        Me.Label28.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(83, 17)
+        Me.Label28.TabIndex = 46
+        Me.Label28.Text = "Vendedor:"
+        '
+        'txtcliente
+        '
+        Me.txtcliente.Enabled = False
+        Me.txtcliente.Location = New System.Drawing.Point(92, 49)
+        Me.txtcliente.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtcliente.Name = "txtcliente"
+        Me.txtcliente.Size = New System.Drawing.Size(80, 22)
+        Me.txtcliente.TabIndex = 23
+        '
+        'btnncliente
+        '
+        Me.btnncliente.BackgroundImage = CType(resources.GetObject("btnncliente.BackgroundImage"), System.Drawing.Image)
+        Me.btnncliente.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnncliente.Location = New System.Drawing.Point(585, 46)
+        Me.btnncliente.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnncliente.Name = "btnncliente"
+        Me.btnncliente.Size = New System.Drawing.Size(36, 30)
+        Me.btnncliente.TabIndex = 6
+        Me.btnncliente.UseVisualStyleBackColor = True
+        '
+        'cbproducto
+        '
+        Me.cbproducto.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cbproducto.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbproducto.FormattingEnabled = True
+        Me.cbproducto.ItemHeight = 16
+        Me.cbproducto.Location = New System.Drawing.Point(223, 167)
+        Me.cbproducto.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbproducto.Name = "cbproducto"
+        Me.cbproducto.Size = New System.Drawing.Size(307, 24)
+        Me.cbproducto.TabIndex = 7
+        Me.cbproducto.Visible = False
+        '
+        'cbcliente
+        '
+        Me.cbcliente.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cbcliente.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbcliente.FormattingEnabled = True
+        Me.cbcliente.ItemHeight = 16
+        Me.cbcliente.Location = New System.Drawing.Point(181, 47)
+        Me.cbcliente.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbcliente.Name = "cbcliente"
+        Me.cbcliente.Size = New System.Drawing.Size(396, 24)
+        Me.cbcliente.TabIndex = 5
+        '
+        'txtvendedor
+        '
+        Me.txtvendedor.Enabled = False
+        Me.txtvendedor.Location = New System.Drawing.Point(92, 17)
+        Me.txtvendedor.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtvendedor.Name = "txtvendedor"
+        Me.txtvendedor.Size = New System.Drawing.Size(80, 22)
+        Me.txtvendedor.TabIndex = 20
+        '
+        'cbvendedor
+        '
+        Me.cbvendedor.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cbvendedor.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbvendedor.FormattingEnabled = True
+        Me.cbvendedor.ItemHeight = 16
+        Me.cbvendedor.Location = New System.Drawing.Point(181, 17)
+        Me.cbvendedor.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbvendedor.Name = "cbvendedor"
+        Me.cbvendedor.Size = New System.Drawing.Size(396, 24)
+        Me.cbvendedor.TabIndex = 4
+        '
+        'Label19
+        '
+        Me.Label19.AutoSize = True
+        Me.Label19.BackColor = System.Drawing.Color.Transparent
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label19.Location = New System.Drawing.Point(291, 169)
+        Me.Label19.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(98, 17)
+        Me.Label19.TabIndex = 74
+        Me.Label19.Text = "Descripción:"
+        '
+        'txtDescripcion
+        '
+        Me.txtDescripcion.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDescripcion.Location = New System.Drawing.Point(400, 169)
+        Me.txtDescripcion.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtDescripcion.Name = "txtDescripcion"
+        Me.txtDescripcion.Size = New System.Drawing.Size(912, 23)
+        Me.txtDescripcion.TabIndex = 73
+        Me.txtDescripcion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'dtpfecha
+        '
+        Me.dtpfecha.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtpfecha.Location = New System.Drawing.Point(231, 22)
+        Me.dtpfecha.Margin = New System.Windows.Forms.Padding(4)
+        Me.dtpfecha.Name = "dtpfecha"
+        Me.dtpfecha.Size = New System.Drawing.Size(149, 22)
+        Me.dtpfecha.TabIndex = 18
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(1352, 89)
+        Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(51, 17)
+        Me.Label2.TabIndex = 9
+        Me.Label2.Text = "Serie:"
+        Me.Label2.Visible = False
+        '
+        'txtcomision
+        '
+        Me.txtcomision.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtcomision.Location = New System.Drawing.Point(468, 59)
+        Me.txtcomision.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtcomision.Name = "txtcomision"
+        Me.txtcomision.Size = New System.Drawing.Size(123, 23)
+        Me.txtcomision.TabIndex = 64
+        Me.txtcomision.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.Color.Transparent
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.Location = New System.Drawing.Point(1455, 671)
+        Me.Label12.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(78, 17)
+        Me.Label12.TabIndex = 65
+        Me.Label12.Text = "Comisión:"
+        '
+        'cbserie
+        '
+        Me.cbserie.FormattingEnabled = True
+        Me.cbserie.Location = New System.Drawing.Point(1464, 86)
+        Me.cbserie.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbserie.Name = "cbserie"
+        Me.cbserie.Size = New System.Drawing.Size(89, 24)
+        Me.cbserie.TabIndex = 19
+        Me.cbserie.Text = "NA"
+        Me.cbserie.Visible = False
+        '
+        'txtporcentaje
+        '
+        Me.txtporcentaje.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtporcentaje.Location = New System.Drawing.Point(1523, 671)
+        Me.txtporcentaje.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtporcentaje.Name = "txtporcentaje"
+        Me.txtporcentaje.Size = New System.Drawing.Size(57, 23)
+        Me.txtporcentaje.TabIndex = 15
+        Me.txtporcentaje.Text = "0"
+        Me.txtporcentaje.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = True
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label14.Location = New System.Drawing.Point(1583, 678)
+        Me.Label14.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(42, 20)
+        Me.Label14.TabIndex = 70
+        Me.Label14.Text = "% ="
+        '
+        'txtobservacion
+        '
+        Me.txtobservacion.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtobservacion.Location = New System.Drawing.Point(141, 30)
+        Me.txtobservacion.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtobservacion.Name = "txtobservacion"
+        Me.txtobservacion.Size = New System.Drawing.Size(451, 23)
+        Me.txtobservacion.TabIndex = 16
+        Me.txtobservacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = True
+        Me.Label15.BackColor = System.Drawing.Color.Transparent
+        Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label15.Location = New System.Drawing.Point(33, 26)
+        Me.Label15.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(76, 17)
+        Me.Label15.TabIndex = 72
+        Me.Label15.Text = "Atención:"
+        '
+        'cbimpuesto
+        '
+        Me.cbimpuesto.FormattingEnabled = True
+        Me.cbimpuesto.Items.AddRange(New Object() {"Grabado", "NGrabado"})
+        Me.cbimpuesto.Location = New System.Drawing.Point(825, 22)
+        Me.cbimpuesto.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbimpuesto.Name = "cbimpuesto"
+        Me.cbimpuesto.Size = New System.Drawing.Size(176, 24)
+        Me.cbimpuesto.TabIndex = 2
+        Me.cbimpuesto.Text = "NGrabado"
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.BackColor = System.Drawing.Color.Transparent
+        Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label16.ForeColor = System.Drawing.Color.Black
+        Me.Label16.Location = New System.Drawing.Point(736, 22)
+        Me.Label16.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(78, 17)
+        Me.Label16.TabIndex = 74
+        Me.Label16.Text = "Impuesto:"
+        '
+        'txtivaex
+        '
+        Me.txtivaex.Enabled = False
+        Me.txtivaex.Location = New System.Drawing.Point(1103, 757)
+        Me.txtivaex.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtivaex.Name = "txtivaex"
+        Me.txtivaex.Size = New System.Drawing.Size(12, 22)
+        Me.txtivaex.TabIndex = 77
+        Me.txtivaex.Text = "0"
+        Me.txtivaex.Visible = False
+        '
+        'Label18
+        '
+        Me.Label18.AutoSize = True
+        Me.Label18.BackColor = System.Drawing.Color.Transparent
+        Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label18.Location = New System.Drawing.Point(131, 95)
+        Me.Label18.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(110, 17)
+        Me.Label18.TabIndex = 80
+        Me.Label18.Text = "FVencimiento:"
+        '
+        'dtpvencimiento
+        '
+        Me.dtpvencimiento.Location = New System.Drawing.Point(253, 96)
+        Me.dtpvencimiento.Margin = New System.Windows.Forms.Padding(4)
+        Me.dtpvencimiento.Name = "dtpvencimiento"
+        Me.dtpvencimiento.Size = New System.Drawing.Size(257, 22)
+        Me.dtpvencimiento.TabIndex = 17
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.BackColor = System.Drawing.SystemColors.ActiveCaption
+        Me.GroupBox2.Controls.Add(Me.btnBuscar)
+        Me.GroupBox2.Controls.Add(Me.GroupBox1)
+        Me.GroupBox2.Controls.Add(Me.dgvCProduccion)
+        Me.GroupBox2.Controls.Add(Me.Label20)
+        Me.GroupBox2.Controls.Add(Me.btguardar)
+        Me.GroupBox2.Controls.Add(Me.btimprimir)
+        Me.GroupBox2.Controls.Add(Me.btsalir)
+        Me.GroupBox2.Controls.Add(Me.btncmodificar)
+        Me.GroupBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox2.Location = New System.Drawing.Point(-3, -53)
+        Me.GroupBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox2.Size = New System.Drawing.Size(281, 788)
+        Me.GroupBox2.TabIndex = 159
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Opciones"
+        '
+        'btnBuscar
+        '
+        Me.btnBuscar.BackgroundImage = CType(resources.GetObject("btnBuscar.BackgroundImage"), System.Drawing.Image)
+        Me.btnBuscar.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btnBuscar.Location = New System.Drawing.Point(7, 684)
+        Me.btnBuscar.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnBuscar.Name = "btnBuscar"
+        Me.btnBuscar.Size = New System.Drawing.Size(92, 62)
+        Me.btnBuscar.TabIndex = 186
+        Me.btnBuscar.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label26)
+        Me.GroupBox1.Controls.Add(Me.txtSubTotal)
+        Me.GroupBox1.Controls.Add(Me.Label32)
+        Me.GroupBox1.Controls.Add(Me.txtMGan)
+        Me.GroupBox1.Controls.Add(Me.Label33)
+        Me.GroupBox1.Controls.Add(Me.txtTotalCostos)
+        Me.GroupBox1.Location = New System.Drawing.Point(7, 537)
+        Me.GroupBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Size = New System.Drawing.Size(267, 133)
+        Me.GroupBox1.TabIndex = 185
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Totales:"
+        '
+        'Label26
+        '
+        Me.Label26.AutoSize = True
+        Me.Label26.Location = New System.Drawing.Point(8, 94)
+        Me.Label26.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(78, 17)
+        Me.Label26.TabIndex = 79
+        Me.Label26.Text = "SubTotal:"
+        '
+        'txtSubTotal
+        '
+        Me.txtSubTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSubTotal.Location = New System.Drawing.Point(133, 94)
+        Me.txtSubTotal.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtSubTotal.Name = "txtSubTotal"
+        Me.txtSubTotal.Size = New System.Drawing.Size(123, 26)
+        Me.txtSubTotal.TabIndex = 78
+        Me.txtSubTotal.Text = "0"
+        Me.txtSubTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label32
+        '
+        Me.Label32.AutoSize = True
+        Me.Label32.Location = New System.Drawing.Point(7, 62)
+        Me.Label32.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(100, 17)
+        Me.Label32.TabIndex = 77
+        Me.Label32.Text = "% Ganancia:"
+        '
+        'txtMGan
+        '
+        Me.txtMGan.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMGan.Location = New System.Drawing.Point(135, 62)
+        Me.txtMGan.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtMGan.Name = "txtMGan"
+        Me.txtMGan.Size = New System.Drawing.Size(123, 26)
+        Me.txtMGan.TabIndex = 76
+        Me.txtMGan.Text = "0"
+        Me.txtMGan.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label33
+        '
+        Me.Label33.AutoSize = True
+        Me.Label33.Location = New System.Drawing.Point(5, 33)
+        Me.Label33.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(118, 17)
+        Me.Label33.TabIndex = 75
+        Me.Label33.Text = "CtoProducción:"
+        '
+        'txtTotalCostos
+        '
+        Me.txtTotalCostos.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTotalCostos.Location = New System.Drawing.Point(133, 33)
+        Me.txtTotalCostos.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtTotalCostos.Name = "txtTotalCostos"
+        Me.txtTotalCostos.Size = New System.Drawing.Size(123, 26)
+        Me.txtTotalCostos.TabIndex = 74
+        Me.txtTotalCostos.Text = "0"
+        Me.txtTotalCostos.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'dgvCProduccion
+        '
+        Me.dgvCProduccion.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvCProduccion.Location = New System.Drawing.Point(7, 59)
+        Me.dgvCProduccion.Margin = New System.Windows.Forms.Padding(4)
+        Me.dgvCProduccion.Name = "dgvCProduccion"
+        Me.dgvCProduccion.RowHeadersVisible = False
+        Me.dgvCProduccion.Size = New System.Drawing.Size(267, 470)
+        Me.dgvCProduccion.TabIndex = 184
+        '
+        'Label20
+        '
+        Me.Label20.AutoSize = True
+        Me.Label20.BackColor = System.Drawing.Color.Transparent
+        Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label20.Location = New System.Drawing.Point(335, 608)
+        Me.Label20.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(52, 17)
+        Me.Label20.TabIndex = 40
+        Me.Label20.Text = "Buscar"
+        Me.Label20.Visible = False
+        '
+        'btguardar
+        '
+        Me.btguardar.BackgroundImage = CType(resources.GetObject("btguardar.BackgroundImage"), System.Drawing.Image)
+        Me.btguardar.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btguardar.Location = New System.Drawing.Point(17, 740)
+        Me.btguardar.Margin = New System.Windows.Forms.Padding(4)
+        Me.btguardar.Name = "btguardar"
+        Me.btguardar.Size = New System.Drawing.Size(43, 27)
+        Me.btguardar.TabIndex = 18
+        Me.btguardar.UseVisualStyleBackColor = True
+        Me.btguardar.Visible = False
+        '
+        'btimprimir
+        '
+        Me.btimprimir.BackgroundImage = CType(resources.GetObject("btimprimir.BackgroundImage"), System.Drawing.Image)
+        Me.btimprimir.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btimprimir.Location = New System.Drawing.Point(92, 684)
+        Me.btimprimir.Margin = New System.Windows.Forms.Padding(4)
+        Me.btimprimir.Name = "btimprimir"
+        Me.btimprimir.Size = New System.Drawing.Size(92, 62)
+        Me.btimprimir.TabIndex = 19
+        Me.btimprimir.UseVisualStyleBackColor = True
+        '
+        'btsalir
+        '
+        Me.btsalir.BackgroundImage = CType(resources.GetObject("btsalir.BackgroundImage"), System.Drawing.Image)
+        Me.btsalir.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btsalir.Location = New System.Drawing.Point(181, 684)
+        Me.btsalir.Margin = New System.Windows.Forms.Padding(4)
+        Me.btsalir.Name = "btsalir"
+        Me.btsalir.Size = New System.Drawing.Size(92, 62)
+        Me.btsalir.TabIndex = 21
+        Me.btsalir.UseVisualStyleBackColor = True
+        '
+        'btncmodificar
+        '
+        Me.btncmodificar.BackgroundImage = CType(resources.GetObject("btncmodificar.BackgroundImage"), System.Drawing.Image)
+        Me.btncmodificar.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btncmodificar.Location = New System.Drawing.Point(297, 511)
+        Me.btncmodificar.Margin = New System.Windows.Forms.Padding(4)
+        Me.btncmodificar.Name = "btncmodificar"
+        Me.btncmodificar.Size = New System.Drawing.Size(91, 84)
+        Me.btncmodificar.TabIndex = 20
+        Me.btncmodificar.UseVisualStyleBackColor = True
+        Me.btncmodificar.Visible = False
+        '
+        'ListVServicios
+        '
+        Me.ListVServicios.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader2, ColumnHeader3})
+        Me.ListVServicios.FullRowSelect = True
+        Me.ListVServicios.GridLines = True
+        Me.ListVServicios.Location = New System.Drawing.Point(-232, 18)
+        Me.ListVServicios.Margin = New System.Windows.Forms.Padding(4)
+        Me.ListVServicios.MultiSelect = False
+        Me.ListVServicios.Name = "ListVServicios"
+        Me.ListVServicios.Size = New System.Drawing.Size(231, 54)
+        Me.ListVServicios.TabIndex = 181
+        Me.ListVServicios.UseCompatibleStateImageBehavior = False
+        Me.ListVServicios.View = System.Windows.Forms.View.Details
+        Me.ListVServicios.Visible = False
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "Trabajo"
+        Me.ColumnHeader2.Width = 81
+        '
+        'cbTipoRegistro
+        '
+        Me.cbTipoRegistro.Enabled = False
+        Me.cbTipoRegistro.FormattingEnabled = True
+        Me.cbTipoRegistro.Items.AddRange(New Object() {"Remisiones Servicios", "Facturacion"})
+        Me.cbTipoRegistro.Location = New System.Drawing.Point(101, 22)
+        Me.cbTipoRegistro.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbTipoRegistro.Name = "cbTipoRegistro"
+        Me.cbTipoRegistro.Size = New System.Drawing.Size(181, 24)
+        Me.cbTipoRegistro.TabIndex = 0
+        Me.cbTipoRegistro.Text = "Proformas"
+        '
+        'Label23
+        '
+        Me.Label23.AutoSize = True
+        Me.Label23.BackColor = System.Drawing.Color.Transparent
+        Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label23.ForeColor = System.Drawing.Color.Black
+        Me.Label23.Location = New System.Drawing.Point(16, 22)
+        Me.Label23.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(74, 17)
+        Me.Label23.TabIndex = 161
+        Me.Label23.Text = "Registro:"
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.lbprecios)
+        Me.GroupBox4.Controls.Add(Me.RadioButton3)
+        Me.GroupBox4.Controls.Add(Me.RadioButton2)
+        Me.GroupBox4.Controls.Add(Me.RadioButton1)
+        Me.GroupBox4.Controls.Add(Me.Label25)
+        Me.GroupBox4.Controls.Add(Me.txtprecio3)
+        Me.GroupBox4.Controls.Add(Me.Label24)
+        Me.GroupBox4.Controls.Add(Me.txtprecio2)
+        Me.GroupBox4.Controls.Add(Me.Label6)
+        Me.GroupBox4.Controls.Add(Me.txtprecio1)
+        Me.GroupBox4.Location = New System.Drawing.Point(1760, 239)
+        Me.GroupBox4.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.GroupBox4.Size = New System.Drawing.Size(197, 150)
+        Me.GroupBox4.TabIndex = 10
+        Me.GroupBox4.TabStop = False
+        Me.GroupBox4.Text = "Precios "
+        '
+        'lbprecios
+        '
+        Me.lbprecios.AutoSize = True
+        Me.lbprecios.Location = New System.Drawing.Point(76, 0)
+        Me.lbprecios.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lbprecios.Name = "lbprecios"
+        Me.lbprecios.Size = New System.Drawing.Size(12, 17)
+        Me.lbprecios.TabIndex = 12
+        Me.lbprecios.Text = "."
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(167, 101)
+        Me.RadioButton3.Margin = New System.Windows.Forms.Padding(4)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(17, 16)
+        Me.RadioButton3.TabIndex = 54
+        Me.RadioButton3.TabStop = True
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(165, 74)
+        Me.RadioButton2.Margin = New System.Windows.Forms.Padding(4)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(17, 16)
+        Me.RadioButton2.TabIndex = 53
+        Me.RadioButton2.TabStop = True
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Location = New System.Drawing.Point(165, 42)
+        Me.RadioButton1.Margin = New System.Windows.Forms.Padding(4)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(17, 16)
+        Me.RadioButton1.TabIndex = 52
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'Label25
+        '
+        Me.Label25.AutoSize = True
+        Me.Label25.BackColor = System.Drawing.Color.Transparent
+        Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label25.Location = New System.Drawing.Point(8, 101)
+        Me.Label25.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(29, 17)
+        Me.Label25.TabIndex = 51
+        Me.Label25.Text = "P3:"
+        '
+        'txtprecio3
+        '
+        Me.txtprecio3.Location = New System.Drawing.Point(41, 103)
+        Me.txtprecio3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtprecio3.Name = "txtprecio3"
+        Me.txtprecio3.Size = New System.Drawing.Size(108, 22)
+        Me.txtprecio3.TabIndex = 12
+        '
+        'Label24
+        '
+        Me.Label24.AutoSize = True
+        Me.Label24.BackColor = System.Drawing.Color.Transparent
+        Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label24.Location = New System.Drawing.Point(7, 70)
+        Me.Label24.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(29, 17)
+        Me.Label24.TabIndex = 49
+        Me.Label24.Text = "P2:"
+        '
+        'txtprecio2
+        '
+        Me.txtprecio2.Location = New System.Drawing.Point(41, 71)
+        Me.txtprecio2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtprecio2.Name = "txtprecio2"
+        Me.txtprecio2.Size = New System.Drawing.Size(108, 22)
+        Me.txtprecio2.TabIndex = 11
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(8, 37)
+        Me.Label6.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(29, 17)
+        Me.Label6.TabIndex = 47
+        Me.Label6.Text = "P1:"
+        '
+        'txtprecio1
+        '
+        Me.txtprecio1.Location = New System.Drawing.Point(41, 39)
+        Me.txtprecio1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtprecio1.Name = "txtprecio1"
+        Me.txtprecio1.Size = New System.Drawing.Size(108, 22)
+        Me.txtprecio1.TabIndex = 10
+        '
+        'gbProducto
+        '
+        Me.gbProducto.BackColor = System.Drawing.Color.Transparent
+        Me.gbProducto.Controls.Add(Me.btnNServicio)
+        Me.gbProducto.Controls.Add(Me.btnagregar)
+        Me.gbProducto.Controls.Add(Me.Label27)
+        Me.gbProducto.Controls.Add(Me.txtcantidad)
+        Me.gbProducto.Location = New System.Drawing.Point(1472, 231)
+        Me.gbProducto.Margin = New System.Windows.Forms.Padding(4)
+        Me.gbProducto.Name = "gbProducto"
+        Me.gbProducto.Padding = New System.Windows.Forms.Padding(4)
+        Me.gbProducto.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.gbProducto.Size = New System.Drawing.Size(641, 150)
+        Me.gbProducto.TabIndex = 7
+        Me.gbProducto.TabStop = False
+        Me.gbProducto.Text = "Servicio"
+        '
+        'btnNServicio
+        '
+        Me.btnNServicio.BackgroundImage = CType(resources.GetObject("btnNServicio.BackgroundImage"), System.Drawing.Image)
+        Me.btnNServicio.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnNServicio.Location = New System.Drawing.Point(420, 49)
+        Me.btnNServicio.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnNServicio.Name = "btnNServicio"
+        Me.btnNServicio.Size = New System.Drawing.Size(41, 37)
+        Me.btnNServicio.TabIndex = 8
+        Me.btnNServicio.UseVisualStyleBackColor = True
+        '
+        'btnagregar
+        '
+        Me.btnagregar.Location = New System.Drawing.Point(533, 103)
+        Me.btnagregar.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnagregar.Name = "btnagregar"
+        Me.btnagregar.Size = New System.Drawing.Size(100, 28)
+        Me.btnagregar.TabIndex = 14
+        Me.btnagregar.Text = "Agregar"
+        Me.btnagregar.UseVisualStyleBackColor = True
+        '
+        'Label27
+        '
+        Me.Label27.AutoSize = True
+        Me.Label27.BackColor = System.Drawing.Color.Transparent
+        Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label27.Location = New System.Drawing.Point(508, 37)
+        Me.Label27.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(77, 17)
+        Me.Label27.TabIndex = 34
+        Me.Label27.Text = "Cantidad:"
+        '
+        'txtcantidad
+        '
+        Me.txtcantidad.Location = New System.Drawing.Point(512, 57)
+        Me.txtcantidad.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtcantidad.Name = "txtcantidad"
+        Me.txtcantidad.Size = New System.Drawing.Size(108, 22)
+        Me.txtcantidad.TabIndex = 9
+        '
+        'txtTC
+        '
+        Me.txtTC.Location = New System.Drawing.Point(20, 64)
+        Me.txtTC.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtTC.Name = "txtTC"
+        Me.txtTC.Size = New System.Drawing.Size(113, 22)
+        Me.txtTC.TabIndex = 13
+        '
+        'lbTC
+        '
+        Me.lbTC.AutoSize = True
+        Me.lbTC.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbTC.Location = New System.Drawing.Point(20, 44)
+        Me.lbTC.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lbTC.Name = "lbTC"
+        Me.lbTC.Size = New System.Drawing.Size(38, 17)
+        Me.lbTC.TabIndex = 174
+        Me.lbTC.Text = "T/C:"
+        '
+        'Productos
+        '
+        Me.Productos.Text = "Producto"
+        Me.Productos.Width = 307
+        '
+        'cantidad
+        '
+        Me.cantidad.Text = "Cantidad"
+        Me.cantidad.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.cantidad.Width = 86
+        '
+        'Precio
+        '
+        Me.Precio.Text = "Precio"
+        Me.Precio.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.Precio.Width = 88
+        '
+        'Monto
+        '
+        Me.Monto.Text = "Monto"
+        Me.Monto.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Monto.Width = 84
+        '
+        'Costo
+        '
+        Me.Costo.Text = ""
+        Me.Costo.Width = 0
+        '
+        'iva
+        '
+        Me.iva.Text = ""
+        Me.iva.Width = 0
+        '
+        'ivangrabado
+        '
+        Me.ivangrabado.Text = ""
+        Me.ivangrabado.Width = 0
+        '
+        'ivaexento
+        '
+        Me.ivaexento.Text = ""
+        Me.ivaexento.Width = 0
+        '
+        'comision
+        '
+        Me.comision.Text = "Comision"
+        Me.comision.Width = 0
+        '
+        'ListViewDfactura
+        '
+        Me.ListViewDfactura.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {ColumnHeader1, Me.Productos, Me.cantidad, Me.Precio, Me.Monto, Me.Costo, Me.iva, Me.ivangrabado, Me.ivaexento, Me.comision})
+        Me.ListViewDfactura.FullRowSelect = True
+        Me.ListViewDfactura.GridLines = True
+        Me.ListViewDfactura.Location = New System.Drawing.Point(1475, 389)
+        Me.ListViewDfactura.Margin = New System.Windows.Forms.Padding(4)
+        Me.ListViewDfactura.MultiSelect = False
+        Me.ListViewDfactura.Name = "ListViewDfactura"
+        Me.ListViewDfactura.Size = New System.Drawing.Size(869, 203)
+        Me.ListViewDfactura.TabIndex = 57
+        Me.ListViewDfactura.UseCompatibleStateImageBehavior = False
+        Me.ListViewDfactura.View = System.Windows.Forms.View.Details
+        '
+        'dgvFacturacion
+        '
+        Me.dgvFacturacion.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCellsExceptHeaders
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvFacturacion.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvFacturacion.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvFacturacion.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvFacturacion.Location = New System.Drawing.Point(288, 201)
+        Me.dgvFacturacion.Margin = New System.Windows.Forms.Padding(4)
+        Me.dgvFacturacion.Name = "dgvFacturacion"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvFacturacion.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvFacturacion.RowHeadersVisible = False
+        Me.dgvFacturacion.Size = New System.Drawing.Size(1047, 295)
+        Me.dgvFacturacion.TabIndex = 175
+        '
+        'gbmontos
+        '
+        Me.gbmontos.Controls.Add(Me.txtPDesc)
+        Me.gbmontos.Controls.Add(Me.txtMonto)
+        Me.gbmontos.Controls.Add(Me.txtDescuento)
+        Me.gbmontos.Controls.Add(Me.Label8)
+        Me.gbmontos.Controls.Add(Me.Label7)
+        Me.gbmontos.Controls.Add(Me.txttotal)
+        Me.gbmontos.Controls.Add(Me.Label13)
+        Me.gbmontos.Controls.Add(Me.txtiva)
+        Me.gbmontos.Controls.Add(Me.Label11)
+        Me.gbmontos.Controls.Add(Me.Label10)
+        Me.gbmontos.Controls.Add(Me.txtstotal)
+        Me.gbmontos.Location = New System.Drawing.Point(921, 503)
+        Me.gbmontos.Margin = New System.Windows.Forms.Padding(4)
+        Me.gbmontos.Name = "gbmontos"
+        Me.gbmontos.Padding = New System.Windows.Forms.Padding(4)
+        Me.gbmontos.Size = New System.Drawing.Size(405, 206)
+        Me.gbmontos.TabIndex = 176
+        Me.gbmontos.TabStop = False
+        Me.gbmontos.Text = "Montos C$"
+        '
+        'txtPDesc
+        '
+        Me.txtPDesc.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPDesc.Location = New System.Drawing.Point(167, 63)
+        Me.txtPDesc.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPDesc.Name = "txtPDesc"
+        Me.txtPDesc.Size = New System.Drawing.Size(48, 30)
+        Me.txtPDesc.TabIndex = 89
+        Me.txtPDesc.Text = "0"
+        Me.txtPDesc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtMonto
+        '
+        Me.txtMonto.Enabled = False
+        Me.txtMonto.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMonto.Location = New System.Drawing.Point(216, 30)
+        Me.txtMonto.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtMonto.Name = "txtMonto"
+        Me.txtMonto.Size = New System.Drawing.Size(167, 30)
+        Me.txtMonto.TabIndex = 87
+        Me.txtMonto.Text = "0"
+        Me.txtMonto.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtDescuento
+        '
+        Me.txtDescuento.Enabled = False
+        Me.txtDescuento.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDescuento.Location = New System.Drawing.Point(216, 63)
+        Me.txtDescuento.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtDescuento.Name = "txtDescuento"
+        Me.txtDescuento.Size = New System.Drawing.Size(167, 30)
+        Me.txtDescuento.TabIndex = 85
+        Me.txtDescuento.Text = "0"
+        Me.txtDescuento.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(12, 96)
+        Me.Label8.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(112, 20)
+        Me.Label8.TabIndex = 88
+        Me.Label8.Text = "SUBTOTAL:"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(12, 63)
+        Me.Label7.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(129, 20)
+        Me.Label7.TabIndex = 86
+        Me.Label7.Text = "DESCUENTO:"
+        '
+        'txttotal
+        '
+        Me.txttotal.Enabled = False
+        Me.txttotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txttotal.Location = New System.Drawing.Point(216, 162)
+        Me.txttotal.Margin = New System.Windows.Forms.Padding(4)
+        Me.txttotal.Name = "txttotal"
+        Me.txttotal.Size = New System.Drawing.Size(167, 30)
+        Me.txttotal.TabIndex = 81
+        Me.txttotal.Text = "0"
+        Me.txttotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.BackColor = System.Drawing.Color.Transparent
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.Location = New System.Drawing.Point(12, 162)
+        Me.Label13.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(74, 20)
+        Me.Label13.TabIndex = 82
+        Me.Label13.Text = "TOTAL:"
+        '
+        'txtiva
+        '
+        Me.txtiva.Enabled = False
+        Me.txtiva.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtiva.Location = New System.Drawing.Point(216, 129)
+        Me.txtiva.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtiva.Name = "txtiva"
+        Me.txtiva.Size = New System.Drawing.Size(167, 30)
+        Me.txtiva.TabIndex = 79
+        Me.txtiva.Text = "0"
+        Me.txtiva.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.BackColor = System.Drawing.Color.Transparent
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.Location = New System.Drawing.Point(13, 129)
+        Me.Label11.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(44, 20)
+        Me.Label11.TabIndex = 80
+        Me.Label11.Text = "IVA:"
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(12, 30)
+        Me.Label10.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(82, 20)
+        Me.Label10.TabIndex = 78
+        Me.Label10.Text = "MONTO:"
+        '
+        'txtstotal
+        '
+        Me.txtstotal.Enabled = False
+        Me.txtstotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtstotal.Location = New System.Drawing.Point(216, 96)
+        Me.txtstotal.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtstotal.Name = "txtstotal"
+        Me.txtstotal.Size = New System.Drawing.Size(167, 30)
+        Me.txtstotal.TabIndex = 77
+        Me.txtstotal.Text = "0"
+        Me.txtstotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtivang
+        '
+        Me.txtivang.Enabled = False
+        Me.txtivang.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtivang.Location = New System.Drawing.Point(444, 226)
+        Me.txtivang.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtivang.Name = "txtivang"
+        Me.txtivang.Size = New System.Drawing.Size(167, 30)
+        Me.txtivang.TabIndex = 83
+        Me.txtivang.Text = "0"
+        Me.txtivang.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtivang.Visible = False
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = True
+        Me.Label17.BackColor = System.Drawing.Color.Transparent
+        Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label17.Location = New System.Drawing.Point(292, 218)
+        Me.Label17.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(71, 20)
+        Me.Label17.TabIndex = 84
+        Me.Label17.Text = "IVANG:"
+        Me.Label17.Visible = False
+        '
+        'cbdiasF
+        '
+        Me.cbdiasF.FormattingEnabled = True
+        Me.cbdiasF.Items.AddRange(New Object() {"8", "15", "30", "45", "60"})
+        Me.cbdiasF.Location = New System.Drawing.Point(520, 96)
+        Me.cbdiasF.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbdiasF.Name = "cbdiasF"
+        Me.cbdiasF.Size = New System.Drawing.Size(68, 24)
+        Me.cbdiasF.TabIndex = 177
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Controls.Add(Me.Label3)
+        Me.GroupBox5.Controls.Add(Me.Label1)
+        Me.GroupBox5.Controls.Add(Me.txtfactura)
+        Me.GroupBox5.Controls.Add(Me.dtpfecha)
+        Me.GroupBox5.Controls.Add(Me.lbTC)
+        Me.GroupBox5.Controls.Add(Me.txtTC)
+        Me.GroupBox5.Location = New System.Drawing.Point(925, 50)
+        Me.GroupBox5.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox5.Size = New System.Drawing.Size(412, 111)
+        Me.GroupBox5.TabIndex = 178
+        Me.GroupBox5.TabStop = False
+        '
+        'GroupBox6
+        '
+        Me.GroupBox6.Controls.Add(Me.cbTipoRegistro)
+        Me.GroupBox6.Controls.Add(Me.Label9)
+        Me.GroupBox6.Controls.Add(Me.cbfpago)
+        Me.GroupBox6.Controls.Add(Me.Label16)
+        Me.GroupBox6.Controls.Add(Me.cbimpuesto)
+        Me.GroupBox6.Controls.Add(Me.Label23)
+        Me.GroupBox6.Location = New System.Drawing.Point(287, -2)
+        Me.GroupBox6.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox6.Size = New System.Drawing.Size(1051, 58)
+        Me.GroupBox6.TabIndex = 179
+        Me.GroupBox6.TabStop = False
+        '
+        'GroupBox7
+        '
+        Me.GroupBox7.Controls.Add(Me.cbestado2)
+        Me.GroupBox7.Controls.Add(Me.Label36)
+        Me.GroupBox7.Controls.Add(Me.BtnCRem)
+        Me.GroupBox7.Controls.Add(Me.Label43)
+        Me.GroupBox7.Controls.Add(Me.Label35)
+        Me.GroupBox7.Controls.Add(Me.btnCOT)
+        Me.GroupBox7.Controls.Add(Me.Label34)
+        Me.GroupBox7.Controls.Add(Me.btnCOV)
+        Me.GroupBox7.Controls.Add(Me.btnCFact)
+        Me.GroupBox7.Controls.Add(Me.Label31)
+        Me.GroupBox7.Controls.Add(Me.txtPorcentajeC)
+        Me.GroupBox7.Controls.Add(Me.ListVServicios)
+        Me.GroupBox7.Controls.Add(Me.cbestado)
+        Me.GroupBox7.Controls.Add(Me.Label30)
+        Me.GroupBox7.Controls.Add(Me.LMontos)
+        Me.GroupBox7.Controls.Add(Me.Label15)
+        Me.GroupBox7.Controls.Add(Me.txtivang)
+        Me.GroupBox7.Controls.Add(Me.Label17)
+        Me.GroupBox7.Controls.Add(Me.txtobservacion)
+        Me.GroupBox7.Controls.Add(Me.Label18)
+        Me.GroupBox7.Controls.Add(Me.cbdiasF)
+        Me.GroupBox7.Controls.Add(Me.dtpvencimiento)
+        Me.GroupBox7.Controls.Add(Me.txtcomision)
+        Me.GroupBox7.Location = New System.Drawing.Point(288, 503)
+        Me.GroupBox7.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox7.Size = New System.Drawing.Size(612, 218)
+        Me.GroupBox7.TabIndex = 180
+        Me.GroupBox7.TabStop = False
+        '
+        'cbestado2
+        '
+        Me.cbestado2.FormattingEnabled = True
+        Me.cbestado2.Location = New System.Drawing.Point(455, 177)
+        Me.cbestado2.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbestado2.Name = "cbestado2"
+        Me.cbestado2.Size = New System.Drawing.Size(129, 24)
+        Me.cbestado2.TabIndex = 212
+        Me.cbestado2.Text = "PENDIENTE"
+        '
+        'Label36
+        '
+        Me.Label36.AutoSize = True
+        Me.Label36.BackColor = System.Drawing.Color.Transparent
+        Me.Label36.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label36.ForeColor = System.Drawing.Color.Black
+        Me.Label36.Location = New System.Drawing.Point(384, 177)
+        Me.Label36.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Size = New System.Drawing.Size(63, 17)
+        Me.Label36.TabIndex = 211
+        Me.Label36.Text = "Estado:"
+        '
+        'BtnCRem
+        '
+        Me.BtnCRem.BackgroundImage = CType(resources.GetObject("BtnCRem.BackgroundImage"), System.Drawing.Image)
+        Me.BtnCRem.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.BtnCRem.Location = New System.Drawing.Point(272, 129)
+        Me.BtnCRem.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnCRem.Name = "BtnCRem"
+        Me.BtnCRem.Size = New System.Drawing.Size(73, 60)
+        Me.BtnCRem.TabIndex = 209
+        Me.BtnCRem.UseVisualStyleBackColor = True
+        Me.BtnCRem.Visible = False
+        '
+        'Label43
+        '
+        Me.Label43.AutoSize = True
+        Me.Label43.BackColor = System.Drawing.Color.Transparent
+        Me.Label43.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label43.Location = New System.Drawing.Point(264, 190)
+        Me.Label43.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label43.Name = "Label43"
+        Me.Label43.Size = New System.Drawing.Size(89, 17)
+        Me.Label43.TabIndex = 208
+        Me.Label43.Text = "C/Remisión"
+        Me.Label43.Visible = False
+        '
+        'Label35
+        '
+        Me.Label35.AutoSize = True
+        Me.Label35.BackColor = System.Drawing.Color.Transparent
+        Me.Label35.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label35.Location = New System.Drawing.Point(171, 190)
+        Me.Label35.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(87, 17)
+        Me.Label35.TabIndex = 188
+        Me.Label35.Text = "C/OTrabaj."
+        '
+        'btnCOT
+        '
+        Me.btnCOT.BackgroundImage = CType(resources.GetObject("btnCOT.BackgroundImage"), System.Drawing.Image)
+        Me.btnCOT.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnCOT.Location = New System.Drawing.Point(177, 129)
+        Me.btnCOT.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnCOT.Name = "btnCOT"
+        Me.btnCOT.Size = New System.Drawing.Size(72, 62)
+        Me.btnCOT.TabIndex = 187
+        Me.btnCOT.UseVisualStyleBackColor = True
+        '
+        'Label34
+        '
+        Me.Label34.AutoSize = True
+        Me.Label34.BackColor = System.Drawing.Color.Transparent
+        Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label34.Location = New System.Drawing.Point(84, 190)
+        Me.Label34.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(77, 17)
+        Me.Label34.TabIndex = 186
+        Me.Label34.Text = "C/OVend."
+        '
+        'btnCOV
+        '
+        Me.btnCOV.BackgroundImage = CType(resources.GetObject("btnCOV.BackgroundImage"), System.Drawing.Image)
+        Me.btnCOV.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnCOV.Location = New System.Drawing.Point(88, 129)
+        Me.btnCOV.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnCOV.Name = "btnCOV"
+        Me.btnCOV.Size = New System.Drawing.Size(72, 62)
+        Me.btnCOV.TabIndex = 184
+        Me.btnCOV.UseVisualStyleBackColor = True
+        '
+        'btnCFact
+        '
+        Me.btnCFact.BackgroundImage = CType(resources.GetObject("btnCFact.BackgroundImage"), System.Drawing.Image)
+        Me.btnCFact.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnCFact.Location = New System.Drawing.Point(-1, 129)
+        Me.btnCFact.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnCFact.Name = "btnCFact"
+        Me.btnCFact.Size = New System.Drawing.Size(75, 62)
+        Me.btnCFact.TabIndex = 183
+        Me.btnCFact.UseVisualStyleBackColor = True
+        '
+        'Label31
+        '
+        Me.Label31.AutoSize = True
+        Me.Label31.BackColor = System.Drawing.Color.Transparent
+        Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label31.Location = New System.Drawing.Point(408, 62)
+        Me.Label31.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(50, 25)
+        Me.Label31.TabIndex = 181
+        Me.Label31.Text = "% ="
+        '
+        'txtPorcentajeC
+        '
+        Me.txtPorcentajeC.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPorcentajeC.Location = New System.Drawing.Point(312, 60)
+        Me.txtPorcentajeC.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPorcentajeC.Name = "txtPorcentajeC"
+        Me.txtPorcentajeC.Size = New System.Drawing.Size(95, 23)
+        Me.txtPorcentajeC.TabIndex = 180
+        Me.txtPorcentajeC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'cbestado
+        '
+        Me.cbestado.FormattingEnabled = True
+        Me.cbestado.Items.AddRange(New Object() {"PENDIENTE", "IMPRESAS", "ANULADA", "COBRADA", "FACTURADA", "ABONADA", "INCOBRABLE"})
+        Me.cbestado.Location = New System.Drawing.Point(463, 204)
+        Me.cbestado.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbestado.Name = "cbestado"
+        Me.cbestado.Size = New System.Drawing.Size(129, 24)
+        Me.cbestado.TabIndex = 210
+        '
+        'Label30
+        '
+        Me.Label30.AutoSize = True
+        Me.Label30.BackColor = System.Drawing.Color.Transparent
+        Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label30.Location = New System.Drawing.Point(221, 60)
+        Me.Label30.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(78, 17)
+        Me.Label30.TabIndex = 179
+        Me.Label30.Text = "Comisión:"
+        '
+        'LMontos
+        '
+        Me.LMontos.AutoSize = True
+        Me.LMontos.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LMontos.Location = New System.Drawing.Point(384, 131)
+        Me.LMontos.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LMontos.Name = "LMontos"
+        Me.LMontos.Size = New System.Drawing.Size(192, 17)
+        Me.LMontos.TabIndex = 178
+        Me.LMontos.Text = "MONTOS EN CORDOBAS"
+        '
+        'Label22
+        '
+        Me.Label22.AutoSize = True
+        Me.Label22.BackColor = System.Drawing.Color.Transparent
+        Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label22.Location = New System.Drawing.Point(281, 693)
+        Me.Label22.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(78, 17)
+        Me.Label22.TabIndex = 185
+        Me.Label22.Text = "C/Factura"
+        '
+        'FrmProformas
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.ClientSize = New System.Drawing.Size(1341, 744)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Label22)
+        Me.Controls.Add(Me.GroupBox7)
+        Me.Controls.Add(Me.GroupBox6)
+        Me.Controls.Add(Me.Label19)
+        Me.Controls.Add(Me.GroupBox5)
+        Me.Controls.Add(Me.txtDescripcion)
+        Me.Controls.Add(Me.gbmontos)
+        Me.Controls.Add(Me.dgvFacturacion)
+        Me.Controls.Add(Me.gbProducto)
+        Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Controls.Add(Me.txtivaex)
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.txtporcentaje)
+        Me.Controls.Add(Me.cbserie)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.ListViewDfactura)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "FrmProformas"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Nuevo Registro"
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.dgvCProduccion, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.gbProducto.ResumeLayout(False)
+        Me.gbProducto.PerformLayout()
+        CType(Me.dgvFacturacion, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gbmontos.ResumeLayout(False)
+        Me.gbmontos.PerformLayout()
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.GroupBox6.ResumeLayout(False)
+        Me.GroupBox6.PerformLayout()
+        Me.GroupBox7.ResumeLayout(False)
+        Me.GroupBox7.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,34 @@
+Public Class FrmReciboDPagos
+
+    Private Sub btnagregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnagregar.Click
+        If txtRDGI.Text <> "" Then
+            VRDGI = CDec(txtRDGI.Text)
+        Else
+            VRDGI = 0
+        End If
+        If txtRTALC.Text <> "" Then
+            VRALC = CDec(txtRTALC.Text)
+        Else
+            VRALC = 0
+        End If
+        VMCOtros = CDec(txtmonto.Text)
+        Me.Close()
+        If ISCOtros = 0 Then
+            FrmRecibosPagos.cobros()
+        Else
+            FrmRecibosPagos.cobros_Otros()
+        End If
+        FrmRecibosPagos.cbfacturas.Text = 0
+        FrmRecibosPagos.txtmonto.Text = 0
+    End Sub
+
+    Private Sub txtRDGI_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRDGI.GotFocus
+        ' Withholdings come from the amount before the 15% tax: 2% here and 1% for the
+        ' municipality, so 1150 gives 20.00 and 10.00. Refocusing overwrites manual edits.
+        txtRDGI.Text = Format(CDbl(CDec(txtmonto.Text)) / 1.15 * 0.02, " #,##0.00")
+    End Sub
+
+    Private Sub txtRTALC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRTALC.GotFocus
+        txtRTALC.Text = Format(CDbl(CDec(txtmonto.Text)) / 1.15 * 0.01, " #,##0.00")
+    End Sub
+End Class

@@ -1,0 +1,43 @@
+Imports System.Data.SqlClient
+
+Public Class FrmEmpMant
+    Dim VAFactura As String = ""
+
+    Private Sub btnProcesar_Click(sender As Object, e As EventArgs) Handles btnProcesar.Click
+        ' Invoices move to the seller in txtCod2 before the delete, so no invoice still names the
+        ' employee in txtCod1 once that row is gone.
+        VAFactura = "Update VTFactura set CodVendedor=@CodNuevo where codVendedor=@CodAnterior "
+        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodNuevo", Trim(txtCod2.Text)), New SqlParameter("@CodAnterior", Trim(txtCod1.Text))})
+
+        VAFactura = "Delete from NMEmpleados where CodEmpleado=@CodEmpleado "
+        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodEmpleado", Trim(txtCod1.Text))})
+        MsgBox("Empleado Actualizado", MsgBoxStyle.Information, "LANVELIA")
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' Overload for statements that take no parameters.
+    ''' </summary>
+    Sub Trasladar_AFactura(ByVal vconsulta As String)
+        Trasladar_AFactura(vconsulta, New SqlParameter() {})
+    End Sub
+
+    Private Sub Trasladar_AFactura(ByVal vconsulta As String, ByVal parametros() As SqlParameter)
+        Dim Command As New SqlCommand(conexion.cn)
+        Dim Conn As New SqlConnection(conexion.cn)
+        Try
+            'ESTO SE LE AGREGO EN EL METODO  EL LLAMADO A FACTURAR
+            Command = New SqlCommand(vconsulta, Conn)
+            Command.Parameters.AddRange(parametros)
+            Command.Connection.Open()
+            Command.ExecuteNonQuery()
+
+        Catch ex As Exception
+
+        Finally
+            ' Runs whether or not the statement succeeded, so each call leaves its own connection
+            ' closed.
+            Command.Connection.Close()
+        End Try
+    End Sub
+End Class
