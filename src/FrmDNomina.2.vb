@@ -210,12 +210,12 @@ Partial Public Class FrmDNomina
         Dim respuesta As String
         respuesta = MsgBox("Esta seguro de eliminar el registro empleado", MsgBoxStyle.YesNo, "SAIS")
         If respuesta = vbYes Then
-            ' The record is deleted before the form closes. Focus returns to FrmENomina only when
+            ' The record is deleted before the form closes. Focus returns to FrmListNomina only when
             ' it is not Nothing.
             Eliminar_EDNomina()
             Me.Close()
-            If FrmENomina IsNot Nothing Then
-                FrmENomina.Focus()
+            If FrmListNomina IsNot Nothing Then
+                FrmListNomina.Focus()
             End If
         End If
     End Sub

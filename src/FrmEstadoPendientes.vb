@@ -127,7 +127,7 @@ Public Class FrmEstadoPendientes
 
     Private Sub btsalir_Click(sender As System.Object, e As System.EventArgs) Handles btsalir.Click
         Me.Close()
-        FrmCVentas.Focus()
+        FrmVentas.Focus()
     End Sub
 
     Private Sub ListViewFacturas_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListViewFacturas.SelectedIndexChanged

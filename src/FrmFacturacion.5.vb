@@ -214,10 +214,10 @@ Partial Public Class FrmFacturacion
                     End If
                 End If
 
-                ' The form closes and returns to FrmCVentas even after a cancel.
+                ' The form closes and returns to FrmVentas even after a cancel.
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
 
             Else
                 MsgBox("No se ha cargado ninguna Factura", MsgBoxStyle.Information, "LANVELIA")
@@ -271,8 +271,8 @@ Partial Public Class FrmFacturacion
                         Exit Sub
                     End If
                     Me.Close()
-                    FrmCVentas.Show()
-                    FrmCVentas.Focus()
+                    FrmVentas.Show()
+                    FrmVentas.Focus()
 
                 End If
 
@@ -359,8 +359,8 @@ Partial Public Class FrmFacturacion
                 End If
 
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
 
             Else
                 MsgBox("No se ha cargado ninguna Registro", MsgBoxStyle.Information, "LANVELIA")

@@ -299,8 +299,8 @@ Partial Public Class FrmFacturacion2
                 Guardar_Facturas()
                 conexion.FocusTxtFactura = 0
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("Ventas No Registradas", MsgBoxStyle.Information, "LANVELIA")
             End If
@@ -384,8 +384,8 @@ Partial Public Class FrmFacturacion2
         End If
         conexion.FocusTxtFactura = 0
         Me.Close()
-        FrmCVentas.Show()
-        FrmCVentas.Focus()
+        FrmVentas.Show()
+        FrmVentas.Focus()
     End Sub
     Public Sub Eliminar_CProduccion()
         Dim cmd As New SqlCommand(conexion.cn)

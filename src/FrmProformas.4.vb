@@ -482,8 +482,8 @@ Partial Public Class FrmProformas
                 Guardar_Facturas()
                 FocusTxtFactura = 0
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("Ventas No Registradas", MsgBoxStyle.Information, "LANVELIA")
             End If

@@ -203,8 +203,8 @@ Partial Public Class FrmProformas
 
         conexion.FocusTxtFactura = 0
         Close()
-        FrmCVentas.Show()
-        FrmCVentas.Focus()
+        FrmVentas.Show()
+        FrmVentas.Focus()
     End Sub
 
     ''' <summary>

@@ -36,8 +36,8 @@ Partial Public Class FrmProformas
                     End If
                 End If
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("No se ha cargado ninguna proforma", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
             End If
@@ -87,8 +87,8 @@ Partial Public Class FrmProformas
                     End If
                 End If
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("No se ha cargado ninguna proforma", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
             End If
@@ -134,8 +134,8 @@ Partial Public Class FrmProformas
                     End If
                 End If
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("No se ha cargado ninguna proforma", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
             End If
@@ -146,16 +146,16 @@ Partial Public Class FrmProformas
 
     Private Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
         If VFrmEstadoVT <> 0 Then
-            FrmBProformas.cbtiporesumen.Text = "Proformas"
-            FrmBProformas.ckbvendedor.Checked = True
-            FrmBProformas.ckbvendedor.Enabled = False
-            FrmBProformas.cbvendedor.Text = cbvendedor.Text
-            FrmBProformas.cbvendedor.Enabled = False
-            FrmBProformas.Show()
-            FrmBProformas.Focus()
+            FrmVentas.cbtiporesumen.Text = "Proformas"
+            FrmVentas.ckbvendedor.Checked = True
+            FrmVentas.ckbvendedor.Enabled = False
+            FrmVentas.cbvendedor.Text = cbvendedor.Text
+            FrmVentas.cbvendedor.Enabled = False
+            FrmVentas.Show()
+            FrmVentas.Focus()
         Else
-            FrmBProformas.Show()
-            FrmBProformas.Focus()
+            FrmVentas.Show()
+            FrmVentas.Focus()
         End If
     End Sub
 
@@ -212,8 +212,8 @@ Partial Public Class FrmProformas
                     End If
                 End If
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("No se ha cargado ninguna Proforma", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
             End If

@@ -348,7 +348,7 @@ Partial Public Class FrmProformasSC
                 Guardar_Facturas()
                 FocusTxtFactura = 0
                 Me.Close()
-                FrmCVentas.Show()
+                FrmVentas.Show()
             Else
                 MsgBox("Ventas No Registradas", vbInformation, "SAIS")
             End If
@@ -456,8 +456,8 @@ Partial Public Class FrmProformasSC
         End If
         FocusTxtFactura = 0
         Me.Close()
-        FrmCVentas.Show()
-        FrmCVentas.Focus()
+        FrmVentas.Show()
+        FrmVentas.Focus()
         'Eliminar CProduccion  que esta  en 0 
     End Sub
 

@@ -216,8 +216,8 @@ Partial Public Class FrmProformasSC
                     MsgBox("Proforma Actualizada a Factura", vbInformation, "LANVELIA")
                 End If
                 Me.Close()
-                FrmCVentas.Show()
-                FrmCVentas.Focus()
+                FrmVentas.Show()
+                FrmVentas.Focus()
             Else
                 MsgBox("No se ha cargado ninguna proforma", vbInformation, "LANVELIA")
             End If

@@ -7,9 +7,9 @@ Public Class FrmREmpresa
     Private Sub btncrear_Click(sender As Object, e As EventArgs) Handles btncrear.Click
         ' Only the company name is required; other empty boxes are saved as empty strings.
         If txtEmpresa.Text <> "" Then
-            ' FrmEstadoBancos chooses the action: Cargar_Empresa sets it to 1 when a row was
+            ' FrmEstadoEmpresa chooses the action: Cargar_Empresa sets it to 1 when a row was
             ' loaded, so the record is updated; otherwise a new one is inserted.
-            If FrmEstadoBancos = 1 Then
+            If FrmEstadoEmpresa = 1 Then
                 Dim opc As String
                 Dim cms As New SqlCommand(cn)
                 Dim cnxDatos As New SqlConnection(cn)
@@ -65,7 +65,7 @@ Public Class FrmREmpresa
             End If
             ' This also runs after a failed query, so the form closes once the error box is
             ' dismissed.
-            FrmEstadoBancos = 0
+            FrmEstadoEmpresa = 0
             Me.Close()
         Else
             MsgBox("Favor revisar campos requeridos")
@@ -104,9 +104,9 @@ Public Class FrmREmpresa
             txtemail.DataBindings.Add("text", ds1, "STEmpresa.Email")
             txtweb.DataBindings.Add("text", ds1, "STEmpresa.Web")
             txtidempresa.DataBindings.Add("text", ds1, "STEmpresa.IdEmpresa")
-            FrmEstadoBancos = 1
+            FrmEstadoEmpresa = 1
         Else
-            FrmEstadoBancos = 0
+            FrmEstadoEmpresa = 0
             ' With no row, the box shows 1 and the flag stays 0, so the next save inserts.
             txtidempresa.Text = 1
         End If

@@ -14,12 +14,12 @@ Public Class FrmReciboDPagos
         VMCOtros = CDec(txtmonto.Text)
         Me.Close()
         If ISCOtros = 0 Then
-            FrmRecibosPagos.cobros()
+            FrmRecibosCobros.cobros()
         Else
-            FrmRecibosPagos.cobros_Otros()
+            FrmRecibosCobros.cobros_Otros()
         End If
-        FrmRecibosPagos.cbfacturas.Text = 0
-        FrmRecibosPagos.txtmonto.Text = 0
+        FrmRecibosCobros.cbfacturas.Text = 0
+        FrmRecibosCobros.txtmonto.Text = 0
     End Sub
 
     Private Sub txtRDGI_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRDGI.GotFocus

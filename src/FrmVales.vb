@@ -73,8 +73,8 @@ Public Class FrmVales
         ' afterwards.
         Guardar_Detalle()
         Me.Close()
-        If FrmENomina IsNot Nothing Then
-            FrmENomina.Focus()
+        If FrmListNomina IsNot Nothing Then
+            FrmListNomina.Focus()
         End If
     End Sub
 
