@@ -162,9 +162,6 @@ Partial Class FrmFacturacion
     Dim Capturarrow As DataGridViewRow
 
 
-    Dim VIsSubTotal As Integer
-    Dim VIsEditarPS As Integer
-    Dim VIsActualizarMG As Integer
 
 
     ''' <summary>
@@ -174,9 +171,6 @@ Partial Class FrmFacturacion
     Dim row As DataGridViewRow
     Dim row2 As DataGridViewRow
 
-    Dim VLContarAlto As Integer
-    Dim VLTFuente As Integer
-    Dim VAFactura As String
 
 
 End Class

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Partial Public Class FrmFacturacion2
     Inherits System.Windows.Forms.Form
 
-    Private Property bs2 As BindingSource
 
     Private Sub txtMGan_TextChanged(sender As Object, e As System.EventArgs) Handles txtMGan.TextChanged
 

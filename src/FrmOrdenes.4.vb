@@ -231,8 +231,6 @@ Partial Public Class FrmOrdenes
             End If
         End If
     End Sub
-    Private Property bs As BindingSource
-    Private Property bs2 As BindingSource
 
     Sub cargar_DataList2()
         ' SqlConnection.Open throws when the connection is already open, so the shared CnxSql is
