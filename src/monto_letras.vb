@@ -156,7 +156,7 @@ Module monto_letras
                                     palabras = palabras + "VEINTE "
                                     flag = "S"
                                 Else
-                                    palabras = palabras + "VEINTI "
+                                    palabras = palabras + "VEINTI"
                                     flag = "N"
                                 End If
                             Case "3"
@@ -266,17 +266,9 @@ Module monto_letras
                         End Select
                 End Select
 
-                ' And binds tighter than Or, so the last four conditions form one group. Positions
-                ' 4 to 6 are counted from the left. For an entero of 4 or 5 digits, Mid returns ""
-                ' there, which is not "0", so MIL is always written.
+                ' MIL follows the thousands unless all three thousands digits are zero.
                 If a = 4 Then ' Imprime el calificador: MIL
-                    If Mid(entero, 6, 1) <> "0" Or _
-                        Mid(entero, 5, 1) <> "0" Or _
-                        Mid(entero, 4, 1) <> "0" Or _
-                        Mid(entero, 6, 1) = "0" And _
-                        Mid(entero, 5, 1) = "0" And _
-                        Mid(entero, 4, 1) = "0" And _
-                        Len(entero) <= 6 Then
+                    If Len(entero) <= 6 OrElse Mid(entero, Len(entero) - 5, 3) <> "000" Then
                         palabras = palabras + "MIL "
                     End If
                 End If
