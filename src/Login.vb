@@ -21,6 +21,7 @@ Public Class Login
 
             'Delegar el nombre del Usuario que Conecto
             usuario_conectado = txtuser.Text
+            obtener_IdUsuario()
             MDIControl.Show()
             Me.Close()
 
@@ -110,6 +111,15 @@ Sub obtener_FechaLicencia()
 
     End Sub
 
+
+    ''' <summary>IDUser: the IdUsuario of the user who logged in, for the STNivelSeguridad checks.</summary>
+    Private Sub obtener_IdUsuario()
+        Dim comandmysql As New SqlCommand("select IdUsuario from usuarios where usuario = @usuario", CnxSql)
+        comandmysql.Parameters.AddWithValue("@usuario", txtuser.Text)
+        CnxSql.Open()
+        IDUser = comandmysql.ExecuteScalar
+        CnxSql.Close()
+    End Sub
 
     Private Sub lpassword_Click(sender As Object, e As EventArgs) Handles lpassword.Click
 
