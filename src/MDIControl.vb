@@ -10,6 +10,14 @@ Public Class MDIControl
         f.Focus()
     End Sub
 
+    ''' <summary>Reads the company name for report headers (NEmpresa) from the STEmpresa row FrmREmpresa edits.</summary>
+    Private Sub MDIControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim cmd As New SqlClient.SqlCommand("select Nombre from STEmpresa", New SqlClient.SqlConnection(cn))
+        cmd.Connection.Open()
+        NEmpresa = Convert.ToString(cmd.ExecuteScalar())
+        cmd.Connection.Close()
+    End Sub
+
     Private Sub EmpresaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmpresaToolStripMenuItem.Click
         Abrir(FrmREmpresa)
     End Sub
