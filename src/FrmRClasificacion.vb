@@ -33,6 +33,6 @@ Public Class FrmRClasificacion
     End Sub
 
     Private Sub btsalir_Click(sender As Object, e As EventArgs) Handles btsalir.Click
-
+        Me.Close()
     End Sub
 End Class
