@@ -42,6 +42,7 @@ Partial Class FrmLProveedores
         Me.ListViewProveedores.Size = New System.Drawing.Size(744, 394)
         Me.ListViewProveedores.TabIndex = 9
         Me.ListViewProveedores.UseCompatibleStateImageBehavior = False
+        Me.ListViewProveedores.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader1
         '

@@ -71,7 +71,7 @@ Public Class FrmLProveedores
         End If
         ' The trailing % makes this a name prefix match, and an empty box lists every supplier.
         ' The query runs on every keystroke.
-        mostrar_ListView(ListViewProveedores, "select CodProveedor,Proveedor,Contacto,Direccion,Pais,ciudad,Telefono,Fax,Email,Web, case estado when 0 then 'Activo' when 1 then 'Inactivo' end as Estado from IVProveedores where Proveedor like '" & MySqlHelper.EscapeString(Trim(txtbuscarP.Text)) & "%' order by codProveedor +1", "ais", "clientes")
+        mostrar_ListView(ListViewProveedores, "select CodProveedor,Proveedor,Contacto,Direccion,Pais,ciudad,Telefono,Fax,Email,Web, case estado when 0 then 'Activo' when 1 then 'Inactivo' end as Estado from IVProveedores where Proveedor like '" & Replace(Trim(txtbuscarP.Text), "'", "''") & "%' order by codProveedor +1", "ais", "clientes")
     End Sub
 
     Private Sub btsalir_Click(sender As Object, e As EventArgs) Handles btsalir.Click
@@ -93,7 +93,7 @@ Public Class FrmLProveedores
         End If
         ' The code filter replaces any name filter rather than combining with it; the name box is
         ' not cleared.
-        mostrar_ListView(ListViewProveedores, "select CodProveedor,Proveedor,Contacto,Direccion,Pais,ciudad,Telefono,Fax,Email,Web, case estado when 0 then 'Activo' when 1 then 'Inactivo' end as Estado from IVProveedores where CodProveedor like '" & MySqlHelper.EscapeString(Trim(txtbuscarCP.Text)) & "%' order by codProveedor +1", "ais", "clientes")
+        mostrar_ListView(ListViewProveedores, "select CodProveedor,Proveedor,Contacto,Direccion,Pais,ciudad,Telefono,Fax,Email,Web, case estado when 0 then 'Activo' when 1 then 'Inactivo' end as Estado from IVProveedores where CodProveedor like '" & Replace(Trim(txtbuscarCP.Text), "'", "''") & "%' order by codProveedor +1", "ais", "clientes")
 
     End Sub
 End Class
