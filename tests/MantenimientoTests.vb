@@ -50,7 +50,7 @@ Public Class MantenimientoTests
     <Test>
     Public Sub EmpleadoPasaSusFacturasYSeBorra()
         Exec("insert into NMEmpleados(CodEmpleado, Nombres) values (5, 'Ana'), (6, 'Luis')")
-        Exec("insert into VTFactura(CodVendedor) values (5), (5), (6)")
+        Exec("insert into VTFactura(Serie, NoFactura, CodVendedor) values ('NA', 1, 5), ('NA', 2, 5), ('NA', 3, 6)")
         Forms.MDIControl.EmpleadosToolStripMenuItem.PerformClick()
         Forms.FrmEmpMant.txtCod1.Text = "5"
         Forms.FrmEmpMant.txtCod2.Text = "6"
@@ -62,16 +62,16 @@ Public Class MantenimientoTests
     <Test>
     Public Sub ClientePasaFacturasRecibosYKardexYSeBorra()
         Exec("insert into CCClientes(CodCliente, Nombres) values (10, 'Viejo'), (11, 'Nuevo')")
-        Exec("insert into VTFactura(CodCliente) values (10)")
-        Exec("insert into CJReciboCobro(CodEntidad) values (10)")
-        Exec("insert into IVMKardex(CodEntidad) values (10)")
+        Exec("insert into VTFactura(Serie, NoFactura, CodCliente) values ('NA', 1, 10)")
+        Exec("insert into CJReciboCobro(Serie, NoRecibo, CodEntidad) values ('RO', 1, 10)")
+        Exec("insert into IVMKardex(TipoMovimiento, CodEntidad, CodProducto) values ('Salida', '10', 'P1')")
         Forms.MDIControl.ClientesToolStripMenuItem.PerformClick()
         Forms.FrmClientesMant.txtCod1.Text = "10"
         Forms.FrmClientesMant.txtCod2.Text = "11"
         CollectionAssert.AreEqual({"Cliente Actualizado"}, Answer(Sub() Forms.FrmClientesMant.btnProcesar.PerformClick()))
         Assert.AreEqual(11, Scalar("select CodCliente from VTFactura"))
         Assert.AreEqual(11, Scalar("select CodEntidad from CJReciboCobro"))
-        Assert.AreEqual(11, Scalar("select CodEntidad from IVMKardex"))
+        Assert.AreEqual("11", Scalar("select CodEntidad from IVMKardex"))
         Assert.AreEqual(0L, Scalar("select count(*) from CCClientes where CodCliente = 10"))
     End Sub
 
