@@ -44,3 +44,8 @@ BEGIN
 END $$;
 CREATE FUNCTION tsql_datetime(v timestamp, style integer) RETURNS timestamp
     LANGUAGE sql IMMUTABLE AS 'SELECT $1';
+
+-- Monto = 0 on a money column: SQL Server turns the integer into money.
+CREATE FUNCTION tsql_money_eq_int(money, integer) RETURNS boolean
+    LANGUAGE sql IMMUTABLE STRICT AS 'SELECT $1 = $2::numeric::money';
+CREATE OPERATOR = (LEFTARG = money, RIGHTARG = integer, FUNCTION = tsql_money_eq_int);
