@@ -2,7 +2,7 @@ Partial Public Class FrmDNomina
     Inherits System.Windows.Forms.Form
 
 #Region " BUSCAR EN LISTVIEW TIPO 1"
-    Private Sub ListViewE_Click(sender As Object, e As EventArgs)
+    Private Sub ListViewE_Click(sender As Object, e As EventArgs) Handles ListViewE.Click
         cbEmpleado.Text = Trim(ListViewE.SelectedItems.Item(0).SubItems(1).Text)
         ' Empty fields become 0 so the CDec calls below get numeric text.
         If txtsdevengado.Text = "" Then txtsdevengado.Text = 0
@@ -23,24 +23,24 @@ Partial Public Class FrmDNomina
 #End Region
 
 
-    Private Sub txtVAP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtVAP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtVAP.KeyPress
         ' Every typed key is replaced, so the field can't be typed into. Its value comes from the
         ' calculations.
         e.KeyChar = ""
     End Sub
 
-    Private Sub txtInssP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtInssP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInssP.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub txtinatec_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtinatec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtinatec.KeyPress
         e.KeyChar = ""
     End Sub
 
 #Region " CALCULAR TOTAL DEVENGADO  "
 
     'CALCULOS
-    Private Sub ckbAguinaldo_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ckbAguinaldo_CheckedChanged(sender As Object, e As EventArgs) Handles ckbAguinaldo.CheckedChanged
         If ckbAguinaldo.Checked = True Then
         Else
             ' Unchecking the box resets GPP to 0, while checking it leaves GPP as it is.
@@ -49,7 +49,7 @@ Partial Public Class FrmDNomina
     End Sub
 
     'CALCULOS
-    Private Sub txtGPP_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtGPP_TextChanged(sender As Object, e As EventArgs) Handles txtGPP.TextChanged
         ' Empty fields become 0 so the CDec calls below get numeric text.
         If txtsdevengado.Text = "" Then txtsdevengado.Text = 0
         If txtdlaborado.Text = "" Then txtdlaborado.Text = 0
@@ -74,7 +74,7 @@ Partial Public Class FrmDNomina
 
 #Region " VALIDAR DTP'S "
 
-    Private Sub dtpHEFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpHEFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpHEFecha.ValueChanged
         ' Both ends of the pay period are inclusive, and Value compares the time of day too. A
         ' date outside the period is reset to the period end date.
         If dtpHEFecha.Value >= dtpPFInicio.Value And dtpHEFecha.Value <= dtpPFFin.Value Then
@@ -84,7 +84,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub dtpVFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpVFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpVFecha.ValueChanged
         If dtpVFecha.Value >= dtpPFInicio.Value And dtpVFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -92,7 +92,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub dtpFFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpFFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpFFecha.ValueChanged
         If dtpFFecha.Value >= dtpPFInicio.Value And dtpFFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -100,7 +100,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub dtpPFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpPFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpPFecha.ValueChanged
         If dtpPFecha.Value >= dtpPFInicio.Value And dtpPFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -108,7 +108,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub dtpAbFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpAbFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpAbFecha.ValueChanged
         If dtpAbFecha.Value >= dtpPFInicio.Value And dtpAbFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -116,7 +116,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub dtpAFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpAFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpAFecha.ValueChanged
         If dtpAFecha.Value >= dtpPFInicio.Value And dtpAFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -125,7 +125,7 @@ Partial Public Class FrmDNomina
 
     End Sub
 
-    Private Sub txtVMonto_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtVMonto_TextChanged(sender As Object, e As EventArgs) Handles txtVMonto.TextChanged
         If txtVTMonto.Text <> Nothing Then
             If txtVTMonto.Text <> 0 Then
                 txtVAP.Text = 0
@@ -137,7 +137,7 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub txtHNLaboradas_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtHNLaboradas_TextChanged(sender As Object, e As EventArgs) Handles txtHNLaboradas.TextChanged
         ' This adds the current value onto the running total already in txtHNALaboradas rather
         ' than replacing it.
         txtHNALaboradas.Text = Val(txtHNALaboradas.Text) + Val(txtHNLaboradas.Text)
@@ -145,17 +145,17 @@ Partial Public Class FrmDNomina
 
 
     'BOTON PARA GUARDAR LOS OTROS INGRESOS EN EL LIST VIEW
-    Private Sub btnOI_Click(sender As Object, e As EventArgs)
+    Private Sub btnOI_Click(sender As Object, e As EventArgs) Handles btnOI.Click
         Dim n As New ListViewItem
         ' Both the amount and the date must be non-empty before an entry is added.
         If txtOIMonto.Text <> Nothing And dtpOIFecha.Text <> Nothing Then
             ' The item text shows the date and Tag keeps the DateTime value. Subitems follow in
-            ' the order amount, payroll code, income text, employee code.
+            ' the order of the columns: amount, income text, payroll code, then employee code.
             n = ListViewOI.Items.Add(dtpOIFecha.Value)
             n.Tag = dtpOIFecha.Value
             n.SubItems.Add(txtOIMonto.Text)
-            n.SubItems.Add(txtcodnomina.Text)
             n.SubItems.Add(txtOI.Text)
+            n.SubItems.Add(txtcodnomina.Text)
             n.SubItems.Add(txtcodempleado.Text)
             Calculos_OIngresos()  'CALCULOS PARA LOS OTROS INGRESOS
         Else
@@ -164,7 +164,9 @@ Partial Public Class FrmDNomina
     End Sub
 
     'CALCULOS
-    Private Sub txtsubsidioT_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtsubsidioT_TextChanged(sender As Object, e As EventArgs) Handles txtsubsidioT.TextChanged
+        ' Not while InitializeComponent sets the first texts: the fields it sets later are still empty.
+        If Not IsHandleCreated Then Exit Sub
         If txtsdevengado.Text = "" Then txtsdevengado.Text = 0
         If txtdlaborado.Text = "" Then txtdlaborado.Text = 0
         If txtsalariob.Text = "" Then txtsalariob.Text = 0
@@ -183,7 +185,9 @@ Partial Public Class FrmDNomina
 #Region " CALCULAR DEVENGADO "
 
     'CALCULOS
-    Private Sub txtINSS_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtINSS_TextChanged(sender As Object, e As EventArgs) Handles txtINSS.TextChanged
+        ' Not while InitializeComponent sets the first texts: the fields it sets later are still empty.
+        If Not IsHandleCreated Then Exit Sub
         If txtsdevengado.Text = "" Then txtsdevengado.Text = 0
         If txtdlaborado.Text = "" Then txtdlaborado.Text = 0
         If txtsalariob.Text = "" Then txtsalariob.Text = 0
@@ -198,7 +202,7 @@ Partial Public Class FrmDNomina
         txtNCobrar.Text = CDec(txtTDevengado.Text) - CDec(txtINSS.Text) - CDec(txtIR10.Text) - CDec(txtATMonto.Text) - CDec(txtAbTMonto.Text) - CDec(txtHETNLMonto.Text)
     End Sub
 
-    Private Sub txt2INSS_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txt2INSS_TextChanged(sender As Object, e As EventArgs) Handles txt2INSS.TextChanged
         txtINSS.Text = txt2INSS.Text
     End Sub
 
@@ -206,7 +210,7 @@ Partial Public Class FrmDNomina
 
 #Region " BOTON BORRAR "
 
-    Private Sub btnEliminar_Click(sender As Object, e As EventArgs)
+    Private Sub btnEliminar_Click(sender As Object, e As EventArgs) Handles btnEliminar.Click
         Dim respuesta As String
         respuesta = MsgBox("Esta seguro de eliminar el registro empleado", MsgBoxStyle.YesNo, "SAIS")
         If respuesta = vbYes Then
@@ -249,7 +253,7 @@ Partial Public Class FrmDNomina
 
 #Region " VALIDAR DTP'S "
 
-    Private Sub dtpOIFecha_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub dtpOIFecha_ValueChanged(sender As Object, e As EventArgs) Handles dtpOIFecha.ValueChanged
         If dtpOIFecha.Value >= dtpPFInicio.Value And dtpOIFecha.Value <= dtpPFFin.Value Then
         Else
             MsgBox("Fecha no Valida", MsgBoxStyle.Information, "SAIS")
@@ -260,11 +264,11 @@ Partial Public Class FrmDNomina
 
 #End Region
 
-    Private Sub txtHNALaboradas2_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtHNALaboradas2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHNALaboradas2.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub txtVTMonto_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtVTMonto_TextChanged(sender As Object, e As EventArgs) Handles txtVTMonto.TextChanged
         If txtVTMonto.Text <> Nothing Then
             ' Any non-empty value clears VAP, including zero.
             txtVAP.Text = 0
@@ -273,7 +277,7 @@ Partial Public Class FrmDNomina
 
 #Region " BORRAR DT EN EL LIST VIEW ITEMS 4 "
 
-    Private Sub ListViewOI_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub ListViewOI_DoubleClick(sender As Object, e As EventArgs) Handles ListViewOI.DoubleClick
 
         If ListViewOI.SelectedItems.Count > 0 Then
             Dim respuesta As String
@@ -292,18 +296,60 @@ Partial Public Class FrmDNomina
         End If
     End Sub
 
-    Private Sub txtHEDevengado2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtHEDevengado2_TextChanged(sender As Object, e As EventArgs) Handles txtHEDevengado2.TextChanged
         txtHEDevengado.Text = txtHEDevengado2.Text
     End Sub
 
 #End Region
 
-    Private Sub ListViewE_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ListViewE_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListViewE.SelectedIndexChanged
+        ' The chosen employee's code and pay, which Cargar keeps after the name; ListViewE_Click
+        ' then computes with them.
+        If ListViewE.SelectedItems.Count = 0 Then Exit Sub
+        With ListViewE.SelectedItems(0)
+            txtcodempleado.Text = .Text
+            txtsalariob.Text = .SubItems(2).Text
+            txtcomision.Text = .SubItems(3).Text
+            txtsubsidio.Text = .SubItems(4).Text
+            txtsubsidioT.Text = .SubItems(5).Text
+        End With
+    End Sub
 
+    ''' <summary>
+    ''' Loads the payroll of the period FrmListNomina put in dtpPFInicio and dtpPFFin: its code, and
+    ''' its employees into ListViewE (code, name, then their pay: basic salary, commission, food and
+    ''' transport bonus).
+    ''' </summary>
+    Public Sub Cargar()
+        Dim da As New SqlClient.SqlDataAdapter("select Nomina.CodNomina, Nomina.CodEmpleado, Nombres + ' ' + Apellidos as Empleado, Nomina.SalarioB, Nomina.Comision, Nomina.Subsidio, Nomina.SubsidioT from Nomina inner join NMEmpleados on Nomina.CodEmpleado = NMEmpleados.CodEmpleado where Nomina.Estado = 0 and Nomina.FechaInicio = @FechaInicio and Nomina.FechaFin = @FechaFin order by Nomina.CodEmpleado", cn)
+        da.SelectCommand.Parameters.AddWithValue("@FechaInicio", dtpPFInicio.Value.Date)
+        da.SelectCommand.Parameters.AddWithValue("@FechaFin", dtpPFFin.Value.Date)
+        Dim dt As New DataTable
+        da.Fill(dt)
+        ListViewE.Items.Clear()
+        For Each fila As DataRow In dt.Rows
+            txtcodnomina.Text = fila("CodNomina")
+            ListViewE.Items.Add(fila("CodEmpleado").ToString).SubItems.AddRange({fila("Empleado").ToString, fila("SalarioB").ToString, fila("Comision").ToString, fila("Subsidio").ToString, fila("SubsidioT").ToString})
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Other incomes: the sum of ListViewOI's amounts into txtOtros, then the total earned and the
+    ''' net pay again (txtINSS_TextChanged computes both).
+    ''' </summary>
+    Private Sub Calculos_OIngresos()
+        VOITMonto = 0
+        For Each item As ListViewItem In ListViewOI.Items
+            VOITMonto += CDec(item.SubItems(1).Text)
+        Next
+        txtOtros.Text = Format(VOITMonto, " #,##0.00")
+        txtINSS_TextChanged(txtOtros, EventArgs.Empty)
     End Sub
 
 
-    Private Sub txtHETNLMonto_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtHETNLMonto_TextChanged(sender As Object, e As EventArgs) Handles txtHETNLMonto.TextChanged
+        ' Not while InitializeComponent sets the first texts: the fields it sets later are still empty.
+        If Not IsHandleCreated Then Exit Sub
         If txtHETNLMonto.Text = "" Then
             txtHETNLMonto.Text = 0
         End If
@@ -314,13 +360,13 @@ Partial Public Class FrmDNomina
 
 #Region "CALCULAR Lo Que se le Debe"
 
-    Private Sub txtAbC_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAbC_TextChanged(sender As Object, e As EventArgs) Handles txtAbC.TextChanged
 
     End Sub
 
 #End Region
 
-    Private Sub txtHNALaboradas2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtHNALaboradas2_TextChanged(sender As Object, e As EventArgs) Handles txtHNALaboradas2.TextChanged
 
     End Sub
 End Class

@@ -14,8 +14,10 @@ Public Class FrmListNomina
         If ListViewE.SelectedItems.Count > 0 Then
             ' Shown first so its Load runs before the dates below are assigned.
             My.Forms.FrmDNomina.Show()
-            My.Forms.FrmDNomina.dtpPFInicio.Text = Trim(ListViewE.SelectedItems.Item(0).SubItems(1).Text)
-            My.Forms.FrmDNomina.dtpPFFin.Text = Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text)
+            ' Value, not Text: Mono's DateTimePicker reads Text only in its short date format, and the
+            ' list shows the time too.
+            My.Forms.FrmDNomina.dtpPFInicio.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(1).Text))
+            My.Forms.FrmDNomina.dtpPFFin.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text))
 
             ' Every date picker takes the period end date; CDate uses the current culture and
             ' throws if the text is not a date.
