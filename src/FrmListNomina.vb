@@ -30,6 +30,9 @@ Public Class FrmListNomina
             My.Forms.FrmDNomina.dtpOIFecha.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text))
             ' Runs last, once all dates hold the selected period.
             My.Forms.FrmDNomina.Cargar()
+            ' The chosen payroll's advances, in FrmVales.
+            VGCodNomina = ListViewE.SelectedItems.Item(0).Text
+            My.Forms.FrmVales.Show()
         End If
         ' Closes even when nothing is selected.
         Me.Close()

@@ -31,6 +31,8 @@ Public Class FrmVales
 
             SqlDataAdapter.Fill(dt)
             bs.DataSource = dt
+            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
+            dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = bs
 
             ' Subtracting one leaves out the grid's empty new row. Scrolling is only set when real
             ' rows exist, because FirstDisplayedScrollingRowIndex needs a valid row.
