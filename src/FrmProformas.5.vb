@@ -171,10 +171,10 @@ Partial Public Class FrmProformas
                 Close()
                 FrmrProforma.CRV1.ReportSource = CRVentas
                 FrmrProforma.txtTDescrip.Text = VLTFuente
-                ' Epson is selected before Imprimir_Fuente, which applies the size placed in
+                ' Epson is selected before Imprimir_FuenteAC, which applies the size placed in
                 ' txtTDescrip.
                 FrmrProforma.rbEpson.Checked = True
-                FrmrProforma.Imprimir_Fuente()
+                FrmrProforma.Imprimir_FuenteAC()
                 FrmrProforma.Show()
                 FrmrProforma.Focus()
 

@@ -434,7 +434,7 @@ Partial Public Class FrmrProforma
 
     End Sub
 
-    Private Sub btnModificar_Click(sender As Object, e As EventArgs)
+    Private Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
         ' 20 is the interface id checked for opening any editor from this screen.
         IDIRegistroVT = 20
         VIDIRegistroVT = IDIRegistroVT
@@ -531,12 +531,12 @@ Partial Public Class FrmrProforma
 
     End Sub
 
-    Private Sub btsalir_Click(sender As Object, e As EventArgs)
+    Private Sub btsalir_Click(sender As Object, e As EventArgs) Handles btsalir.Click
         Me.Close()
 
     End Sub
 
-    Private Sub GroupBox1_Enter(sender As Object, e As EventArgs)
+    Private Sub GroupBox1_Enter(sender As Object, e As EventArgs) Handles GroupBox1.Enter
 
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class FrmrProforma
     ''' size from TxtTCliente. If txtTDescrip is empty, nothing is queried and only a message is
     ''' shown.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPDFST.Click
 
 
         ' Every font step below reads this box, so it must be filled before anything is queried.
@@ -481,10 +481,10 @@ Partial Public Class FrmrProforma
 
     End Sub
 
-    Private Sub txtNProforma_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtNProforma_TextChanged(sender As Object, e As EventArgs) Handles txtNProforma.TextChanged
     End Sub
 
-    Private Sub CRV1_Load(sender As Object, e As EventArgs)
+    Private Sub CRV1_Load(sender As Object, e As EventArgs) Handles CRV1.Load
     End Sub
 
 End Class

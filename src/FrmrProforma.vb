@@ -28,7 +28,7 @@ Partial Public Class FrmrProforma
     ''' the size typed in txtTDescrip. When that box is empty, nothing is built and only the message
     ''' at the end is shown.
     ''' </summary>
-    Private Sub btnPDF_Click(sender As Object, e As EventArgs)
+    Private Sub btnPDF_Click(sender As Object, e As EventArgs) Handles btnPDF.Click
 
         If txtTDescrip.Text <> "" Then
 
@@ -522,21 +522,21 @@ Partial Public Class FrmrProforma
     ''' Sizes below 5 are rejected: the box is cleared and refocused. The print handlers then stop
     ''' at their "Favor detallar el Tamaño" message until a new size is typed.
     ''' </summary>
-    Private Sub txtTDescrip_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtTDescrip_LostFocus(sender As Object, e As EventArgs) Handles txtTDescrip.LostFocus
         If CDbl(txtTDescrip.Text) < 5 Then
             txtTDescrip.Text = ""
             txtTDescrip.Focus()
             MsgBox("Tamaño descripción no permitido", vbInformation, "LANVELIA")
         End If
     End Sub
-    Private Sub txtTDescrip_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtTDescrip_TextChanged(sender As Object, e As EventArgs) Handles txtTDescrip.TextChanged
 
     End Sub
     ''' <summary>
     ''' The series decides which PDF controls appear. "NA" hides both PDF buttons and the price
     ''' option, "PR" shows them, and any other value keeps the designer setting.
     ''' </summary>
-    Private Sub FrmrProforma_Load(sender As Object, e As EventArgs)
+    Private Sub FrmrProforma_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If VImprSerie = "NA" Then
             btnPDF.Visible = False
             btnPDFST.Visible = False
@@ -554,7 +554,7 @@ Partial Public Class FrmrProforma
     ''' CRProformasS. Only the main report is bound here, to a single DataSet, and no subreport is
     ''' touched.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim VLQuery As String
         VLQuery = ""
         VLQuery = "Select * from VTIFactura where Registro =@Registro and Serie =@Serie and CTipo='Facturacion' "
@@ -619,7 +619,7 @@ Partial Public Class FrmrProforma
         CRV1.ReportSource = oRD
     End Sub
 
-    Private Sub btnSTotal_Click(sender As Object, e As EventArgs)
+    Private Sub btnSTotal_Click(sender As Object, e As EventArgs) Handles btnSTotal.Click
         ' Same empty-size rule as btnPDF_Click, checked before Imprimir_FuenteST runs.
         If txtTDescrip.Text <> "" Then
             Imprimir_FuenteST()
@@ -627,4 +627,43 @@ Partial Public Class FrmrProforma
             MsgBox("Favor detallar el Tamaño", vbInformation, "LANVELIA")
         End If
     End Sub
+
+    ''' <summary>
+    ''' The subtotal print: the report of Imprimir_FuenteAC without the tax and total fields, with
+    ''' the subtotal in words.
+    ''' </summary>
+    Sub Imprimir_FuenteST()
+        Imprimir_FuenteAC()
+        Dim Rpt As ReportDocument = CRV1.ReportSource
+        Rpt.ReportDefinition.Sections("Section3").ReportObjects("IVA1").ObjectFormat.EnableSuppress = True
+        Rpt.ReportDefinition.Sections("Section3").ReportObjects("Total1").ObjectFormat.EnableSuppress = True
+        VLTotalF = Math.Round(CDbl(If(Dato_Factura("SubTotal"), 0)), 2)
+        CType(Rpt.ReportDefinition.ReportObjects("txtMontoL"), TextObject).Text = "SON:" & Letras(VLTotalF)
+        CRV1.ReportSource = Rpt
+    End Sub
+
+    ''' <summary>Sets VLTotalF to the total of the document shown, in cents (0 when it is not saved).</summary>
+    Sub Total_Factura()
+        VLTotalF = Math.Round(CDbl(If(Dato_Factura("Total"), 0)), 2)
+    End Sub
+
+    ''' <summary>
+    ''' Sets the currency of the next amount in words: dollars (VTCLetras 1) when the document was
+    ''' saved with an exchange rate, córdobas (0) otherwise.
+    ''' </summary>
+    Sub Buscar_TC()
+        VTCLetras = If(Dato_Factura("TC") Is Nothing, 0, 1)
+    End Sub
+
+    ''' <summary>A column of the VTFactura header of the document shown (txtNProforma, VImprSerie), or Nothing.</summary>
+    Function Dato_Factura(campo As String) As Object
+        Using Cnx As New SqlConnection(cn)
+            Dim Cmd As New SqlCommand("SELECT " & campo & " FROM VTFactura WHERE NoFactura = @NoFactura AND Serie = @Serie", Cnx)
+            Cmd.Parameters.AddWithValue("@NoFactura", Val(txtNProforma.Text))
+            Cmd.Parameters.AddWithValue("@Serie", "" & VImprSerie)
+            Cnx.Open()
+            Dim Dato As Object = Cmd.ExecuteScalar()
+            Return If(IsDBNull(Dato), Nothing, Dato)
+        End Using
+    End Function
 End Class
