@@ -279,7 +279,10 @@ Public Class TdsSession
             Dim ok As Boolean
             If proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
                 Dim text = CStr(ps(0).Value)
+                ' SET options set inside sp_executesql last for that call only, as on SQL Server.
+                Dim kept = (fmtOnly, browse)
                 ok = RunStatements(w, text, Translator.Translate(text), ps.Skip(2).ToList())
+                fmtOnly = kept.Item1 : browse = kept.Item2
             Else
                 ok = RunStatements(w, proc, {CallOf(proc, ps)}.ToList(), ps)
             End If
