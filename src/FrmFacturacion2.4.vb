@@ -354,10 +354,10 @@ Partial Public Class FrmFacturacion2
                 ' The viewer form is filled before this form closes, because afterwards only
                 ' conexion and FrmrProforma keep the values.
                 FrmrProforma.txtNProforma.Text = txtfactura.Text
+                conexion.VImprSerie = Trim(cbserie.Text)
                 If Me IsNot Nothing Then
                     Me.Close()
                 End If
-                conexion.VImprSerie = Trim(cbserie.Text)
                 conexion.FocusTxtFactura = 0
                 Me.Close()
                 conexion.ISCTipoRegistro = "Factura"
@@ -407,9 +407,10 @@ Partial Public Class FrmFacturacion2
         Dim cmd As New SqlCommand(conexion.cn)
         Dim SQLConn = New SqlConnection(conexion.cn)
         Try
-            ' This is keyed on NoFactura only, like the production delete.
-            cmd = New SqlCommand("delete from VTDetalleFactura WHERE NoFactura=@NoFactura", SQLConn)
+            ' Numbers are per series: the lines of this series only.
+            cmd = New SqlCommand("delete from VTDetalleFactura WHERE NoFactura=@NoFactura and Serie=@Serie", SQLConn)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
+            cmd.Parameters.AddWithValue("@Serie", Trim(cbserie.Text))
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()

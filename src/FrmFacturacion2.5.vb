@@ -187,7 +187,8 @@ Partial Public Class FrmFacturacion2
     Private Sub dgvFacturacion_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFacturacion.CellContentClick
     End Sub
     Private Sub dgvFacturacion_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFacturacion.CellValueChanged
-
+        ' Column 5 is written only below; Mono raises this event again for the same number, without end.
+        If e.ColumnIndex = 5 Then Exit Sub
         Item = e.RowIndex
         ItemServicio = e.RowIndex
         Dim NumeroColumnaO As Integer = 4
@@ -284,7 +285,7 @@ Partial Public Class FrmFacturacion2
     Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvFacturacion.KeyDown
     End Sub
     Public Sub Calular_Subtotal()
-        Dim TotalMontos As Single
+        Dim TotalMontos As Decimal
         Dim NumeroCelda As Integer = 13
         For Each FColumna As DataGridViewRow In dgvFacturacion.Rows
             ' An empty subtotal cell is written back as 0 in the grid itself, not only counted as
@@ -408,6 +409,8 @@ Partial Public Class FrmFacturacion2
 
     End Sub
     Private Sub dgvFacturacion_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvFacturacion.RowsRemoved
+        ' Mono clears the rows, and so raises this, while it disposes the closed form.
+        If Me.Disposing Then Exit Sub
         Calular_Subtotal()
     End Sub
     Private Sub cbdiasF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbdiasF.SelectedIndexChanged

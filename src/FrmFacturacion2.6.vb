@@ -310,7 +310,11 @@ Partial Public Class FrmFacturacion2
             Dim datatable As New DataTable()
 
             SqlDataAdapter2.Fill(datatable)
+            dgvCProduccion.AllowUserToAddRows = False
             bs2.DataSource = datatable
+            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
+            If dgvCProduccion.Columns.Count = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
+            dgvCProduccion.AllowUserToAddRows = True
             ' The totals are reset to 0 only in the else branch, when the cost grid has at most
             ' one row.
             If dgvCProduccion.RowCount - 1 > 0 Then
@@ -408,7 +412,7 @@ Partial Public Class FrmFacturacion2
     Public Sub SiExiste_Proforma()
         If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
         Dim vquery As String
-        vquery = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura = @NoFactura"
+        vquery = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura = @NoFactura and Serie=@Serie"
 
         Dim command As SqlCommand = Nothing
         Try
@@ -416,6 +420,7 @@ Partial Public Class FrmFacturacion2
             command = New SqlCommand(vquery, CnxSql)
             command.CommandType = CommandType.Text
             command.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
+            command.Parameters.AddWithValue("@Serie", Trim(cbserie.Text))
             CnxSql.Open()
             VSiExistePR = command.ExecuteScalar()
 

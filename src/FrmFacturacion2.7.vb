@@ -148,8 +148,15 @@ Partial Public Class FrmFacturacion2
 
                 cargar_DataList()
                 Me.dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
-                Calular_Subtotal()
                 Cargar_DatosProforma()
+                ' As FrmFacturacion: the stored tax code as its label, and the totals after the
+                ' header, which holds the discount.
+                If cbimpuesto.Text = "1" Then
+                    cbimpuesto.Text = "NGrabado"
+                ElseIf cbimpuesto.Text = "0" Then
+                    cbimpuesto.Text = "Grabado"
+                End If
+                Calular_Subtotal()
             End If
 
             If VSiExistePR = "" Then
@@ -203,15 +210,25 @@ Partial Public Class FrmFacturacion2
             Me.txtDescripcion.DataBindings.Clear()
             Me.txtRuc.DataBindings.Clear()
             Me.dtpfecha.DataBindings.Clear()
+            Me.cbfpago.DataBindings.Clear()
+            Me.txtDescuento.DataBindings.Clear()
 
             Me.txtobservacion.DataBindings.Add(New Binding("text", Ds, "VTFactura.Observaciones"))
             Me.txtcomision.DataBindings.Add(New Binding("text", Ds, "VTFactura.Comision"))
-            Me.dtpvencimiento.DataBindings.Add(New Binding("text", Ds, "VTFactura.FechaVencimiento"))
+            ' Value: Mono's DateTimePicker reads a Text only in its own display format.
+            Me.dtpvencimiento.DataBindings.Add(New Binding("Value", Ds, "VTFactura.FechaVencimiento"))
             Me.cbvendedor.DataBindings.Add(New Binding("text", Ds, "VTFactura.Vendedor"))
             Me.txtcliente.DataBindings.Add(New Binding("text", Ds, "VTFactura.CodCliente"))
             Me.txtDescripcion.DataBindings.Add(New Binding("text", Ds, "VTFactura.Descripcion"))
             Me.txtRuc.DataBindings.Add(New Binding("text", Ds, "VTFactura.NRuc"))
-            Me.dtpfecha.DataBindings.Add(New Binding("text", Ds, "VTFactura.FechaFactura"))
+            Me.dtpfecha.DataBindings.Add(New Binding("Value", Ds, "VTFactura.FechaFactura"))
+            ' Payment, tax code, rate and discount as saved, so that saving again keeps them.
+            Me.cbfpago.DataBindings.Add(New Binding("text", Ds, "VTFactura.Tipo"))
+            ' Tax code and rate copied, not bound (as FrmFacturacion): Mono could not read an empty rate or
+            ' the tax label back into the row, and would keep the form from closing.
+            Me.cbimpuesto.Text = dt.Rows(0)("Exenta").ToString
+            Me.txtTC.Text = dt.Rows(0)("TC").ToString
+            Me.txtDescuento.DataBindings.Add(New Binding("text", Ds, "VTFactura.Descuento"))
 
 
         Else
@@ -225,6 +242,8 @@ Partial Public Class FrmFacturacion2
             Me.txtRuc.DataBindings.Clear()
 
             Me.dtpfecha.DataBindings.Clear()
+            Me.cbfpago.DataBindings.Clear()
+            Me.txtDescuento.DataBindings.Clear()
 
 
         End If
