@@ -33,7 +33,7 @@ Partial Public Class FrmFacturacion
         End Try
     End Sub
 
-    Private Sub dgvFacturacion_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvFacturacion_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFacturacion.CellEndEdit
         ' Each flag is cleared inside EDICION once used, so an edit recomputes in one direction
         ' only once. If both flags are set, the price path runs first and the subtotal path then
         ' derives price from the new subtotal.
@@ -143,7 +143,7 @@ Partial Public Class FrmFacturacion
 
     End Sub
 
-    Private Sub dgvFacturacion_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvFacturacion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvFacturacion.Click
         If dgvFacturacion.RowCount > 0 Then
             ' Recorded for Act_MargenCProduccion, which updates the line of this row.
             Capturarrow = dgvFacturacion.CurrentRow
@@ -272,7 +272,11 @@ Partial Public Class FrmFacturacion
             Dim DTable As New DataTable
             SqlDataAdapter2.Fill(DTable)
 
+            dgvCProduccion.AllowUserToAddRows = False
             bs2.DataSource = DTable
+            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
+            If dgvCProduccion.Columns.Count = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
+            dgvCProduccion.AllowUserToAddRows = True
             ' With one grid row or none, this branch is skipped and both totals are reset to 0.
             Dim VFilas As Integer = dgvCProduccion.RowCount - 1
 
@@ -479,7 +483,7 @@ Partial Public Class FrmFacturacion
 
     End Sub
 
-    Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs) Handles txtPorcentajeC.TextChanged
         If txtPorcentajeC.Text <> "" Then
             ' Commission is subtotal × percentage / 100; for example, 1,000 at 5 gives 50. Only
             ' the percentage is checked for empty text.
@@ -487,7 +491,7 @@ Partial Public Class FrmFacturacion
         End If
     End Sub
 
-    Private Sub dgvCProduccion_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvCProduccion_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCProduccion.CellContentClick
         If VCServicio <> "" Then
             If bs2.DataSource Is Nothing Then
 
@@ -533,7 +537,7 @@ Partial Public Class FrmFacturacion
         End If
     End Sub
 
-    Private Sub dgvCProduccion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvCProduccion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCProduccion.CellEndEdit
         If VCServicio <> "" Then
             If bs2.DataSource Is Nothing Then
 
@@ -547,11 +551,11 @@ Partial Public Class FrmFacturacion
         End If
     End Sub
 
-    Private Sub txtMGan_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtMGan_GotFocus(sender As Object, e As EventArgs) Handles txtMGan.GotFocus
         VIsClicGrid = 0
     End Sub
 
-    Private Sub txtMGan_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMGan_TextChanged(sender As Object, e As EventArgs) Handles txtMGan.TextChanged
         If txtMGan.Text <> "" Then
             If VCapMargen = 0 Then
                 If bs2.DataSource Is Nothing Then
@@ -595,7 +599,7 @@ Partial Public Class FrmFacturacion
         VIsEditarPS = 0
     End Sub
 
-    Private Sub dgvFacturacion_GotFocus(sender As Object, e As EventArgs)
+    Private Sub dgvFacturacion_GotFocus(sender As Object, e As EventArgs) Handles dgvFacturacion.GotFocus
         ' Pending production edits are saved when focus returns to the invoice grid, but only if
         ' columns 4 and 6 of row Item are filled.
         If dgvFacturacion.Rows(Item).Cells(4).Value Is DBNull.Value Then
@@ -614,7 +618,7 @@ Partial Public Class FrmFacturacion
         End If
     End Sub
 
-    Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
         Dim objTextBox As TextBox = CType(e.Control, TextBox)
         AddHandler objTextBox.KeyPress, AddressOf validar_KeypressCP
         ' Saving when an editor opens flushes the previous cell's change before the next edit.
@@ -656,13 +660,13 @@ Partial Public Class FrmFacturacion
         End If
     End Sub
 
-    Private Sub txtfactura_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtfactura_GotFocus(sender As Object, e As EventArgs) Handles txtfactura.GotFocus
         FocusTxtFactura = 1
         ' Selecting all lets a typed invoice number replace the old one.
         txtfactura.SelectAll()
     End Sub
 
-    Private Sub txtfactura_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtfactura_LostFocus(sender As Object, e As EventArgs) Handles txtfactura.LostFocus
         FocusTxtFactura = 0
     End Sub
 

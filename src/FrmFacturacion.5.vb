@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class FrmFacturacion
     Inherits Form
 
-    Private Sub txtfactura_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtfactura_TextChanged(sender As Object, e As EventArgs) Handles txtfactura.TextChanged
         ' Nothing is loaded unless FocusTxtFactura equals 1.
         If FocusTxtFactura = 1 Then
             ' VSiEstado is read right after these two calls, so they must stay ahead of the status
@@ -93,17 +93,19 @@ Partial Public Class FrmFacturacion
             ' given to Fill. A bound control shows the first matching row.
             txtobservacion.DataBindings.Add("text", DataSet, "VTFactura.Observaciones")
             txtcomision.DataBindings.Add("text", DataSet, "VTFactura.Comision")
-            dtpvencimiento.DataBindings.Add("text", DataSet, "VTFactura.FechaVencimiento")
+            ' Value: Mono's DateTimePicker reads a Text only in its own display format.
+            dtpvencimiento.DataBindings.Add("Value", DataSet, "VTFactura.FechaVencimiento")
             cbvendedor.DataBindings.Add("text", DataSet, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", DataSet, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", DataSet, "VTFactura.Descripcion")
             txtRuc.DataBindings.Add("text", DataSet, "VTFactura.NRuc")
             txtOrden.DataBindings.Add("text", DataSet, "VTFactura.NFactura")
-            dtpfecha.DataBindings.Add("text", DataSet, "VTFactura.FechaFactura")
-            cbimpuesto.DataBindings.Add("text", DataSet, "VTFactura.Exenta")
-            cbimpuesto.DataBindings.Clear()
+            dtpfecha.DataBindings.Add("Value", DataSet, "VTFactura.FechaFactura")
+            ' Tax code and rate copied, not bound: Mono checks a removed binding still, and cannot read an
+            ' empty rate (or the tax label) back into the row, which keeps the form from closing.
+            cbimpuesto.Text = dt.Rows(0)("Exenta").ToString
             cbfpago.DataBindings.Add("text", DataSet, "VTFactura.Tipo")
-            txtTC.DataBindings.Add("text", DataSet, "VTFactura.TC")
+            txtTC.Text = dt.Rows(0)("TC").ToString
             txtDescuento.DataBindings.Add("text", DataSet, "VTFactura.Descuento")
 
         Else
@@ -140,7 +142,7 @@ Partial Public Class FrmFacturacion
 
     End Sub
 
-    Private Sub BtnNS_Click(sender As Object, e As EventArgs)
+    Private Sub BtnNS_Click(sender As Object, e As EventArgs) Handles btnNServicio.Click
         FrmNServicio.Show()
     End Sub
 
@@ -148,7 +150,7 @@ Partial Public Class FrmFacturacion
 
     End Sub
 
-    Private Sub cbVista_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbVista_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbVista.SelectedIndexChanged
 
         ' The font is chosen by exact label text. Any other text leaves the current font
         ' unchanged.
@@ -186,7 +188,7 @@ Partial Public Class FrmFacturacion
             Cmd.Connection.Close()
         End Try
     End Sub
-    Private Sub btnCFact_Click(sender As Object, e As EventArgs)
+    Private Sub btnCFact_Click(sender As Object, e As EventArgs) Handles btnCFact.Click
 
         If cbcliente.Text <> "" Then
 
@@ -229,7 +231,7 @@ Partial Public Class FrmFacturacion
         End If
 
     End Sub
-    Private Sub txtCodServ_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCodServ_TextChanged(sender As Object, e As EventArgs) Handles txtCodServ.TextChanged
         ' ItemServicio must be a valid row index. Column 3 is the Servicio column (CodProducto) of
         ' the lines query.
         dgvFacturacion.Rows(ItemServicio).Cells(3).Value = txtCodServ.Text
@@ -243,7 +245,7 @@ Partial Public Class FrmFacturacion
 
     End Sub
 
-    Private Sub btnOrden_Click(sender As Object, e As EventArgs)
+    Private Sub btnOrden_Click(sender As Object, e As EventArgs) Handles btnOrden.Click
 
         If cbcliente.Text <> "" Then
             If dgvFacturacion.RowCount > 0 And txttotal.Text <> 0 Then
@@ -319,7 +321,7 @@ Partial Public Class FrmFacturacion
 
         End Try
     End Sub
-    Private Sub BtnCRem_Click(sender As Object, e As EventArgs)
+    Private Sub BtnCRem_Click(sender As Object, e As EventArgs) Handles BtnCRem.Click
 
         Dim varSerie As String = ""
 
