@@ -1,0 +1,3 @@
+Public Class FrmNServicio
+
+End Class

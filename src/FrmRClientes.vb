@@ -1,0 +1,3 @@
+Public Class FrmRClientes
+
+End Class
