@@ -34,6 +34,7 @@ Partial Public Class FrmProformas
             .DefaultCellStyle.BackColor = Color.Beige
             .DataSource = bs
         End With
+        rejilla.Preparar_FilaNueva(dgvFacturacion)
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White
             .DefaultCellStyle.BackColor = Color.White

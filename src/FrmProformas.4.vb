@@ -40,6 +40,9 @@ Partial Public Class FrmProformas
             Dim table As New DataTable
             SqlDataAdapter.Fill(table)
             bs.DataSource = table
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            dgvFacturacion.DataSource = Nothing
+            dgvFacturacion.DataSource = bs
             ' Column hiding and widths are applied only when the grid has at most one row.
             If dgvFacturacion.RowCount - 1 > 0 Then
                 With dgvFacturacion

@@ -161,13 +161,14 @@ Partial Public Class FrmProformas
                     FrmrProforma.txtNProforma.Enabled = False
                 End If
 
+                ' Read before Close: Mono empties the text of a closed form's combo boxes.
+                conexion.VImprSerie = Trim(cbserie.Text)
                 ' Close does not end this handler. The lines after it still run and fill
                 ' FrmrProforma.
                 If Me IsNot Nothing Then
                     Close()
                 End If
                 conexion.FocusTxtFactura = 0
-                conexion.VImprSerie = Trim(cbserie.Text)
                 Close()
                 FrmrProforma.CRV1.ReportSource = CRVentas
                 FrmrProforma.txtTDescrip.Text = VLTFuente
@@ -487,6 +488,8 @@ Partial Public Class FrmProformas
     ''' cell without renumbering.
     ''' </summary>
     Private Sub dgvFacturacion_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFacturacion.CellValueChanged
+        ' Mono raises CellValueChanged again for the same item number written below (.NET does not).
+        If e.ColumnIndex = 5 Then Exit Sub
 
 
         Item = e.RowIndex

@@ -72,6 +72,9 @@ Partial Public Class FrmProformas
             Dim tabla As New DataTable
             SqlDataAdapter2.Fill(tabla)
             bs2.DataSource = tabla
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            dgvCProduccion.DataSource = Nothing
+            dgvCProduccion.DataSource = bs2
             With dgvCProduccion
                 For Each Columna As Integer In {0, 1, 2, 5, 6, 7, 8}
                     .Columns(Columna).Visible = False
@@ -130,7 +133,7 @@ Partial Public Class FrmProformas
             Dim cnx As New SqlConnection(cn)
             Try
                 Dim cmd As New SqlCommand("UPDATE VTCProduccion SET Margen= @Margen WHERE NoFactura = @NoFactura and CodServicio=@CodServicio", cnx)
-                cmd.Parameters.AddWithValue("@Margen", CDec(txtMGan.Text))
+                cmd.Parameters.AddWithValue("@Margen", txtMGan.Text)
                 cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
                 cmd.Parameters.AddWithValue("@CodServicio", Capturarrow.Cells(5).Value & "")
                 cmd.Connection.Open()
@@ -222,7 +225,7 @@ Partial Public Class FrmProformas
                         txtSubTotal.Text = CDbl(txtTotalCostos.Text) + (CDbl(txtTotalCostos.Text) * (CDbl(txtMGan.Text) / 100))
                     End If
                 Else
-                    txtSubTotal.Text = 0
+                    txtSubTotal.Text = txtTotalCostos.Text
                 End If
                 If VIsEditarPS = 0 Then asignar_Subtotal()
                 If VIsClicGrid = 0 Or VIsActualizarMG = 1 Then Act_MargenCProduccion()

@@ -57,6 +57,7 @@ Partial Public Class FrmProformasSC
             ' bs.DataSource.
             .DataSource = Me.bs
         End With
+        rejilla.Preparar_FilaNueva(dgvFacturacion)
 
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White
@@ -122,6 +123,9 @@ Partial Public Class FrmProformasSC
             DbDatos = New DataTable
             Me.SqlDataAdapter.Fill(DbDatos)
             Me.bs.DataSource = DbDatos
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            dgvFacturacion.DataSource = Nothing
+            dgvFacturacion.DataSource = Me.bs
 
             ' Column hiding and widths apply only when the grid has at most one row.
             If (dgvFacturacion.RowCount - 1) > 0 Then

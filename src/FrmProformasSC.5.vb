@@ -192,6 +192,8 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub dgvFacturacion_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturacion.CellValueChanged
+        ' Mono raises CellValueChanged again for the same item number written below (.NET does not).
+        If e.ColumnIndex = 5 Then Exit Sub
 
         ' Rows are numbered by counting the rows up to and including the edited one whose column 4
         ' holds a value. The result is zero-padded into column 5, e.g. 3 gives "003", 12 gives

@@ -328,6 +328,9 @@ Partial Public Class FrmProformasSC
             SqlDataAdapter2.Fill(tabla)
 
             bs2.DataSource = tabla
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            dgvCProduccion.DataSource = Nothing
+            dgvCProduccion.DataSource = bs2
 
             ' When the grid shows fewer than two rows, the totals are reset to 0. Columns are
             ' hidden in both branches because rebinding the table rebuilds them.

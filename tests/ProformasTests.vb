@@ -1,0 +1,78 @@
+Imports System.Reflection
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Proformas: a new proforma in FrmProformas and FrmProformasSC, opened again by its number,
+''' converted, searched, and the print form FrmrProforma's jobs.
+''' </summary>
+<TestFixture>
+Public Class ProformasTests
+    <SetUp>
+    Public Sub Entrar()
+        LogIn()
+        Exec("insert into NMEmpleados(CodEmpleado, Nombres, Apellidos) values (5, 'Ana', 'Ruiz')")
+        Exec("insert into CCClientes(CodCliente, Nombres, Apellidos, NRuc) values (10, 'Imprenta', 'Sol', 'J0310')")
+    End Sub
+
+    <TearDown>
+    Public Sub Cerrar()
+        CloseForms()
+    End Sub
+
+    ''' <summary>Types text into a grid cell as a user does: each key through the editing box's KeyPress.</summary>
+    Private Sub Teclear(grid As DataGridView, fila As Integer, col As Integer, texto As String)
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(fila).Cells(col)
+        Application.DoEvents()
+        grid.BeginEdit(True)
+        Dim box = DirectCast(grid.EditingControl, TextBox)
+        Dim onKeyPress = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each c In texto
+            Dim e As New KeyPressEventArgs(c)
+            onKeyPress.Invoke(box, {e})
+            If e.KeyChar <> Chr(0) AndAlso Not e.Handled Then box.SelectedText = e.KeyChar
+        Next
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>Seller, client and two lines (4 × 250 by price, 2 for a subtotal of 100) as a user enters them.</summary>
+    Private Sub Llenar(vendedor As ComboBox, cliente As ComboBox, grid As DataGridView)
+        vendedor.Focus()
+        vendedor.SelectedIndex = 0
+        cliente.Focus()
+        cliente.SelectedIndex = 0
+        Teclear(grid, grid.NewRowIndex, 4, "4")
+        Teclear(grid, 0, 6, "Tarjetas")
+        Teclear(grid, 0, 7, "250")
+        Teclear(grid, grid.NewRowIndex, 4, "2")
+        Teclear(grid, 1, 6, "Sobres")
+        Teclear(grid, 1, 13, "100")
+    End Sub
+
+    Private Function Reporte() As ReportDocument
+        Return CType(Forms.FrmrProforma.CRV1.ReportSource, ReportDocument)
+    End Function
+
+    Private Function Texto(rpt As ReportDocument, nombre As String) As String
+        Return CType(rpt.ReportDefinition.ReportObjects(nombre), TextObject).Text
+    End Function
+
+    <Test>
+    Public Sub NuevaProformaSeGuardaEImprime()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformas
+        Assert.AreEqual("1", f.txtfactura.Text)
+        Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
+        Assert.AreEqual(30L, Scalar("select count(*) from VTCProduccion where NoFactura = 1"), "15 cost steps a line")
+        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
+
+        Assert.AreEqual(1100D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1 and CodCliente = 10 and CodVendedor = 5"))
+        Assert.AreEqual("001 Tarjetas 250.0000 1000.0000|002 Sobres 50.0000 100.0000",
+                        Scalar("select string_agg(CodServicio || ' ' || NombreS || ' ' || Precio || ' ' || SubTotal, '|' order by CodServicio) from VTDetalleFactura where Serie = 'PR' and NoFactura = 1"))
+        Dim rpt = Reporte()
+        Assert.IsInstanceOf(Of CRProformasS)(rpt)
+        Assert.AreEqual("SON:" & monto_letras.Letras("1100"), Texto(rpt, "txtMontoL"))
+        Assert.AreEqual(2, CType(Forms.FrmrProforma.CRV1.Controls.Find("VTIFactura", True)(0), DataGridView).RowCount)
+    End Sub
+End Class
