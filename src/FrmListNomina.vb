@@ -14,8 +14,10 @@ Public Class FrmListNomina
         If ListViewE.SelectedItems.Count > 0 Then
             ' Shown first so its Load runs before the dates below are assigned.
             My.Forms.FrmDNomina.Show()
-            My.Forms.FrmDNomina.dtpPFInicio.Text = Trim(ListViewE.SelectedItems.Item(0).SubItems(1).Text)
-            My.Forms.FrmDNomina.dtpPFFin.Text = Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text)
+            ' Value, not Text: Mono's DateTimePicker reads Text only in its short date format, and the
+            ' list shows the time too.
+            My.Forms.FrmDNomina.dtpPFInicio.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(1).Text))
+            My.Forms.FrmDNomina.dtpPFFin.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text))
 
             ' Every date picker takes the period end date; CDate uses the current culture and
             ' throws if the text is not a date.
@@ -28,6 +30,9 @@ Public Class FrmListNomina
             My.Forms.FrmDNomina.dtpOIFecha.Value = CDate(Trim(ListViewE.SelectedItems.Item(0).SubItems(2).Text))
             ' Runs last, once all dates hold the selected period.
             My.Forms.FrmDNomina.Cargar()
+            ' The chosen payroll's advances, in FrmVales.
+            VGCodNomina = ListViewE.SelectedItems.Item(0).Text
+            My.Forms.FrmVales.Show()
         End If
         ' Closes even when nothing is selected.
         Me.Close()
