@@ -428,6 +428,7 @@ Partial Public Class FrmProformasSC
                 End If
                 CR.SetDataSource(DT)
                 FrmrProforma.txtNProforma.Text = txtfactura.Text
+                conexion.VImprSerie = Trim(cbserie.Text)
                 If Me IsNot Nothing Then Me.Close() 'cierra el formulario actual
                 FocusTxtFactura = 0
                 Me.Close()

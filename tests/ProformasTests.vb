@@ -75,4 +75,22 @@ Public Class ProformasTests
         Assert.AreEqual("SON:" & monto_letras.Letras("1100"), Texto(rpt, "txtMontoL"))
         Assert.AreEqual(2, CType(Forms.FrmrProforma.CRV1.Controls.Find("VTIFactura", True)(0), DataGridView).RowCount)
     End Sub
+    <Test>
+    Public Sub NuevaProformaSinCostosSeGuardaEImprime()
+        VImprSerie = "NA"
+        Forms.MDIControl.NProformaSCToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformasSC
+        Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
+        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
+
+        Assert.AreEqual(1265D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1"))
+        Assert.AreEqual(2L, Scalar("select count(*) from VTDetalleFactura where Serie = 'PR' and NoFactura = 1"))
+        Dim rpt = Reporte()
+        Assert.IsInstanceOf(Of CRProformasS)(rpt)
+        Assert.AreEqual("SON:" & monto_letras.Letras("1265.00"), Texto(rpt, "txtMontoL"))
+        Forms.FrmrProforma.txtTDescrip.Text = "9"
+        Forms.FrmrProforma.btnPDF.PerformClick()
+        Assert.IsInstanceOf(Of CRProformasSPDF)(Reporte())
+        Assert.AreEqual(2, CType(Forms.FrmrProforma.CRV1.Controls.Find("VTIFactura", True)(0), DataGridView).RowCount)
+    End Sub
 End Class
