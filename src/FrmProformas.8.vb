@@ -73,8 +73,7 @@ Partial Public Class FrmProformas
             SqlDataAdapter2.Fill(tabla)
             bs2.DataSource = tabla
             ' Mono's DataGridView makes its columns only when its DataSource is set.
-            dgvCProduccion.DataSource = Nothing
-            dgvCProduccion.DataSource = bs2
+            If dgvCProduccion.ColumnCount = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
             With dgvCProduccion
                 For Each Columna As Integer In {0, 1, 2, 5, 6, 7, 8}
                     .Columns(Columna).Visible = False
@@ -175,7 +174,8 @@ Partial Public Class FrmProformas
         If ds.Tables("VTFactura").Rows.Count > 0 Then
             txtobservacion.DataBindings.Add("text", ds, "VTFactura.Observaciones")
             txtcomision.DataBindings.Add("text", ds, "VTFactura.Comision")
-            dtpvencimiento.DataBindings.Add("text", ds, "VTFactura.FechaVencimiento")
+            ' Value, not text: Mono's DateTimePicker takes a Text only in its own display format.
+            dtpvencimiento.DataBindings.Add("Value", ds, "VTFactura.FechaVencimiento")
             cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")

@@ -329,8 +329,7 @@ Partial Public Class FrmProformasSC
 
             bs2.DataSource = tabla
             ' Mono's DataGridView makes its columns only when its DataSource is set.
-            dgvCProduccion.DataSource = Nothing
-            dgvCProduccion.DataSource = bs2
+            If dgvCProduccion.ColumnCount = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
 
             ' When the grid shows fewer than two rows, the totals are reset to 0. Columns are
             ' hidden in both branches because rebinding the table rebuilds them.

@@ -174,7 +174,8 @@ Partial Public Class FrmProformasSC
             txtDescripcion.DataBindings.Clear()
             txtobservacion.DataBindings.Add("text", ds, "VTFactura.Observaciones")
             txtcomision.DataBindings.Add("text", ds, "VTFactura.Comision")
-            dtpvencimiento.DataBindings.Add("text", ds, "VTFactura.FechaVencimiento")
+            ' Value, not text: Mono's DateTimePicker takes a Text only in its own display format.
+            dtpvencimiento.DataBindings.Add("Value", ds, "VTFactura.FechaVencimiento")
             cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")

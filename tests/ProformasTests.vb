@@ -49,6 +49,12 @@ Public Class ProformasTests
         Teclear(grid, 1, 13, "100")
     End Sub
 
+    ''' <summary>Proforma PR 1 as saved earlier: 4 Tarjetas at 250, not taxed, for client 10 by seller 5.</summary>
+    Private Sub ProformaGuardada()
+        Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, FechaVencimiento, CodVendedor, CodCliente, SubTotal, IVANGrabado, Total, Exenta, Observaciones, Tipo, Estado) values ('PR', 1, @p0, @p0, 5, 10, 1000, 150, 1000, 1, 'urgente', 'Credito', 1)", Today)
+        Exec("insert into VTDetalleFactura(Serie, NoFactura, CodProducto, Cantidad, CodServicio, NombreS, Precio, SubTotal) values ('PR', 1, '', 4, '001', 'Tarjetas', 250, 1000)")
+    End Sub
+
     Private Function Reporte() As ReportDocument
         Return CType(Forms.FrmrProforma.CRV1.ReportSource, ReportDocument)
     End Function
@@ -92,5 +98,22 @@ Public Class ProformasTests
         Forms.FrmrProforma.btnPDF.PerformClick()
         Assert.IsInstanceOf(Of CRProformasSPDF)(Reporte())
         Assert.AreEqual(2, CType(Forms.FrmrProforma.CRV1.Controls.Find("VTIFactura", True)(0), DataGridView).RowCount)
+    End Sub
+    <Test>
+    Public Sub ProformaSeAbrePorSuNumeroYSeModifica()
+        ProformaGuardada()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformas
+        f.txtfactura.Focus()
+        f.txtfactura.Text = "1"
+        Assert.AreEqual("Imprenta Sol", f.cbcliente.Text)
+        Assert.AreEqual("urgente", f.txtobservacion.Text)
+        Assert.AreEqual("Tarjetas", f.dgvFacturacion.Rows(0).Cells(6).Value)
+        Teclear(f.dgvFacturacion, 0, 7, "300")
+        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
+
+        Assert.AreEqual(1200D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1"))
+        Assert.AreEqual("Tarjetas 300.0000", Scalar("select string_agg(NombreS || ' ' || Precio, '|') from VTDetalleFactura where Serie = 'PR' and NoFactura = 1"))
     End Sub
 End Class
