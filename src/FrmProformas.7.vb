@@ -21,6 +21,7 @@ Partial Public Class FrmProformas
                              "SELECT 'NA','" & VCRegistro & "',FechaFactura,FechaVencimiento,CodVendedor,CodCliente," &
                              "IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion FROM VTFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Cargar Detalle
                         VAFactura = "INSERT INTO VTDetalleFactura " &
                             "(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) " &
@@ -70,6 +71,7 @@ Partial Public Class FrmProformas
                             "IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion,'PR: " & VNProforma & "','" & dtpfecha.Text & "',0  " &
                             "FROM VTFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Cargar Detalle OV
                         VAFactura = "INSERT INTO VTDetalleFactura " &
                            "(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) " &
@@ -117,6 +119,7 @@ Partial Public Class FrmProformas
                             "IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion,'PR: " & VNProforma & "','" & dtpfecha.Text & "',0 " &
                             " FROM VTFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Cargar Detalle OT
                         VAFactura = "INSERT INTO VTDetalleFactura " &
                            "(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) " &

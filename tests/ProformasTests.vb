@@ -55,6 +55,17 @@ Public Class ProformasTests
         Exec("insert into VTDetalleFactura(Serie, NoFactura, CodProducto, Cantidad, CodServicio, NombreS, Precio, SubTotal) values ('PR', 1, '', 4, '001', 'Tarjetas', 250, 1000)")
     End Sub
 
+    ''' <summary>FrmProformas from the menu, with proforma PR 1 opened by its number.</summary>
+    Private Function AbrirProforma() As FrmProformas
+        ProformaGuardada()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformas
+        f.txtfactura.Focus()
+        f.txtfactura.Text = "1"
+        Return f
+    End Function
+
     Private Function Reporte() As ReportDocument
         Return CType(Forms.FrmrProforma.CRV1.ReportSource, ReportDocument)
     End Function
@@ -101,12 +112,7 @@ Public Class ProformasTests
     End Sub
     <Test>
     Public Sub ProformaSeAbrePorSuNumeroYSeModifica()
-        ProformaGuardada()
-        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
-        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
-        Dim f = Forms.FrmProformas
-        f.txtfactura.Focus()
-        f.txtfactura.Text = "1"
+        Dim f = AbrirProforma()
         Assert.AreEqual("Imprenta Sol", f.cbcliente.Text)
         Assert.AreEqual("urgente", f.txtobservacion.Text)
         Assert.AreEqual("Tarjetas", f.dgvFacturacion.Rows(0).Cells(6).Value)
@@ -115,5 +121,26 @@ Public Class ProformasTests
 
         Assert.AreEqual(1200D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1"))
         Assert.AreEqual("Tarjetas 300.0000", Scalar("select string_agg(NombreS || ' ' || Precio, '|') from VTDetalleFactura where Serie = 'PR' and NoFactura = 1"))
+    End Sub
+    <TestCase("btnCFact", "NA", 4, "Proforma Actualizada a Factura")>
+    <TestCase("btnCOV", "OV", 5, "Proforma Actualizada a Orden Vendedor")>
+    <TestCase("btnCOT", "OT", 6, "Proforma Actualizada a Orden de Trabajo")>
+    Public Sub ProformaSeConvierte(boton As String, serie As String, estado As Integer, mensaje As String)
+        Dim f = AbrirProforma()
+        Dim shown = Answer(Sub() CType(f.Controls.Find(boton, True)(0), Button).PerformClick(), "7")
+        Assert.AreEqual(mensaje, shown(1))
+        Assert.AreEqual(1000D, Scalar("select Total from VTFactura where Serie = @p0 and NoFactura = 7 and CodCliente = 10", serie))
+        Assert.AreEqual("Tarjetas", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = @p0 and NoFactura = 7", serie))
+        Assert.AreEqual(CShort(estado), Scalar("select Estado from VTFactura where Serie = 'PR' and NoFactura = 1"))
+        Assert.IsTrue(Forms.FrmVentas.Visible)
+    End Sub
+    <Test>
+    Public Sub ConvertirAUnNumeroQueExisteNoToca()
+        Exec("insert into VTFactura(Serie, NoFactura, CodCliente) values ('OT', 7, 10)")
+        Dim f = AbrirProforma()
+        Dim shown = Answer(Sub() f.btnCOT.PerformClick(), "7")
+        CollectionAssert.Contains(shown, "Mensaje: La Factura digitada ya existe")
+        Assert.AreEqual(0L, Scalar("select count(*) from VTDetalleFactura where Serie = 'OT'"))
+        Assert.AreEqual(1S, Scalar("select Estado from VTFactura where Serie = 'PR' and NoFactura = 1"))
     End Sub
 End Class
