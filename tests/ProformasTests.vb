@@ -143,4 +143,20 @@ Public Class ProformasTests
         Assert.AreEqual(0L, Scalar("select count(*) from VTDetalleFactura where Serie = 'OT'"))
         Assert.AreEqual(1S, Scalar("select Estado from VTFactura where Serie = 'PR' and NoFactura = 1"))
     End Sub
+    <Test>
+    Public Sub VendedorBuscaSusProformas()
+        ProformaGuardada()
+        Exec("insert into NMEmpleados(CodEmpleado, Nombres, Apellidos) values (6, 'Luis', 'Paz')")
+        Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, CodVendedor, CodCliente) values ('PR', 2, @p0, 6, 10)", Today)
+        VGVendedor = "5"
+        Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Forms.FrmProformas.btnBuscar.PerformClick()
+        Dim v = Forms.FrmVentas
+        Assert.AreEqual("Proformas", v.cbtiporesumen.Text)
+        Assert.AreEqual("Ana Ruiz", v.cbvendedor.Text)
+        Assert.IsFalse(v.cbvendedor.Enabled)
+        v.btnmostrar.PerformClick()
+        CollectionAssert.AreEqual({"1"}, v.ListViewVentas.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+    End Sub
 End Class
