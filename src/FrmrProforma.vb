@@ -596,8 +596,8 @@ Partial Public Class FrmrProforma
 
 
         ' Visits every section and its objects, changing only field and text objects.
-        For VLFila = 1 To oRD.ReportDefinition.Sections.Count
-            For VLColum = 1 To oRD.ReportDefinition.Sections(VLFila).ReportObjects.Count - 1
+        For VLFila = 0 To oRD.ReportDefinition.Sections.Count - 1
+            For VLColum = 0 To oRD.ReportDefinition.Sections(VLFila).ReportObjects.Count - 1
                 Celda = oRD.ReportDefinition.Sections(VLFila).ReportObjects(VLColum)
                 If Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.FieldObject _
                 Or Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.TextObject Then

@@ -66,6 +66,13 @@ Public Class ProformasTests
         Return f
     End Function
 
+    ''' <summary>Proforma PR 1 opened by its number and printed: FrmrProforma shows it.</summary>
+    Private Function Impresa() As FrmrProforma
+        Dim f = AbrirProforma()
+        Answer(Sub() f.btimprimir.PerformClick())
+        Return Forms.FrmrProforma
+    End Function
+
     Private Function Reporte() As ReportDocument
         Return CType(Forms.FrmrProforma.CRV1.ReportSource, ReportDocument)
     End Function
@@ -158,5 +165,62 @@ Public Class ProformasTests
         Assert.IsFalse(v.cbvendedor.Enabled)
         v.btnmostrar.PerformClick()
         CollectionAssert.AreEqual({"1"}, v.ListViewVentas.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+    End Sub
+    <Test>
+    Public Sub SeReimprimeConElTamanoDeLetra()
+        Dim r = Impresa()
+        r.txtTDescrip.Text = "9"
+        r.Button1.PerformClick()
+        Dim rpt = Reporte()
+        Assert.IsInstanceOf(Of CRProformasS)(rpt)
+        Assert.AreEqual("SON:" & monto_letras.Letras("1000"), Texto(rpt, "txtMontoL"))
+        Assert.AreEqual(1, CType(r.CRV1.Controls.Find("VTIFactura", True)(0), DataGridView).RowCount)
+    End Sub
+
+    <TestCase("btnPDF", GetType(CRProformasSPDF))>
+    <TestCase("btnPDFST", GetType(CRProformasSPDFSSELLO))>
+    Public Sub PdfConYSinSello(boton As String, clase As Type)
+        Dim r = Impresa()
+        r.txtTDescrip.Text = "9"
+        r.TxtTCliente.Text = "11"
+        CType(r.Controls.Find(boton, True)(0), Button).PerformClick()
+        Dim rpt = Reporte()
+        Assert.IsInstanceOf(clase, rpt)
+        Dim detalle = rpt.Subreports(0).ReportDefinition.Sections("DetailSection1")
+        Assert.AreEqual("SON:" & monto_letras.Letras("1000"), Texto(rpt.Subreports(0), "txtMontoL"))
+        Assert.AreEqual(9, detalle.ReportObjects("DetallePr1").Font.Size)
+        Assert.IsTrue(detalle.ReportObjects("NombreS1").ObjectFormat.EnableSuppress)
+        Assert.IsTrue(rpt.ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Bold)
+        Assert.AreEqual(11, rpt.ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Size)
+        Assert.AreEqual(1, CType(r.CRV1.Controls.Find("Subreports(0).VTIFactura", True)(0), DataGridView).RowCount)
+    End Sub
+
+    <Test>
+    Public Sub SubtotalSinImpuestoNiTotal()
+        Exec("update VTFactura set IVA = 150, Total = 1150, Exenta = 0")
+        Dim r = Impresa()
+        r.btnSTotal.PerformClick()
+        Dim rpt = Reporte()
+        Assert.IsInstanceOf(Of CRProformasS)(rpt)
+        Assert.AreEqual("SON:" & monto_letras.Letras("1000"), Texto(rpt, "txtMontoL"))
+        Assert.IsTrue(rpt.ReportDefinition.Sections("Section3").ReportObjects("Total1").ObjectFormat.EnableSuppress)
+        Assert.IsTrue(rpt.ReportDefinition.Sections("Section3").ReportObjects("IVA1").ObjectFormat.EnableSuppress)
+    End Sub
+
+    <TestCase(0, 0, "FrmProformas", "")>
+    <TestCase(0, 1, "FrmProformasSC", "")>
+    <TestCase(1, 0, "", "Acceso Restringido")>
+    Public Sub ModificarAbreElEditorDeLaSerie(interfaz20 As Integer, interfaz21 As Integer, editor As String, mensaje As String)
+        Dim r = Impresa()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 20, @p0), (1, 21, @p1)", interfaz20, interfaz21)
+        Dim shown = Answer(Sub() r.btnModificar.PerformClick())
+        If mensaje <> "" Then
+            CollectionAssert.AreEqual({mensaje}, shown)
+            Return
+        End If
+        Dim f = Application.OpenForms(editor)
+        Assert.AreEqual("1", CType(f.Controls.Find("txtfactura", True)(0), TextBox).Text)
+        Assert.AreEqual("Imprenta Sol", CType(f.Controls.Find("cbcliente", True)(0), ComboBox).Text)
+        Assert.AreEqual("Tarjetas", CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView).Rows(0).Cells(6).Value)
     End Sub
 End Class
