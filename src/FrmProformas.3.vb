@@ -43,6 +43,8 @@ Partial Public Class FrmProformas
         cargar_DataList()
         cargar_combobox(cbproducto, "select CodProducto,Nombre from CBServicios order by nombre", "Nombre", "Codproducto")
         dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
+        ' Mono draws no text in a row lower than its font.
+        dgvFacturacion.RowTemplate.Height = 30
         cbvendedor.Focus()
         IDIRegistroVT = 53
         verificar_Seguridad()

@@ -74,6 +74,8 @@ Partial Public Class FrmProformasSC
 
 
         Me.dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
+        ' Mono draws no text in a row lower than its font.
+        dgvFacturacion.RowTemplate.Height = 30
         Me.cbvendedor.Focus()
     End Sub
 

@@ -26,6 +26,7 @@ Partial Class FrmrProforma
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtNProforma = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
         Me.txtTDescrip = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.TxtTCliente = New System.Windows.Forms.TextBox()
@@ -76,11 +77,20 @@ Partial Class FrmrProforma
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(12, 44)
+        Me.Label1.Location = New System.Drawing.Point(745, 15)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(66, 13)
-        Me.Label1.TabIndex = 2
-        Me.Label1.Text = "Descripción:"
+        Me.Label1.Size = New System.Drawing.Size(21, 13)
+        Me.Label1.TabIndex = 13
+        Me.Label1.Text = "Aa"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(12, 44)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(66, 13)
+        Me.Label4.TabIndex = 2
+        Me.Label4.Text = "Descripción:"
         '
         'txtTDescrip
         '
@@ -217,6 +227,7 @@ Partial Class FrmrProforma
         Me.Controls.Add(Me.TxtTCliente)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.txtTDescrip)
+        Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtNProforma)
         Me.Controls.Add(Me.Label2)
@@ -232,6 +243,7 @@ Partial Class FrmrProforma
     End Sub
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rbEpson As System.Windows.Forms.RadioButton
     Friend WithEvents Button1 As System.Windows.Forms.Button

@@ -523,7 +523,7 @@ Partial Public Class FrmrProforma
     ''' at their "Favor detallar el Tamaño" message until a new size is typed.
     ''' </summary>
     Private Sub txtTDescrip_LostFocus(sender As Object, e As EventArgs) Handles txtTDescrip.LostFocus
-        If CDbl(txtTDescrip.Text) < 5 Then
+        If txtTDescrip.Text <> "" AndAlso CDbl(txtTDescrip.Text) < 5 Then
             txtTDescrip.Text = ""
             txtTDescrip.Focus()
             MsgBox("Tamaño descripción no permitido", vbInformation, "LANVELIA")

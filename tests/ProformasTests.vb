@@ -223,4 +223,13 @@ Public Class ProformasTests
         Assert.AreEqual("Imprenta Sol", CType(f.Controls.Find("cbcliente", True)(0), ComboBox).Text)
         Assert.AreEqual("Tarjetas", CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView).Rows(0).Cells(6).Value)
     End Sub
+    <Test>
+    Public Sub TamanoMenorQueCincoSeRechaza()
+        Dim r = Impresa()
+        r.Activate()
+        r.txtTDescrip.Focus()
+        r.txtTDescrip.Text = "3"
+        CollectionAssert.AreEqual({"Tamaño descripción no permitido"}, Answer(Sub() r.TxtTCliente.Focus()))
+        Assert.AreEqual("", r.txtTDescrip.Text)
+    End Sub
 End Class
