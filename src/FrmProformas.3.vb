@@ -8,7 +8,7 @@ Partial Public Class FrmProformas
     Inherits System.Windows.Forms.Form
 
     Private Sub FrmProformas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If ISCERRAR = 0 Then
+        If ISCERRAR = 0 And VSiExistePR = "" Then
             Eliminar_CProduccion()
         End If
     End Sub

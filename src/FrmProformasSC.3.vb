@@ -11,9 +11,9 @@ Partial Public Class FrmProformasSC
 
 
     Private Sub FrmProformas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Eliminar_CProduccion runs on every close unless ISCERRAR has been set True; Load resets
-        ' it to False, so a plain close of a new draft always triggers it.
-        If ISCERRAR = False Then
+        ' Eliminar_CProduccion runs when a new draft closes unless ISCERRAR has been set True; Load
+        ' resets it to False, so a plain close of a new draft always triggers it.
+        If ISCERRAR = False And VSiExistePR = "" Then
             Eliminar_CProduccion()
         End If
 

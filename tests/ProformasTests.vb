@@ -133,12 +133,14 @@ Public Class ProformasTests
     <TestCase("btnCOV", "OV", 5, "Proforma Actualizada a Orden Vendedor")>
     <TestCase("btnCOT", "OT", 6, "Proforma Actualizada a Orden de Trabajo")>
     Public Sub ProformaSeConvierte(boton As String, serie As String, estado As Integer, mensaje As String)
+        Exec("insert into VTCProduccion(NoFactura, CodServicio, Trabajo, Costo) values (1, '001', 'PAPEL1', 30)")
         Dim f = AbrirProforma()
         Dim shown = Answer(Sub() CType(f.Controls.Find(boton, True)(0), Button).PerformClick(), "7")
         Assert.AreEqual(mensaje, shown(1))
         Assert.AreEqual(1000D, Scalar("select Total from VTFactura where Serie = @p0 and NoFactura = 7 and CodCliente = 10", serie))
         Assert.AreEqual("Tarjetas", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = @p0 and NoFactura = 7", serie))
         Assert.AreEqual(CShort(estado), Scalar("select Estado from VTFactura where Serie = 'PR' and NoFactura = 1"))
+        Assert.AreEqual(1L, Scalar("select count(*) from VTCProduccion where NoFactura = 1"), "the proforma keeps its costs")
         Assert.IsTrue(Forms.FrmVentas.Visible)
     End Sub
     <Test>
