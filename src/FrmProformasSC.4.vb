@@ -489,10 +489,9 @@ Partial Public Class FrmProformasSC
 
         Try
             'Borramos los datos por el  codigo del producto-------------------------------------------------
-            cmd = New SqlCommand("delete from VTDetalleFactura WHERE NoFactura=@NoFactura", cnx)
-            ' This matches on NoFactura alone, so detail rows for this number are deleted in every
-            ' serie.
+            cmd = New SqlCommand("delete from VTDetalleFactura WHERE NoFactura=@NoFactura and Serie=@Serie", cnx)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
+            cmd.Parameters.AddWithValue("@Serie", Trim(cbserie.Text))
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
 

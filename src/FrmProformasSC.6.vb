@@ -433,7 +433,7 @@ Partial Public Class FrmProformasSC
         If CnxSql.State = ConnectionState.Open Then
             CnxSql.Close()
         End If
-        Dim vconsulta = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura =@NoFactura"
+        Dim vconsulta = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura =@NoFactura and Serie = @Serie"
 
         Dim ObjCommand As SqlClient.SqlCommand
 
@@ -441,6 +441,7 @@ Partial Public Class FrmProformasSC
             ObjCommand = New SqlClient.SqlCommand(vconsulta, CnxSql)
             ObjCommand.CommandType = CommandType.Text
             ObjCommand.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
+            ObjCommand.Parameters.AddWithValue("@Serie", cbserie.Text)
             CnxSql.Open()
             ' VSiExistePR receives the client's full name, or Nothing when the quote does not
             ' exist. Errors leave it unchanged.

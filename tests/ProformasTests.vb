@@ -234,4 +234,19 @@ Public Class ProformasTests
         CollectionAssert.AreEqual({"Tamaño descripción no permitido"}, Answer(Sub() r.TxtTCliente.Focus()))
         Assert.AreEqual("", r.txtTDescrip.Text)
     End Sub
+    <Test>
+    Public Sub SinCostosModificaSoloLaProforma()
+        Exec("insert into CCClientes(CodCliente, Nombres) values (11, 'Otro')")
+        Exec("insert into VTFactura(Serie, NoFactura, CodVendedor, CodCliente) values ('NA', 1, 5, 11)")
+        Exec("insert into VTDetalleFactura(Serie, NoFactura, Cantidad, CodServicio, NombreS, Precio, SubTotal) values ('NA', 1, 1, '001', 'Factura', 5, 5)")
+        Dim r = Impresa()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 20, 0), (1, 21, 1)")
+        r.btnModificar.PerformClick()
+        Dim f = Forms.FrmProformasSC
+        Assert.AreEqual("Imprenta Sol", f.cbcliente.Text)
+        Teclear(f.dgvFacturacion, 0, 7, "300")
+        Answer(Sub() f.btimprimir.PerformClick())
+        Assert.AreEqual("Tarjetas 300.0000", Scalar("select string_agg(NombreS || ' ' || Precio, '|') from VTDetalleFactura where Serie = 'PR'"))
+        Assert.AreEqual("Factura", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = 'NA'"))
+    End Sub
 End Class
