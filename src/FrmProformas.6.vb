@@ -287,10 +287,11 @@ Partial Public Class FrmProformas
 
             If msgEliminar = vbYes Then
                 ListVServicios.Clear()
-                ' The delete must run before RemoveAt. It reads the current row's cell 4, and that
+                ' The delete must run before RemoveAt. It reads the current row's cell 5, and that
                 ' value is gone once the row is removed.
                 Eliminar_CProduccionD()
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                ' bs, not the grid: Mono's bound grid drops only its own row and leaves the line in the table.
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
                 ListVServicios.Clear()
 
@@ -311,7 +312,7 @@ Partial Public Class FrmProformas
 
             cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and CodServicio=@CodServicio", conex)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
-            cmd.Parameters.AddWithValue("@CodServicio", Convert.ToString(row.Cells(4).Value))
+            cmd.Parameters.AddWithValue("@CodServicio", Convert.ToString(row.Cells(5).Value))
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
 

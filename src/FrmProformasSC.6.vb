@@ -59,7 +59,8 @@ Partial Public Class FrmProformasSC
                 ' The database rows are deleted using CurrentRow before the grid row is removed,
                 ' while the current row is still the one that was double-clicked.
                 Eliminar_CProduccionD()
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                ' bs, not the grid: Mono's bound grid drops only its own row and leaves the line in the table.
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
                 ListVServicios.Clear()
             Else
@@ -78,7 +79,7 @@ Partial Public Class FrmProformasSC
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             ' Appending "" turns Nothing into an empty string, so the parameter never gets a null
             ' value.
-            cmd.Parameters.AddWithValue("@CodServicio", Vrow.Cells(4).Value & "")
+            cmd.Parameters.AddWithValue("@CodServicio", Vrow.Cells(5).Value & "")
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             If CnxSql.State = ConnectionState.Open Then

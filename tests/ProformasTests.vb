@@ -249,4 +249,18 @@ Public Class ProformasTests
         Assert.AreEqual("Tarjetas 300.0000", Scalar("select string_agg(NombreS || ' ' || Precio, '|') from VTDetalleFactura where Serie = 'PR'"))
         Assert.AreEqual("Factura", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = 'NA'"))
     End Sub
+    <Test>
+    Public Sub LineaBorradaSeLlevaSusCostos()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformas
+        Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
+        Dim grid = f.dgvFacturacion
+        grid.CurrentCell = grid.Rows(0).Cells(6)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(6, 0)})
+        CollectionAssert.AreEqual({"Desea eliminar este registro"}, Answer(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty}), "Yes"))
+        Assert.AreEqual("002", grid.Rows(0).Cells(5).Value)
+        Assert.AreEqual(0L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001'"))
+        Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '002'"))
+    End Sub
 End Class
