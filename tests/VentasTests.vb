@@ -1,0 +1,83 @@
+''' <summary>
+''' Sales summary (FrmVentas), pending documents (FrmEstadoPendientes), collection receipts
+''' (FrmRecibosCobros, FrmReciboDPagos), cash transactions (FrmTransCaja) and cheque print (FrmICheques).
+''' </summary>
+<TestFixture>
+Public Class VentasTests
+    <SetUp>
+    Public Sub Entrar()
+        LogIn()
+        Exec("insert into CCClientes(CodCliente, Nombres, Apellidos, CodCuenta, Tipo) values (1, 'Ana', 'Lopez', '1101', 'Facturacion'), (2, 'Luis', 'Mora', '1102', 'Facturacion'), (3, 'Rita', 'Paz', '1103', 'Remision')")
+        Exec("insert into NMEmpleados(CodEmpleado, Nombres, Apellidos) values (1, 'Juan', 'Perez'), (2, 'Eva', 'Ruiz')")
+    End Sub
+
+    <TearDown>
+    Public Sub Cerrar()
+        CloseForms()
+    End Sub
+
+    ''' <summary>A document header: series, number, date, seller, client, total (15 % tax in it), state.</summary>
+    Private Sub Documento(serie As String, numero As Integer, fecha As Date, vendedor As Integer, cliente As Integer, total As Decimal, estado As Integer)
+        Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, CodVendedor, CodCliente, SubTotal, IVA, Total, Estado) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)",
+             serie, numero, fecha, vendedor, cliente, total / 1.15D, total - total / 1.15D, total, estado)
+    End Sub
+
+    Private Function Registros(lv As ListView) As String()
+        Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+    End Function
+
+    ''' <summary>Raises an event of a control as the user's action does (OnDoubleClick, OnGotFocus, ...).</summary>
+    Private Sub Raise(control As Control, onEvent As String)
+        control.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    <Test>
+    Public Sub ResumenDeVentas()
+        Documento("NA", 1, Today, 1, 1, 1150, 1)
+        Documento("NA", 2, Today.AddDays(-3), 2, 2, 2300, 0)
+        Documento("NA", 3, Today.AddDays(-3), 1, 2, 575, 4)
+        Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmVentas
+        CollectionAssert.AreEqual({"1"}, Registros(f.ListViewVentas))
+        Assert.AreEqual("Credito", f.ListViewVentas.Items(0).SubItems(11).Text)
+        Assert.AreEqual(" 1,150.00", f.txttotales.Text)
+        f.DtpFinicio.Value = Today.AddDays(-5)
+        f.btnmostrar.PerformClick()
+        CollectionAssert.AreEqual({"3", "2", "1"}, Registros(f.ListViewVentas))
+        Assert.AreEqual(" 4,025.00", f.txttotales.Text)
+    End Sub
+
+    <Test>
+    Public Sub CobroDeUnPendienteConRetenciones()
+        Documento("NA", 1, Today.AddDays(-10), 1, 1, 1150, 1)
+        Documento("NA", 5, Today.AddDays(-2), 1, 1, 575, 1)
+        Documento("NA", 6, Today, 1, 2, 230, 1)
+        Forms.MDIControl.PendientesFToolStripMenuItem.PerformClick()
+        Dim pendientes = Forms.FrmEstadoPendientes
+        Assert.AreEqual(" 1,955.00", pendientes.txtbalance.Text)
+        pendientes.ListViewFacturas.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "1").Selected = True
+        Raise(pendientes.ListViewFacturas, "OnDoubleClick")
+
+        Dim recibo = Forms.FrmRecibosCobros
+        Assert.AreEqual("1", recibo.txtrecibo.Text)
+        Assert.AreEqual("Ana Lopez", recibo.cbcliente.Text)
+        CollectionAssert.AreEqual({"1", "5"}, recibo.ListVFacturas.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.AreEqual(" 1,725.00", recibo.txtTPendiente.Text)
+        Raise(recibo.ListVFacturas, "OnDoubleClick")
+
+        Dim detalle = Forms.FrmReciboDPagos
+        detalle.txtRDGI.Focus()
+        detalle.txtRTALC.Focus()
+        Assert.AreEqual(" 20.00", detalle.txtRDGI.Text)
+        Assert.AreEqual(" 10.00", detalle.txtRTALC.Text)
+        detalle.btnagregar.PerformClick()
+        Assert.AreEqual(" 1,120.00", recibo.txttotal.Text)
+        recibo.txtmontomn.Text = "1120"
+        CollectionAssert.AreEqual({"Recibo agregado satisfactoriamente"}, Answer(Sub() recibo.btguardar.PerformClick()))
+
+        Assert.AreEqual(1120D, Scalar("select MontoMN from CJReciboCobro where Serie = 'RO' and NoRecibo = 1 and CodEntidad = 1"))
+        Assert.AreEqual("1120.0000 20.0000 10.0000 0.0000 NA", Scalar("select Cuota || ' ' || RetDGI || ' ' || RetALC || ' ' || Balance || ' ' || SerieF from CJDReciboCobro where Serie = 'RO' and NoRecibo = 1 and Registro = 1"))
+        Assert.AreEqual(4, Scalar("select Estado from VTFactura where Serie = 'NA' and NoFactura = 1"))
+        Assert.AreEqual(1, Scalar("select count(*) from Estado_Pendientes where CodCliente = 1"))
+    End Sub
+End Class
