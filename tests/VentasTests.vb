@@ -80,4 +80,31 @@ Public Class VentasTests
         Assert.AreEqual(4, Scalar("select Estado from VTFactura where Serie = 'NA' and NoFactura = 1"))
         Assert.AreEqual(1, Scalar("select count(*) from Estado_Pendientes where CodCliente = 1"))
     End Sub
+
+    <Test>
+    Public Sub TransaccionDeCaja()
+        Forms.MDIControl.TransCajaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmTransCaja
+        f.cbtransaccion.Text = "Salida"
+        CollectionAssert.AreEqual({"Depositos", "Pagos", "Otros"}, f.cbtipo.Items)
+        f.cbtipo.Text = "Pagos"
+        f.txtmontorecmn.Text = "500"
+        f.txttasacambio.Text = "36.5"
+        CollectionAssert.AreEqual({"Transacción agregada satisfactoriamente"}, Answer(Sub() f.btnaceptar.PerformClick()))
+        Assert.AreEqual("Pagos 500.00 0.00 36.5000", Scalar("select Transaccion || ' ' || MontoMN::numeric || ' ' || MontoUS::numeric || ' ' || TC from CJDCaja"))
+    End Sub
+
+    <Test>
+    Public Sub ImpresionDeCheque()
+        Exec("insert into CBCheques(IdRegistro, NoCheque, Fecha, PagueseA, MontoMN, MontoLtr) values (7, '1001', @p0, 'Papelera SA', 2500, 'DOS MIL QUINIENTOS')", New Date(2026, 3, 9))
+        VIDRegistro = "7"
+        VCBPeriodo = "2026"
+        Dim f = Forms.FrmICheques
+        f.Show()
+        Raise(f.btnicheque, "OnClick")
+        Assert.IsInstanceOf(Of CRCBDFCord)(f.CRV1.ReportSource)
+        Dim cheque = CType(CType(f.CRV1.Controls.Find("Imprimir_Cheque", True).Single(), DataGridView).DataSource, DataTable)
+        Assert.AreEqual(1, cheque.Rows.Count)
+        Assert.AreEqual("1001 Papelera SA 9 de marzo de 2026 2026", String.Join(" ", cheque.Rows(0)("chequeNo"), cheque.Rows(0)("PagueseA"), cheque.Rows(0)("FechaChk"), cheque.Rows(0)("ANO1")))
+    End Sub
 End Class
