@@ -345,7 +345,8 @@ ORDER BY f.Serie, f.NoFactura, d.IdDetalle;
 -- The sales list of FrmVentas, one row per document, read by position: 0 Serie, 1 Registro, 2 Fecha (the
 -- day, compared with =), 3 Cliente, 4 Vendedor (the names its combos show), 5 NFactura, 6 Total, 7 Comision,
 -- 8 IVA, 9 IVANG, 10 IVAExento, 11 Estado, 12 Descuento; then the filters Tipo (the client's), TC (NULL for
--- córdobas) and Remisionado, the quantity of the lines not yet sent on a remission (0: all sent).
+-- córdobas), Remisionado, the quantity of the lines not yet sent on a remission (0: all sent), and Descripcion
+-- (FrmVentas searches it).
 CREATE VIEW VTLFacturas AS
 SELECT f.Serie, f.NoFactura AS Registro, f.FechaFactura::date AS Fecha,
        (c.Nombres || ' ' || coalesce(c.Apellidos, ''))::citext AS Cliente,
@@ -354,7 +355,8 @@ SELECT f.Serie, f.NoFactura AS Registro, f.FechaFactura::date AS Fecha,
        coalesce(f.IVA, 0) AS IVA, coalesce(f.IVANGrabado, 0) AS IVANG, coalesce(f.IVAExento, 0) AS IVAExento,
        f.Estado, coalesce(f.Descuento, 0) AS Descuento, c.Tipo, f.TC,
        coalesce((SELECT sum(coalesce(d.Cantidad, 0) - d.Remisionado) FROM VTDetalleFactura d
-                 WHERE d.Serie = f.Serie AND d.NoFactura = f.NoFactura), 0)::integer AS Remisionado
+                 WHERE d.Serie = f.Serie AND d.NoFactura = f.NoFactura), 0)::integer AS Remisionado,
+       f.Descripcion
 FROM VTFactura f
 JOIN CCClientes c ON c.CodCliente = f.CodCliente
 LEFT JOIN NMEmpleados e ON e.CodEmpleado = f.CodVendedor;

@@ -37,10 +37,10 @@ Partial Public Class FrmVentas
             Me.Text = "Resumen de Ventas Remisiones"
             If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
 
-            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha = CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and serie='RM' and tipo='Remision Insumos' order by Registro DESC", "ais", "Ventas")
+            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha = CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and serie='RM' and tipo='Remision' order by Registro DESC", "ais", "Ventas")
             ' Holds the same query text as the listing above, so the two strings must be changed
             ' together.
-            Consultas2 = "select * from VTLFacturas where (Fecha = CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and serie='RM' and tipo='Remision Insumos' order by Registro DESC"
+            Consultas2 = "select * from VTLFacturas where (Fecha = CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and serie='RM' and tipo='Remision' order by Registro DESC"
         End If
         ' Whichever branch ran, the shared connection is left closed before the status labels are
         ' applied.

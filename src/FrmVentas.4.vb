@@ -22,6 +22,9 @@ Partial Public Class FrmVentas
         ElseIf cbtiporesumen.Text = "Proformas" Then
             Serie = "PR"
             tipo = "Facturacion"
+        ElseIf cbtiporesumen.Text = "Remisiones Insumos" Then
+            Serie = "RM"
+            tipo = "Remision"
         ElseIf cbtiporesumen.Text = "Remisiones Servicios" Then
             Serie = "RM"
             tipo = "Facturacion"
