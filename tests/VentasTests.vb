@@ -36,6 +36,7 @@ Public Class VentasTests
         Documento("NA", 1, Today, 1, 1, 1150, 1)
         Documento("NA", 2, Today.AddDays(-3), 2, 2, 2300, 0)
         Documento("NA", 3, Today.AddDays(-3), 1, 2, 575, 4)
+        Exec("insert into VTDetalleFactura(Serie, NoFactura, CodProducto, Cantidad, CodServicio, NombreS, Precio, SubTotal) values ('NA', 3, '1', 5, '001', 'Afiches', 100, 500)")
         Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
         Dim f = Forms.FrmVentas
         CollectionAssert.AreEqual({"1"}, Registros(f.ListViewVentas))
@@ -45,6 +46,40 @@ Public Class VentasTests
         f.btnmostrar.PerformClick()
         CollectionAssert.AreEqual({"3", "2", "1"}, Registros(f.ListViewVentas))
         Assert.AreEqual(" 4,025.00", f.txttotales.Text)
+        Assert.IsTrue(f.CbMoneda.Visible)
+
+        f.ckbvendedor.Checked = True
+        f.cbvendedor.Focus()
+        f.cbvendedor.Text = "Eva Ruiz"
+        CollectionAssert.AreEqual({"2"}, Registros(f.ListViewVentas))
+        Assert.AreEqual(" 2,300.00", f.txttotales.Text)
+        f.ckbvendedor.Checked = False
+        f.ckbestados.Checked = True
+        f.cbestados.Text = "Cobrado"
+        f.btnmostrar.PerformClick()
+        CollectionAssert.AreEqual({"3"}, Registros(f.ListViewVentas))
+        Assert.AreEqual("Cobrado", f.ListViewVentas.Items(0).SubItems(11).Text)
+
+        f.ListViewVentas.Items(0).Selected = True
+        f.cmdFdetalle.PerformClick()
+        Dim lineas = CType(CType(Forms.FrmrProforma.CRV1.Controls.Find("VTIFactura", True).Single(), DataGridView).DataSource, DataTable)
+        Assert.AreEqual("Afiches", lineas.Rows.Cast(Of DataRow).Single()("NombreS"))
+    End Sub
+
+    <Test>
+    Public Sub ResumenDeRemisiones()
+        Documento("RM", 4, Today, 2, 3, 115, 1)
+        Documento("RM", 8, Today.AddDays(-1), 2, 3, 230, 1)
+        Forms.MDIControl.VentasRToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmVentas
+        Assert.AreEqual("Remisiones Insumos", f.cbtiporesumen.Text)
+        CollectionAssert.AreEqual({"4"}, Registros(f.ListViewVentas))
+        f.ckbFactura.Checked = True
+        f.cbfactura.Focus()
+        f.cbfactura.Text = "8"
+        f.btnmostrar.PerformClick()
+        CollectionAssert.AreEqual({"8"}, Registros(f.ListViewVentas))
+        Assert.AreEqual(" 230.00", f.txttotales.Text)
     End Sub
 
     <Test>
@@ -75,7 +110,7 @@ Public Class VentasTests
         recibo.txtmontomn.Text = "1120"
         CollectionAssert.AreEqual({"Recibo agregado satisfactoriamente"}, Answer(Sub() recibo.btguardar.PerformClick()))
 
-        Assert.AreEqual(1120D, Scalar("select MontoMN from CJReciboCobro where Serie = 'RO' and NoRecibo = 1 and CodEntidad = 1"))
+        Assert.AreEqual(1120D, Scalar("select MontoMN from CJReciboCobro where Serie = 'RO' and NoRecibo = 1 and CodEntidad = 1 and Banco = ''"))
         Assert.AreEqual("1120.0000 20.0000 10.0000 0.0000 NA", Scalar("select Cuota || ' ' || RetDGI || ' ' || RetALC || ' ' || Balance || ' ' || SerieF from CJDReciboCobro where Serie = 'RO' and NoRecibo = 1 and Registro = 1"))
         Assert.AreEqual(4, Scalar("select Estado from VTFactura where Serie = 'NA' and NoFactura = 1"))
         Assert.AreEqual(1, Scalar("select count(*) from Estado_Pendientes where CodCliente = 1"))
