@@ -224,13 +224,13 @@ Partial Public Class FrmVentas
                     '==================
                 ElseIf cbtiporesumen.Text = "Proformas" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PR' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
@@ -238,10 +238,10 @@ Partial Public Class FrmVentas
                     End If
                 ElseIf cbtiporesumen.Text = "Orden Vendedores" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='OV' and Tipo='Facturacion' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))", "ais", "Ventas")
@@ -254,13 +254,13 @@ Partial Public Class FrmVentas
 
 
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OT' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
@@ -269,13 +269,13 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Ordenes Digital" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OD' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
@@ -283,13 +283,13 @@ Partial Public Class FrmVentas
                     End If
                 ElseIf cbtiporesumen.Text = "Ordenes Contado" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OC' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
@@ -298,13 +298,13 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Proformas Credito" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PC' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
@@ -329,13 +329,13 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Remisiones Servicios" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' order by Registro DESC", "ais", "Ventas")
@@ -344,13 +344,13 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Remisiones Vendedores" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RMV' order by Registro DESC", "ais", "Ventas")

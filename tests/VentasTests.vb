@@ -83,6 +83,19 @@ Public Class VentasTests
     End Sub
 
     <Test>
+    Public Sub FiltroDeVendedorGuardaElRangoDeFechas()
+        Documento("RM", 2, Today.AddDays(-30), 2, 1, 500, 1)
+        Documento("RM", 3, Today, 2, 1, 460, 1)
+        Forms.MDIControl.VentasRToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmVentas
+        f.cbtiporesumen.Text = "Remisiones Servicios"
+        f.ckbvendedor.Checked = True
+        f.cbvendedor.Focus()
+        f.cbvendedor.Text = "Eva Ruiz"
+        CollectionAssert.AreEqual({"3"}, Registros(f.ListViewVentas))
+    End Sub
+
+    <Test>
     Public Sub CobroDeUnPendienteConRetenciones()
         Documento("NA", 1, Today.AddDays(-10), 1, 1, 1150, 1)
         Documento("NA", 5, Today.AddDays(-2), 1, 1, 575, 1)
