@@ -126,18 +126,20 @@ Partial Public Class FrmOrdenes
         txtMonto.Text = Format(CDec(iTotal.ToString), " #,##0.00")
         ' txtDescuento must already hold a number, since CDec fails on empty text; the stored
         ' discount amount is subtracted here, and the percent is not applied again.
-        txtstotal.Text = Format(CDec(iTotal.ToString) - CDec(txtDescuento.Text), " #,##0.00")
+        ' Below zero (a discount larger than the lines left) the boxes read " -26.00", which CDec
+        ' reads back.
+        txtstotal.Text = Format(CDec(iTotal.ToString) - CDec(txtDescuento.Text), " #,##0.00; -#,##0.00")
         ' Only Grabado adds the 15% to the total; NGrabado and Exento show the 15% figure in their
         ' own box, but the total stays equal to the subtotal.
         If cbimpuesto.Text = "Grabado" Then
-            txtiva.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text) + CDec(txtiva.Text), " #,##0.00")
+            txtiva.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text) + CDec(txtiva.Text), " #,##0.00; -#,##0.00")
         ElseIf cbimpuesto.Text = "NGrabado" Then
-            txtivang.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00")
+            txtivang.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00; -#,##0.00")
         ElseIf cbimpuesto.Text = "Exento" Then
-            txtivaex.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00")
+            txtivaex.Text = Format(CDec(txtstotal.Text) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00; -#,##0.00")
         End If
     End Sub
     Private Sub dgvFacturacion_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles dgvFacturacion.KeyPress
@@ -311,7 +313,7 @@ Partial Public Class FrmOrdenes
         End If
     End Sub
 
-    Private Sub btnncliente_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnncliente_Click(sender As System.Object, e As System.EventArgs) Handles btnncliente.Click
         ISFacturacion = 1
         FrmEstadoC = 0
         FrmRClientes.Show()
@@ -380,8 +382,9 @@ Partial Public Class FrmOrdenes
             If result = MsgBoxResult.Yes Then
                 Call Eliminar_CProduccionD()
                 ' Eliminar_CProduccionD deletes by CurrentRow while this removes the row at
-                ' ItemServicio, so both must point to the same row.
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                ' ItemServicio, so both must point to the same row. The line leaves the bound table
+                ' (Mono's grid would drop only its own row and show the next line's data in it).
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
 
             Else
@@ -396,11 +399,10 @@ Partial Public Class FrmOrdenes
         Dim cnxf As New SqlConnection(cn)
         Try
             Dim fila As DataGridViewRow = dgvFacturacion.CurrentRow
-            ' Removes every production entry for this document and the service code in column 4,
-            ' not only one row.
+            ' Removes every production entry for this document and the line's service code.
             cmdf = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and CodServicio=@CodServicio", cnxf)
             cmdf.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
-            cmdf.Parameters.AddWithValue("@CodServicio", "" & fila.Cells(4).Value)
+            cmdf.Parameters.AddWithValue("@CodServicio", "" & fila.Cells(5).Value)
             'Abrir cn
             cmdf.Connection.Open()
             'Ejecutar consulta

@@ -491,7 +491,7 @@ Partial Public Class FrmOrdenes
         End If
     End Sub
 
-    Private Sub dgvCProduccion_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvCProduccion_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCProduccion.CellContentClick
 
         ' An empty VCServicio means no service row is selected, and edits are then not saved.
         If VCServicio <> "" Then
@@ -541,7 +541,7 @@ Partial Public Class FrmOrdenes
         End If
 
     End Sub
-    Private Sub dgvCProduccion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvCProduccion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvCProduccion.CellEndEdit
 
         If VCServicio <> "" Then
             If bs2.DataSource IsNot Nothing Then
@@ -561,11 +561,11 @@ Partial Public Class FrmOrdenes
     End Sub
 
 
-    Private Sub txtMGan_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtMGan_GotFocus(sender As Object, e As EventArgs) Handles txtMGan.GotFocus
         VIsClicGrid = 0
     End Sub
 
-    Private Sub txtMGan_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMGan_TextChanged(sender As Object, e As EventArgs) Handles txtMGan.TextChanged
         If txtMGan.Text <> "" Then
             If VCapMargen = 0 Then
                 ' Pending cost grid edits are saved before the subtotal is recomputed from the new
@@ -615,7 +615,7 @@ Partial Public Class FrmOrdenes
 
     End Sub
 
-    Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
 
         Dim validar As TextBox = CType(e.Control, TextBox)
         AddHandler validar.KeyPress, AddressOf validar_KeypressCP
