@@ -105,7 +105,7 @@ Partial Public Class FrmDigital
     ''' Enter moves editing to column 4 of the row after ItemServicio. ItemServicio + 1 must be
     ''' below Rows.Count or the row indexer throws.
     ''' </summary>
-    Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvFacturacion.KeyDown
         If e.KeyCode = Keys.Enter Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
@@ -125,22 +125,24 @@ Partial Public Class FrmDigital
         txtMonto.Text = Format(CDec(VTot.ToString), " #,##0.00")
         ' txtDescuento must already hold a number; txtPDesc_TextChanged sets it to 0 when no
         ' percentage is entered.
-        txtstotal.Text = Format(CDec(VTot.ToString) - CDec(txtDescuento.Text), " #,##0.00")
+        ' Below zero (a discount larger than the lines left) the boxes read " -26.00", which CDec
+        ' reads back.
+        txtstotal.Text = Format(CDec(VTot.ToString) - CDec(txtDescuento.Text), " #,##0.00; -#,##0.00")
         If cbimpuesto.Text = "Grabado" Then
-            txtiva.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text) + CDec(txtiva.Text), " #,##0.00")
+            txtiva.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text) + CDec(txtiva.Text), " #,##0.00; -#,##0.00")
         ElseIf cbimpuesto.Text = "NGrabado" Then
-            txtivang.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00")
+            txtivang.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00; -#,##0.00")
         ElseIf cbimpuesto.Text = "Exento" Then
-            txtivaex.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00")
-            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00")
+            txtivaex.Text = Format(Convert.ToDouble(CDec(txtstotal.Text)) * 0.15, " #,##0.00; -#,##0.00")
+            txttotal.Text = Format(CDec(txtstotal.Text), " #,##0.00; -#,##0.00")
         End If
 
 
     End Sub
 
-    Private Sub dgvFacturacion_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub dgvFacturacion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvFacturacion.KeyPress
         If e.KeyChar = Chr(13) Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
@@ -165,7 +167,7 @@ Partial Public Class FrmDigital
         End If
 
     End Sub
-    Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
         ' The cast assumes every editable column uses a TextBox editor.
         Dim TxtEditor As TextBox = CType(e.Control, TextBox)
         AddHandler TxtEditor.KeyPress, AddressOf validar_Keypress
@@ -243,21 +245,21 @@ Partial Public Class FrmDigital
         End If
     End Sub
 
-    Private Sub dgvFacturacion_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs)
+    Private Sub dgvFacturacion_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvFacturacion.RowsRemoved
         Calular_Subtotal()
     End Sub
 
-    Private Sub cbdiasF_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbdiasF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbdiasF.SelectedIndexChanged
         ' cbdiasF.Text must be a whole number. For example, 30 sets the due date 30 days after the
         ' invoice date.
         dtpvencimiento.Value = dtpfecha.Value.AddDays(CInt(cbdiasF.Text))
     End Sub
 
-    Private Sub txtcodC_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtcodC_GotFocus(sender As Object, e As EventArgs) Handles txtcodC.GotFocus
         cbproducto.Focus()
     End Sub
 
-    Private Sub txtTC_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtTC_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtTC.KeyPress
         If InStr(1, "0123456789,." + Chr(8), e.KeyChar) = 0 Then
             e.KeyChar = ""
         End If
@@ -266,7 +268,7 @@ Partial Public Class FrmDigital
     ''' <summary>
     ''' A non-empty exchange rate only relabels the amounts as dollars; no amount is converted here.
     ''' </summary>
-    Private Sub txtTC_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtTC_TextChanged(sender As Object, e As EventArgs) Handles txtTC.TextChanged
         If txtTC.Text <> "" Then
             gbmontos.Text = "Montos USD $"
             LMontos.Text = "MONTOS EN DOLARES"
@@ -282,7 +284,7 @@ Partial Public Class FrmDigital
     ''' Example: amount 1,000.00 with 10 percent gives a discount of 100.00 and a subtotal of
     ''' 900.00. An empty percentage sets the discount to 0 and the subtotal to the full amount.
     ''' </summary>
-    Private Sub txtPDesc_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtPDesc_TextChanged(sender As Object, e As EventArgs) Handles txtPDesc.TextChanged
         If txtPDesc.Text <> "" And txtMonto.Text <> "" Then
             txtDescuento.Text = Format(CDec(txtMonto.Text) * (CDec(txtPDesc.Text) / 100), " #,##0.00")
             txtstotal.Text = Format(CDec(txtMonto.Text) - CDec(txtDescuento.Text), " #,##0.00")
@@ -306,13 +308,13 @@ Partial Public Class FrmDigital
         End If
     End Sub
 
-    Private Sub btnncliente_Click(sender As Object, e As EventArgs)
+    Private Sub btnncliente_Click(sender As Object, e As EventArgs) Handles btnncliente.Click
         ISFacturacion = 1
         FrmEstadoC = 0
         FrmRClientes.Show()
     End Sub
 
-    Private Sub ListVServicios_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub ListVServicios_DoubleClick(sender As Object, e As EventArgs) Handles ListFPendientes.DoubleClick
         If ListFPendientes.Items.Count > 0 Then
             ' txtcliente must hold an integer customer code, or the assignment throws.
             Dim VLCodigo As Integer = Trim(txtcliente.Text)
@@ -369,15 +371,16 @@ Partial Public Class FrmDigital
         End If
     End Sub
 
-    Private Sub dgvFacturacion_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub dgvFacturacion_DoubleClick(sender As Object, e As EventArgs) Handles dgvFacturacion.DoubleClick
         If dgvFacturacion.RowCount > 0 Then
             Dim respuesta As String
             respuesta = MsgBox("Desea eliminar este registro", MsgBoxStyle.YesNo)
             If respuesta = vbYes Then
                 ' The database delete reads CurrentRow, while the grid removal uses ItemServicio.
-                ' Both must refer to the same row.
+                ' Both must refer to the same row. The line leaves the bound table (Mono's grid
+                ' would drop only its own row and show the next line's data in it).
                 Eliminar_CProduccionD()
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
             Else
                 Exit Sub
@@ -392,11 +395,11 @@ Partial Public Class FrmDigital
 
             Dim row = dgvFacturacion.CurrentRow
 
-            ' The production entry is matched by invoice number and the value in cell 4 of the
+            ' The production entry is matched by invoice number and the service code of the
             ' current row.
             cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and CodServicio=@CodServicio", cn2)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
-            cmd.Parameters.AddWithValue("@CodServicio", row.Cells(4).Value & "")
+            cmd.Parameters.AddWithValue("@CodServicio", row.Cells(5).Value & "")
 
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
@@ -411,7 +414,7 @@ Partial Public Class FrmDigital
         End Try
 
     End Sub
-    Private Sub dgvFacturacion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvFacturacion_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturacion.CellEndEdit
         ' VIsPrecio and VIsSubTotal are not cleared here, so after one price or subtotal edit,
         ' later edits also call EDICION.
         If VIsPrecio = 1 Or VIsSubTotal = 1 Then
