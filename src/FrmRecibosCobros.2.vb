@@ -97,11 +97,6 @@ Partial Public Class FrmRecibosCobros
         txttotal.Text = Format(Montoc, " #,##0.00")
     End Sub
 
-    ''' <summary>An amount typed, 0 when the box is left empty.</summary>
-    Private Function Monto(caja As TextBox) As String
-        Return If(caja.Text = "", "0", caja.Text)
-    End Function
-
     ''' <summary>
     ''' Saves the receipt (CJReciboCobro) and its lines (CJDReciboCobro), and marks each document paid
     ''' as Cobrado (4) or Abonado (5).
@@ -119,14 +114,14 @@ Partial Public Class FrmRecibosCobros
             Cmd.Parameters.AddWithValue("@Concepto", txtconcepto.Text)
             Cmd.Parameters.AddWithValue("@Moneda", cbMoneda.Text)
             Cmd.Parameters.AddWithValue("@TC", If(txtTC.Text = "", DBNull.Value, CObj(txtTC.Text)))
-            Cmd.Parameters.AddWithValue("@MontoMN", Monto(txtmontomn))
-            Cmd.Parameters.AddWithValue("@MontoUS", Monto(txtmontous))
+            Cmd.Parameters.AddWithValue("@MontoMN", txtmontomn.Text)
+            Cmd.Parameters.AddWithValue("@MontoUS", txtmontous.Text)
             Cmd.Parameters.AddWithValue("@Banco", txtbanco.Text)
             Cmd.Parameters.AddWithValue("@NoCheque", txtnck.Text)
-            Cmd.Parameters.AddWithValue("@ChequeMN", Monto(txtckmn))
-            Cmd.Parameters.AddWithValue("@ChequeUS", Monto(txtckus))
-            Cmd.Parameters.AddWithValue("@VueltoMN", Monto(txtvueltomn))
-            Cmd.Parameters.AddWithValue("@VueltoUS", Monto(txtvueltous))
+            Cmd.Parameters.AddWithValue("@ChequeMN", txtckmn.Text)
+            Cmd.Parameters.AddWithValue("@ChequeUS", txtckus.Text)
+            Cmd.Parameters.AddWithValue("@VueltoMN", txtvueltomn.Text)
+            Cmd.Parameters.AddWithValue("@VueltoUS", txtvueltous.Text)
             Cmd.Parameters.AddWithValue("@Caja", txtcaja.Text)
             Cmd.Parameters.AddWithValue("@Cajero", txtcajero.Text)
             Cmd.Parameters.AddWithValue("@Estado", If(cbestados.Text = "ANULADO", 9, 0))

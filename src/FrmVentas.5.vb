@@ -55,15 +55,12 @@ Partial Public Class FrmVentas
         If CkbSRem.Checked Then CkbRM.Checked = False
     End Sub
 
-    ' The filters' values are reloaded on each focus; choosing one lists again with it. The display
-    ' member is set before the rows are bound, so that the first value chosen is a name, not a row.
+    ' The filters' values are reloaded on each focus; choosing one lists again with it.
     Private Sub cbcliente_GotFocus(sender As Object, e As EventArgs) Handles cbcliente.GotFocus
-        cbcliente.DisplayMember = "Cliente"
         cargar_combobox(cbcliente, "select (Nombres + ' ' +  CASE WHEN Apellidos IS NULL THEN '' ELSE Apellidos END) as Cliente,CodCliente from CCClientes order by Cliente", "Cliente", "CodCliente")
     End Sub
 
     Private Sub cbvendedor_GotFocus(sender As Object, e As EventArgs) Handles cbvendedor.GotFocus
-        cbvendedor.DisplayMember = "Vendedor"
         cargar_combobox(cbvendedor, "select (Nombres  + ' ' +  Apellidos) as Vendedor,CodEmpleado,Comision from NMEmpleados where TipoEmpleado=1", "Vendedor", "CodEmpleado")
     End Sub
 

@@ -12,9 +12,9 @@ Module funciones
         Dim tabla As New DataTable
         Dim adaptador As New SqlDataAdapter(sql, cn)
         adaptador.Fill(tabla)
-        cb.DataSource = tabla
         cb.DisplayMember = display
         cb.ValueMember = valor
+        cb.DataSource = tabla
     End Sub
 
     ''' <summary>

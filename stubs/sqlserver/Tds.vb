@@ -351,7 +351,7 @@ Public Class TdsSession
         Dim behavior = If(fmtOnly, CommandBehavior.SchemaOnly, CommandBehavior.Default) Or CommandBehavior.KeyInfo
         Dim cols As List(Of TdsColumn) = Nothing, rows As New List(Of Object()), tables As New List(Of String)
         Dim type = Npgsql.StatementType.Unknown, affected = 0
-        Dim emptyIsZero = False
+        Dim emptyIsZero As New HashSet(Of Integer)   ' positions of '' parameters PostgreSQL read as numbers
         For attempt = 1 To 3
             Try
                 ' Parameters go untyped; a statement where PostgreSQL cannot tell a type gets them typed.
@@ -362,7 +362,7 @@ Public Class TdsSession
                         Dim p = ps.FirstOrDefault(Function(x) String.Equals(x.Name, n, StringComparison.OrdinalIgnoreCase))
                         If p Is Nothing Then Continue For
                         Dim np = p.ToNpgsql(typed)
-                        If emptyIsZero AndAlso "".Equals(np.Value) Then np.Value = "0"
+                        If emptyIsZero.Contains(bc.Parameters.Count + 1) Then np.Value = "0"
                         bc.Parameters.Add(np)
                     Next
                     b.BatchCommands.Add(bc)
@@ -384,8 +384,9 @@ Public Class TdsSession
                 Exit For
             Catch ex As Exception When attempt = 1 AndAlso pg.State <> ConnectionState.Open
                 OpenPostgres()     ' the database was made again (start.sh --reset): a new session, same statement
-            Catch ex As PostgresException When Not emptyIsZero AndAlso ex.SqlState = "22P02" AndAlso ex.MessageText.EndsWith(": """"") AndAlso ps.Count > 0
-                emptyIsZero = True ' '' read as a number: SQL Server converts it to 0, so once more with '' as 0
+            Catch ex As PostgresException When ex.SqlState = "22P02" AndAlso Regex.IsMatch(If(ex.Where, ""), "parameter \$\d+ = ''")
+                ' '' read as a number: SQL Server converts it to 0, so once more with that parameter as 0
+                emptyIsZero.Add(CInt(Regex.Match(ex.Where, "parameter \$(\d+) = ''").Groups(1).Value))
                 attempt -= 1
             Catch ex As PostgresException When attempt < 3 AndAlso {"42P18", "42P08", "42725"}.Contains(ex.SqlState) AndAlso ps.Count > 0
                 attempt = 2        ' indeterminate or ambiguous parameter type: once more, typed
