@@ -36,11 +36,11 @@ Public Class FrmEResultado
 
     Private Sub DtpFinicio_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFinicio.ValueChanged
 
-        ' A start date after the end date is rejected and reset to today. Setting Text raises this
-        ' event again.
+        ' A start date after the end date is rejected and reset to today. Setting Value raises this
+        ' event again. (Value, not Text: Mono's picker reads Text only in its own short format.)
         If CDate(DtpFinicio.Text) > CDate(DtpFfin.Text) Then
             MsgBox("Rango Invalido", MsgBoxStyle.Information, "LANVELIA")
-            DtpFinicio.Text = Now
+            DtpFinicio.Value = Now
         End If
 
     End Sub
@@ -49,7 +49,7 @@ Public Class FrmEResultado
 
         If CDate(DtpFinicio.Text) > CDate(DtpFfin.Text) Then
             MsgBox("Rango Invalido", MsgBoxStyle.Information, "LANVELIA")
-            DtpFfin.Text = Now
+            DtpFfin.Value = Now
         End If
 
     End Sub
