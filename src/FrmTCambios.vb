@@ -30,7 +30,9 @@ Public Class FrmTCambios
         End If
         Try
             ' The same table stays bound to bs, so it is cleared rather than replaced; columns
-            ' from the first fill are kept.
+            ' from the first fill are kept. Mono's DataGridView does not follow changes of the list it
+            ' shows: it is unbound while the table changes and bound again after.
+            dgvFacturacion.DataSource = Nothing
             dt.Clear()
             SqlDataAdapter = New SqlDataAdapter(consultas, conexion.Cnx)
             SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@IdPeriodoContable", idPeriodo)
@@ -39,6 +41,7 @@ Public Class FrmTCambios
 
             SqlDataAdapter.Fill(dt)
             bs.DataSource = dt
+            dgvFacturacion.DataSource = bs
 
             ' RowCount includes the new-row placeholder, so one real row gives 2 - 1 = 1 and takes
             ' this branch.
@@ -146,6 +149,7 @@ Public Class FrmTCambios
                 MsgBox("Favor Seleccione adecuadamente el Origen")
             Else
                 ' A paste replaces the loaded rows instead of merging with them.
+                dgvFacturacion.DataSource = Nothing
                 dt.Clear()
                 Try
                     '' get the text from clipboard
@@ -177,6 +181,7 @@ Public Class FrmTCambios
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
+                dgvFacturacion.DataSource = bs
             End If
         End If
     End Sub
