@@ -159,4 +159,70 @@ Public Class ContabilidadTests
         CollectionAssert.AreEqual({"Tasa de Cambio Actualizadas Satisfactoriamente"}, Answer(Sub() f.btncrear.PerformClick()))
         Assert.AreEqual(36.6D, Scalar("select TC from CTTCambio where FechaDia = '2026-02-02'"))
     End Sub
+
+    ''' <summary>Seller Ana Ruiz; her invoice NA-1 to Juan Pérez of 1000, due 31/01/2026; receipt RC-1 of 10/03/2026 pays 600.</summary>
+    Private Sub Ventas()
+        Exec("insert into NMEmpleados(CodEmpleado, Nombres, Apellidos, TipoEmpleado) values (1, 'Ana', 'Ruiz', 1)")
+        Exec("insert into CCClientes(CodCliente, Nombres, Apellidos) values (1, 'Juan', 'Pérez')")
+        Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, FechaVencimiento, CodVendedor, CodCliente, Total) values ('NA', 1, '2026-01-01', '2026-01-31', 1, 1, 1000)")
+        Exec("insert into CJReciboCobro(Serie, NoRecibo, Fecha, CodEntidad) values ('RC', 1, '2026-03-10', 1)")
+        Exec("insert into CJDReciboCobro(Serie, NoRecibo, Registro, SerieF, Cuota) values ('RC', 1, 1, 'NA', 600)")
+    End Sub
+
+    ''' <summary>Supplier 1's invoice F-10 of 1000 (lines of 600 and 400); cheque 55 pays 400 of it.</summary>
+    Private Sub Compras()
+        Exec("insert into IVProveedores(CodProveedor, Proveedor) values ('1', 'Papelera Central')")
+        Exec("insert into IVFacturaCompras(CodProveedor, NoFacturaCompra, FechaFactura, Total) values ('1', 'F-10', '2026-02-01', 1000)")
+        Exec("insert into IVMKardex(TipoMovimiento, NoDocumento, CodEntidad, CodProducto, Cantidad, Costo) values ('Entrada', 'F-10', '1', 'P1', 10, 60), ('Entrada', 'F-10', '1', 'P2', 2, 200)")
+        Exec("insert into CBCheques(NoCheque, CodProveedor, NoFacturaCompra, MontoMN) values ('55', '1', 'F-10', 400)")
+    End Sub
+
+    <Test>
+    Public Sub CuentasPorPagarDeUnProveedor()
+        Compras()
+        Forms.MDIControl.CXPagarToolStripMenuItem.PerformClick()
+        Dim f = Forms.Dialogo_CXPagar
+        f.cbproveedor.SelectedIndex = 0
+        Assert.AreEqual("1", f.txtcodproveedor.Text)
+        f.btnaceptar.PerformClick()
+        CollectionAssert.AreEqual({"F-10 1000 400 600"}, Filas(Tabla(f.CRVCXP, "EPagosProveedores"), "NoFacturaCompra", "Total", "Pagado", "Saldo"))
+    End Sub
+
+    <Test>
+    Public Sub FacturaDeCompra()
+        Compras()
+        Forms.MDIControl.ComprasToolStripMenuItem.PerformClick()
+        Dim f = Forms.Dialogo_Compras
+        f.cbNFactura.Focus()
+        f.cbNFactura.SelectedIndex = 0
+        f.btnaceptar.PerformClick()
+        CollectionAssert.AreEqual({"F-10 P1 600", "F-10 P2 400"}, Filas(Tabla(f.CRVFComp, "FacturasComprasM"), "NoFacturaCompra", "CodProducto", "Importe"))
+    End Sub
+
+    <Test>
+    Public Sub ComisionesDeUnVendedor()
+        Ventas()
+        Forms.MDIControl.ComisionesFToolStripMenuItem.PerformClick()
+        Dim f = Forms.Dialogo_Comisiones
+        f.cbvendedor.Focus()
+        f.cbvendedor.SelectedIndex = 0
+        f.DtpFinicio.Value = #3/1/2026#
+        f.DtpFfin.Value = #3/31/2026#
+        CollectionAssert.AreEqual({"Favor detallar porcentaje comisión"}, Answer(Sub() f.btnmostrar.PerformClick()))
+        f.txtPorcentaje.Text = "10"
+        f.btnmostrar.PerformClick()
+        Assert.AreEqual("Del 1/3/2026 al  31/3/2026", Texto(f.CRV1, "txtfechas"))
+        CollectionAssert.AreEqual({"Ana Ruiz NA 1 600 60"}, Filas(Tabla(f.CRV1, "Cobro_Comisiones"), "Vendedor", "Serie", "Registro", "MontoCobro", "Comision"))
+    End Sub
+
+    <Test>
+    Public Sub FacturasVencidasDeUnCliente()
+        Ventas()
+        Forms.MDIControl.VencidasFToolStripMenuItem.PerformClick()
+        Dim f = Forms.Dialogo_FVencidas
+        Assert.AreEqual("Facturas Vencidas Clientes Facturación", f.Text)
+        f.cbclientes.SelectedIndex = 0
+        f.btnaceptar.PerformClick()
+        CollectionAssert.AreEqual({"NA 1 1000 600 400"}, Filas(Tabla(f.CRVFVencidas, "FVencidas"), "Serie", "Registro", "Total", "Abonado", "Saldo"))
+    End Sub
 End Class
