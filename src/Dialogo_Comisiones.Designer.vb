@@ -172,7 +172,7 @@ Partial Class Dialogo_Comisiones
         Me.MinimizeBox = False
         Me.Name = "Dialogo_Comisiones"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Estados Pendientes"
+        Me.Text = "Comisiones"
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         Me.ResumeLayout(False)

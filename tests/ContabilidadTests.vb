@@ -204,6 +204,7 @@ Public Class ContabilidadTests
         Ventas()
         Forms.MDIControl.ComisionesFToolStripMenuItem.PerformClick()
         Dim f = Forms.Dialogo_Comisiones
+        Assert.AreEqual("Comisiones", f.Text)
         f.cbvendedor.Focus()
         f.cbvendedor.SelectedIndex = 0
         f.DtpFinicio.Value = #3/1/2026#
