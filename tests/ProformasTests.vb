@@ -263,4 +263,14 @@ Public Class ProformasTests
         Assert.AreEqual(0L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001'"))
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '002'"))
     End Sub
+    <Test>
+    Public Sub SinCostosConvierteAFactura()
+        Dim r = Impresa()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 20, 0), (1, 21, 1)")
+        r.btnModificar.PerformClick()
+        Dim f = Forms.FrmProformasSC
+        CollectionAssert.Contains(Answer(Sub() f.btnCFact.PerformClick(), "7"), "Proforma Actualizada a Factura")
+        Assert.AreEqual(1000D, Scalar("select Total from VTFactura where Serie = 'NA' and NoFactura = 7"))
+        Assert.AreEqual("Tarjetas", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = 'NA' and NoFactura = 7"))
+    End Sub
 End Class
