@@ -273,4 +273,23 @@ Public Class ProformasTests
         Assert.AreEqual(1000D, Scalar("select Total from VTFactura where Serie = 'NA' and NoFactura = 7"))
         Assert.AreEqual("Tarjetas", Scalar("select string_agg(NombreS, '|') from VTDetalleFactura where Serie = 'NA' and NoFactura = 7"))
     End Sub
+    <Test>
+    Public Sub CostosYMargenDeUnaLinea()
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmProformas
+        Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
+        Dim grid = f.dgvFacturacion
+        grid.CurrentCell = grid.Rows(0).Cells(6)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        Assert.AreEqual("PAPEL1", f.dgvCProduccion.Rows(0).Cells(3).Value)
+        Teclear(f.dgvCProduccion, 0, 4, "800")
+        Assert.AreEqual(800D, Scalar("select Costo::numeric from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Trabajo = 'PAPEL1'"))
+        Assert.AreEqual(" 800.00", f.txtTotalCostos.Text)
+        Assert.AreEqual(200.0, grid.Rows(0).Cells(7).Value, "price = costs / quantity")
+        f.txtMGan.Focus()
+        f.txtMGan.Text = "25"
+        Assert.AreEqual("1000", f.txtSubTotal.Text)
+        Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Margen = 25::money"))
+    End Sub
 End Class
