@@ -89,9 +89,11 @@ Public Class ProformasTests
         Assert.AreEqual("1", f.txtfactura.Text)
         Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
         Assert.AreEqual(30L, Scalar("select count(*) from VTCProduccion where NoFactura = 1"), "15 cost steps a line")
+        f.txtPorcentajeC.Text = "5"
         CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
 
         Assert.AreEqual(1100D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1 and CodCliente = 10 and CodVendedor = 5"))
+        Assert.AreEqual(55D, Scalar("select Comision from VTFactura where Serie = 'PR' and NoFactura = 1"))
         Assert.AreEqual("001 Tarjetas 250.0000 1000.0000|002 Sobres 50.0000 100.0000",
                         Scalar("select string_agg(CodServicio || ' ' || NombreS || ' ' || Precio || ' ' || SubTotal, '|' order by CodServicio) from VTDetalleFactura where Serie = 'PR' and NoFactura = 1"))
         Dim rpt = Reporte()
