@@ -63,7 +63,7 @@ Partial Public Class FrmProformas
         End If
     End Sub
     Public Sub Calular_Subtotal()
-        Dim totale As Single = Nothing
+        Dim totale As Decimal = Nothing
         Dim Col As Integer = 13
         For Each Row As DataGridViewRow In dgvFacturacion.Rows
             ' DBNull subtotals are written back into the grid as 0, not only skipped, so later

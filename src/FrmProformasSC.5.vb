@@ -301,7 +301,7 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Public Sub Calular_Subtotal()
-        Dim Vtotal As Single
+        Dim Vtotal As Decimal
         Dim VColumnaSubtotal As Integer = 13
         For Each orow As DataGridViewRow In dgvFacturacion.Rows
             ' Empty subtotals are written back as 0 in the grid before they are summed.

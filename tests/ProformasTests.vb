@@ -294,4 +294,17 @@ Public Class ProformasTests
         Assert.AreEqual("1000", f.txtSubTotal.Text)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Margen = 25::money"))
     End Sub
+    <TestCase("FrmProformas")>
+    <TestCase("FrmProformasSC")>
+    Public Sub MontoGrandeConservaLosCentavos(editor As String)
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
+        menu.PerformClick()
+        Dim f = Application.OpenForms(editor)
+        Dim grid = CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView)
+        Teclear(grid, grid.NewRowIndex, 4, "3")
+        Teclear(grid, 0, 6, "Libros")
+        Teclear(grid, 0, 7, "41152.26")
+        Assert.AreEqual(" 123,456.78", CType(f.Controls.Find("txtMonto", True)(0), TextBox).Text)
+    End Sub
 End Class
