@@ -8,7 +8,7 @@ Partial Public Class FrmProformas
     Inherits System.Windows.Forms.Form
 
     Private Sub FrmProformas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If ISCERRAR = 0 Then
+        If ISCERRAR = 0 And VSiExistePR = "" Then
             Eliminar_CProduccion()
         End If
     End Sub
@@ -34,6 +34,7 @@ Partial Public Class FrmProformas
             .DefaultCellStyle.BackColor = Color.Beige
             .DataSource = bs
         End With
+        rejilla.Preparar_FilaNueva(dgvFacturacion)
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White
             .DefaultCellStyle.BackColor = Color.White
@@ -42,6 +43,8 @@ Partial Public Class FrmProformas
         cargar_DataList()
         cargar_combobox(cbproducto, "select CodProducto,Nombre from CBServicios order by nombre", "Nombre", "Codproducto")
         dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
+        ' Mono draws no text in a row lower than its font.
+        dgvFacturacion.RowTemplate.Height = 30
         cbvendedor.Focus()
         IDIRegistroVT = 53
         verificar_Seguridad()

@@ -11,9 +11,9 @@ Partial Public Class FrmProformasSC
 
 
     Private Sub FrmProformas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Eliminar_CProduccion runs on every close unless ISCERRAR has been set True; Load resets
-        ' it to False, so a plain close of a new draft always triggers it.
-        If ISCERRAR = False Then
+        ' Eliminar_CProduccion runs when a new draft closes unless ISCERRAR has been set True; Load
+        ' resets it to False, so a plain close of a new draft always triggers it.
+        If ISCERRAR = False And VSiExistePR = "" Then
             Eliminar_CProduccion()
         End If
 
@@ -57,6 +57,7 @@ Partial Public Class FrmProformasSC
             ' bs.DataSource.
             .DataSource = Me.bs
         End With
+        rejilla.Preparar_FilaNueva(dgvFacturacion)
 
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White
@@ -73,6 +74,8 @@ Partial Public Class FrmProformasSC
 
 
         Me.dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
+        ' Mono draws no text in a row lower than its font.
+        dgvFacturacion.RowTemplate.Height = 30
         Me.cbvendedor.Focus()
     End Sub
 
@@ -121,7 +124,12 @@ Partial Public Class FrmProformasSC
             Dim Cbuilder As SqlCommandBuilder = New SqlCommandBuilder(Me.SqlDataAdapter)
             DbDatos = New DataTable
             Me.SqlDataAdapter.Fill(DbDatos)
+            ' Mono's DataGridView adds a blank line to a new list while its new row is current.
+            dgvFacturacion.AllowUserToAddRows = False
             Me.bs.DataSource = DbDatos
+            dgvFacturacion.AllowUserToAddRows = True
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            If dgvFacturacion.ColumnCount = 0 Then dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = Me.bs
 
             ' Column hiding and widths apply only when the grid has at most one row.
             If (dgvFacturacion.RowCount - 1) > 0 Then

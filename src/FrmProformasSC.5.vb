@@ -192,6 +192,8 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub dgvFacturacion_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturacion.CellValueChanged
+        ' Mono raises CellValueChanged again for the same item number written below (.NET does not).
+        If e.ColumnIndex = 5 Then Exit Sub
 
         ' Rows are numbered by counting the rows up to and including the edited one whose column 4
         ' holds a value. The result is zero-padded into column 5, e.g. 3 gives "003", 12 gives
@@ -299,7 +301,7 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Public Sub Calular_Subtotal()
-        Dim Vtotal As Single
+        Dim Vtotal As Decimal
         Dim VColumnaSubtotal As Integer = 13
         For Each orow As DataGridViewRow In dgvFacturacion.Rows
             ' Empty subtotals are written back as 0 in the grid before they are summed.

@@ -59,7 +59,8 @@ Partial Public Class FrmProformasSC
                 ' The database rows are deleted using CurrentRow before the grid row is removed,
                 ' while the current row is still the one that was double-clicked.
                 Eliminar_CProduccionD()
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                ' bs, not the grid: Mono's bound grid drops only its own row and leaves the line in the table.
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
                 ListVServicios.Clear()
             Else
@@ -78,7 +79,7 @@ Partial Public Class FrmProformasSC
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             ' Appending "" turns Nothing into an empty string, so the parameter never gets a null
             ' value.
-            cmd.Parameters.AddWithValue("@CodServicio", Vrow.Cells(4).Value & "")
+            cmd.Parameters.AddWithValue("@CodServicio", Vrow.Cells(5).Value & "")
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             If CnxSql.State = ConnectionState.Open Then
@@ -328,6 +329,8 @@ Partial Public Class FrmProformasSC
             SqlDataAdapter2.Fill(tabla)
 
             bs2.DataSource = tabla
+            ' Mono's DataGridView makes its columns only when its DataSource is set.
+            If dgvCProduccion.ColumnCount = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
 
             ' When the grid shows fewer than two rows, the totals are reset to 0. Columns are
             ' hidden in both branches because rebinding the table rebuilds them.
@@ -431,7 +434,7 @@ Partial Public Class FrmProformasSC
         If CnxSql.State = ConnectionState.Open Then
             CnxSql.Close()
         End If
-        Dim vconsulta = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura =@NoFactura"
+        Dim vconsulta = "select Nombres + ' ' + Apellidos as Cliente from VTFactura inner join dbo.CCClientes ON  VTFactura.CodCliente= CCClientes.CodCliente where NoFactura =@NoFactura and Serie = @Serie"
 
         Dim ObjCommand As SqlClient.SqlCommand
 
@@ -439,6 +442,7 @@ Partial Public Class FrmProformasSC
             ObjCommand = New SqlClient.SqlCommand(vconsulta, CnxSql)
             ObjCommand.CommandType = CommandType.Text
             ObjCommand.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
+            ObjCommand.Parameters.AddWithValue("@Serie", cbserie.Text)
             CnxSql.Open()
             ' VSiExistePR receives the client's full name, or Nothing when the quote does not
             ' exist. Errors leave it unchanged.

@@ -523,7 +523,7 @@ Partial Public Class FrmrProforma
     ''' at their "Favor detallar el Tamaño" message until a new size is typed.
     ''' </summary>
     Private Sub txtTDescrip_LostFocus(sender As Object, e As EventArgs) Handles txtTDescrip.LostFocus
-        If CDbl(txtTDescrip.Text) < 5 Then
+        If txtTDescrip.Text <> "" AndAlso CDbl(txtTDescrip.Text) < 5 Then
             txtTDescrip.Text = ""
             txtTDescrip.Focus()
             MsgBox("Tamaño descripción no permitido", vbInformation, "LANVELIA")
@@ -596,8 +596,8 @@ Partial Public Class FrmrProforma
 
 
         ' Visits every section and its objects, changing only field and text objects.
-        For VLFila = 1 To oRD.ReportDefinition.Sections.Count
-            For VLColum = 1 To oRD.ReportDefinition.Sections(VLFila).ReportObjects.Count - 1
+        For VLFila = 0 To oRD.ReportDefinition.Sections.Count - 1
+            For VLColum = 0 To oRD.ReportDefinition.Sections(VLFila).ReportObjects.Count - 1
                 Celda = oRD.ReportDefinition.Sections(VLFila).ReportObjects(VLColum)
                 If Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.FieldObject _
                 Or Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.TextObject Then
