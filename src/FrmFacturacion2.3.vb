@@ -54,6 +54,7 @@ Partial Public Class FrmFacturacion2
             .DefaultCellStyle.BackColor = Color.Beige
             .DataSource = bs
         End With
+        rejilla.Preparar_FilaNueva(dgvFacturacion)
 
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White

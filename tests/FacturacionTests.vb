@@ -27,12 +27,12 @@ Public Class FacturacionTests
     End Sub
 
     ''' <summary>
-    ''' Types into column col of the line being written, key by key, as a user does. On a new line
-    ''' Mono's grid leaves the cursor in the first visible column, so the column is chosen again.
+    ''' Types into column col of the line being written (the new line first), key by key, as a user does.
     ''' </summary>
     Private Sub Teclear(ByVal col As Integer, ByVal texto As String)
         Dim g = f.dgvFacturacion
         If g.CurrentRow Is Nothing OrElse g.CurrentRow.IsNewRow Then g.CurrentCell = g.Rows(g.NewRowIndex).Cells(col)
+        Application.DoEvents()
         g.CurrentCell = g.CurrentRow.Cells(col)
         g.BeginEdit(True)
         Dim caja = CType(g.EditingControl, TextBox)
@@ -91,8 +91,8 @@ Public Class FacturacionTests
         Assert.AreEqual("5|1|117283.9400|17592.5900|6172.8400|134876.5300|5864.2000|Credito|1", Scalar(
             "select concat_ws('|', CodVendedor, CodCliente, SubTotal, IVA, Descuento, Total, Comision, Tipo, Estado) from VTFactura where Serie = 'NA' and NoFactura = 1"))
         Assert.AreEqual(30, Scalar("select FechaVencimiento::date - FechaFactura::date from VTFactura"))
-        Assert.AreEqual("2|001|61728.3900|123456.7800", Scalar(
-            "select concat_ws('|', Cantidad, CodServicio, Precio, SubTotal) from VTDetalleFactura where NombreS = 'Volantes'"))
+        Assert.AreEqual("Volantes|2|001|61728.3900|123456.7800", Scalar(
+            "select string_agg(concat_ws('|', NombreS, Cantidad, CodServicio, Precio, SubTotal), ';') from VTDetalleFactura"))
         Assert.IsTrue(Forms.FrmVentas.Visible, "back to the sales window")
     End Sub
 
