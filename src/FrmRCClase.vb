@@ -1,31 +1,16 @@
-Imports System.Data.SqlClient
-
-''' <summary>Registers an account class in CTClases (FrmCCuentas opens it).</summary>
+''' <summary>Registers an account class of a type in CTClases.</summary>
 Public Class FrmRCClase
+    Inherits FrmRegistroCuenta
 
-    Private Sub btncrear_Click(sender As Object, e As EventArgs) Handles btncrear.Click
-        If txtcodigo.Text <> "" And txtnombre.Text <> "" And cbtipo.Text <> "" Then
-            Dim conn As New SqlConnection(cn)
-            Dim cm As New SqlCommand("insert into CTClases(CodClase,Nombre,Tipo) values (@codigo,@nombre,@Tipo)", conn)
-            Try
-                cm.Parameters.AddWithValue("@codigo", txtcodigo.Text)
-                cm.Parameters.AddWithValue("@nombre", txtnombre.Text)
-                cm.Parameters.AddWithValue("@Tipo", cbtipo.Text)
-                cm.Connection.Open()
-                cm.ExecuteNonQuery()
-                MsgBox("Clase agregada satisfactoriamente", MsgBoxStyle.OkOnly, "LANVELIA")
-            Catch ex As Exception
-                MsgBox("query: " & vbNewLine & ex.Message)
-            Finally
-                cm.Connection.Close()
-                Me.Close()
-            End Try
-        Else
-            MsgBox("Favor revisar campos requeridos")
-        End If
+    Public Sub New()
+        Text = "Crear Nueva Clase de Cuentas"
+        GroupBox1.Text = "Clase"
+        Label3.Text = "Tipo *"
+        Insercion = "insert into CTClases(CodClase,Nombre,Tipo) values (@codigo,@nombre,@superior)"
+        Mensaje = "Clase agregada satisfactoriamente"
     End Sub
 
-    Private Sub btsalir_Click(sender As Object, e As EventArgs) Handles btsalir.Click
-        Me.Close()
+    Private Sub FrmRCClase_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        cbsuperior.DataSource = New String() {"Activo", "Pasivo", "Capital", "Ingreso", "Gasto"}
     End Sub
 End Class

@@ -120,22 +120,22 @@ Public Class ContabilidadTests
         f.btnClase.PerformClick()
         Forms.FrmRCClase.txtcodigo.Text = "2"
         Forms.FrmRCClase.txtnombre.Text = "Pasivo"
-        Forms.FrmRCClase.cbtipo.SelectedItem = "Pasivo"
+        Forms.FrmRCClase.cbsuperior.SelectedItem = "Pasivo"
         CollectionAssert.AreEqual({"Clase agregada satisfactoriamente"}, Answer(Sub() Forms.FrmRCClase.btncrear.PerformClick()))
         f.cmdNGrupo.PerformClick()
         Forms.FrmRCGrupos.txtcodigo.Text = "21"
         Forms.FrmRCGrupos.txtnombre.Text = "Pasivo Corriente"
-        Forms.FrmRCGrupos.cbclase.SelectedValue = "2"
+        Forms.FrmRCGrupos.cbsuperior.SelectedValue = "2"
         CollectionAssert.AreEqual({"Grupo agregado satisfactoriamente"}, Answer(Sub() Forms.FrmRCGrupos.btncrear.PerformClick()))
         f.cmdNCuentas.PerformClick()
         Forms.FrmRCCuentas.txtcodigo.Text = "2101"
         Forms.FrmRCCuentas.txtnombre.Text = "Proveedores"
-        Forms.FrmRCCuentas.cbgrupo.SelectedValue = "21"
+        Forms.FrmRCCuentas.cbsuperior.SelectedValue = "21"
         CollectionAssert.AreEqual({"Cuenta agregada satisfactoriamente"}, Answer(Sub() Forms.FrmRCCuentas.btncrear.PerformClick()))
         f.cmdNSCuentas.PerformClick()
         Forms.FrmRSCuentas.txtcodigo.Text = "2101-01"
         Forms.FrmRSCuentas.txtnombre.Text = "Proveedores Locales"
-        Forms.FrmRSCuentas.cbcuenta.SelectedValue = "2101"
+        Forms.FrmRSCuentas.cbsuperior.SelectedValue = "2101"
         CollectionAssert.AreEqual({"SubCuenta agregada satisfactoriamente"}, Answer(Sub() Forms.FrmRSCuentas.btncrear.PerformClick()))
         f.CRVCCuentas.Controls.OfType(Of Button).Single().PerformClick()
         CollectionAssert.Contains(Filas(Tabla(f.CRVCCuentas, "CCuentas"), "Tipo", "CodGrupo", "CodCuenta", "CodSubCuenta", "NombreS"),

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class FrmRCGrupos
+Partial Class FrmRegistroCuenta
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
@@ -25,7 +25,7 @@ Partial Class FrmRCGrupos
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtnombre = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.cbclase = New System.Windows.Forms.ComboBox()
+        Me.cbsuperior = New System.Windows.Forms.ComboBox()
         Me.btncrear = New System.Windows.Forms.Button()
         Me.btsalir = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
@@ -38,14 +38,13 @@ Partial Class FrmRCGrupos
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.txtnombre)
         Me.GroupBox1.Controls.Add(Me.Label3)
-        Me.GroupBox1.Controls.Add(Me.cbclase)
+        Me.GroupBox1.Controls.Add(Me.cbsuperior)
         Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(383, 130)
         Me.GroupBox1.TabIndex = 0
         Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "Grupo"
         '
         'Label1
         '
@@ -80,15 +79,14 @@ Partial Class FrmRCGrupos
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(22, 72)
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Clase *"
         '
-        'cbclase
+        'cbsuperior
         '
-        Me.cbclase.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbclase.Location = New System.Drawing.Point(24, 90)
-        Me.cbclase.Name = "cbclase"
-        Me.cbclase.Size = New System.Drawing.Size(338, 23)
-        Me.cbclase.TabIndex = 3
+        Me.cbsuperior.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbsuperior.Location = New System.Drawing.Point(24, 90)
+        Me.cbsuperior.Name = "cbsuperior"
+        Me.cbsuperior.Size = New System.Drawing.Size(338, 23)
+        Me.cbsuperior.TabIndex = 3
         '
         'btncrear
         '
@@ -108,7 +106,7 @@ Partial Class FrmRCGrupos
         Me.btsalir.Text = "Salir"
         Me.btsalir.UseVisualStyleBackColor = True
         '
-        'FrmRCGrupos
+        'FrmRegistroCuenta
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -116,8 +114,7 @@ Partial Class FrmRCGrupos
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.btncrear)
         Me.Controls.Add(Me.btsalir)
-        Me.Name = "FrmRCGrupos"
-        Me.Text = "Crear Nuevo Grupo de Cuentas"
+        Me.Name = "FrmRegistroCuenta"
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
         Me.ResumeLayout(False)
@@ -130,7 +127,7 @@ Partial Class FrmRCGrupos
     Friend WithEvents Label2 As Label
     Friend WithEvents txtnombre As TextBox
     Friend WithEvents Label3 As Label
-    Friend WithEvents cbclase As ComboBox
+    Friend WithEvents cbsuperior As ComboBox
     Friend WithEvents btncrear As Button
     Friend WithEvents btsalir As Button
 End Class
