@@ -73,11 +73,7 @@ Partial Public Class FrmDigital
             SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@Serie", cbserie.Text)
             Dim DatosFacturar As New DataTable
             SqlDataAdapter.Fill(DatosFacturar)
-            ' The new row is off while the table changes: Mono's grid, bound to an empty list,
-            ' would otherwise add a blank line to the new table.
-            dgvFacturacion.AllowUserToAddRows = False
-            bs.DataSource = DatosFacturar
-            dgvFacturacion.AllowUserToAddRows = True
+            rejilla.Asignar_Tabla(dgvFacturacion, bs, DatosFacturar)
         Catch ex1 As SqlClient.SqlException
             MsgBox(ex1.Message.ToString)
         End Try

@@ -272,11 +272,7 @@ Partial Public Class FrmFacturacion
             Dim DTable As New DataTable
             SqlDataAdapter2.Fill(DTable)
 
-            dgvCProduccion.AllowUserToAddRows = False
-            bs2.DataSource = DTable
-            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
-            If dgvCProduccion.Columns.Count = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
-            dgvCProduccion.AllowUserToAddRows = True
+            rejilla.Asignar_Tabla(dgvCProduccion, bs2, DTable)
             ' With one grid row or none, this branch is skipped and both totals are reset to 0.
             Dim VFilas As Integer = dgvCProduccion.RowCount - 1
 

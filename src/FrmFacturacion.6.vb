@@ -51,11 +51,7 @@ Partial Public Class FrmFacturacion
             Dim SqlCommand As SqlCommandBuilder = New SqlCommandBuilder(SqlDataAdapter)
             Dim DatosFacturar As DataTable = New DataTable()
             SqlDataAdapter.Fill(DatosFacturar)
-            dgvFacturacion.AllowUserToAddRows = False
-            bs.DataSource = DatosFacturar
-            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
-            If dgvFacturacion.Columns.Count = 0 Then dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = bs
-            dgvFacturacion.AllowUserToAddRows = True
+            rejilla.Asignar_Tabla(dgvFacturacion, bs, DatosFacturar)
             If (dgvFacturacion.RowCount - 1) > 0 Then
                 With dgvFacturacion
                     .Refresh()

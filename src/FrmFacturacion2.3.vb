@@ -146,11 +146,7 @@ Partial Public Class FrmFacturacion2
             SqlDataAdapter.Fill(DatosFacturar)
 
             'ASIGNAR LA TABLA DE DatosFacturar a BindingSource
-            dgvFacturacion.AllowUserToAddRows = False
-            bs.DataSource = DatosFacturar
-            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
-            If dgvFacturacion.Columns.Count = 0 Then dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = bs
-            dgvFacturacion.AllowUserToAddRows = True
+            rejilla.Asignar_Tabla(dgvFacturacion, bs, DatosFacturar)
             ' Columns are hidden and sized only when the grid has at most one row; otherwise the
             ' grid only scrolls to the binding position.
             If (dgvFacturacion.RowCount - 1) > 0 Then

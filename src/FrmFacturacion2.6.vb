@@ -310,11 +310,7 @@ Partial Public Class FrmFacturacion2
             Dim datatable As New DataTable()
 
             SqlDataAdapter2.Fill(datatable)
-            dgvCProduccion.AllowUserToAddRows = False
-            bs2.DataSource = datatable
-            ' Mono's grid makes its columns only when its own DataSource is set, not when bs gets a table.
-            If dgvCProduccion.Columns.Count = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
-            dgvCProduccion.AllowUserToAddRows = True
+            rejilla.Asignar_Tabla(dgvCProduccion, bs2, datatable)
             ' The totals are reset to 0 only in the else branch, when the cost grid has at most
             ' one row.
             If dgvCProduccion.RowCount - 1 > 0 Then

@@ -39,12 +39,7 @@ Partial Public Class FrmProformas
             Dim comandBuilder As New SqlClient.SqlCommandBuilder(SqlDataAdapter)
             Dim table As New DataTable
             SqlDataAdapter.Fill(table)
-            ' Mono's DataGridView adds a blank line to a new list while its new row is current.
-            dgvFacturacion.AllowUserToAddRows = False
-            bs.DataSource = table
-            dgvFacturacion.AllowUserToAddRows = True
-            ' Mono's DataGridView makes its columns only when its DataSource is set.
-            If dgvFacturacion.ColumnCount = 0 Then dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = bs
+            rejilla.Asignar_Tabla(dgvFacturacion, bs, table)
             ' Column hiding and widths are applied only when the grid has at most one row.
             If dgvFacturacion.RowCount - 1 > 0 Then
                 With dgvFacturacion

@@ -124,12 +124,7 @@ Partial Public Class FrmProformasSC
             Dim Cbuilder As SqlCommandBuilder = New SqlCommandBuilder(Me.SqlDataAdapter)
             DbDatos = New DataTable
             Me.SqlDataAdapter.Fill(DbDatos)
-            ' Mono's DataGridView adds a blank line to a new list while its new row is current.
-            dgvFacturacion.AllowUserToAddRows = False
-            Me.bs.DataSource = DbDatos
-            dgvFacturacion.AllowUserToAddRows = True
-            ' Mono's DataGridView makes its columns only when its DataSource is set.
-            If dgvFacturacion.ColumnCount = 0 Then dgvFacturacion.DataSource = Nothing : dgvFacturacion.DataSource = Me.bs
+            rejilla.Asignar_Tabla(dgvFacturacion, Me.bs, DbDatos)
 
             ' Column hiding and widths apply only when the grid has at most one row.
             If (dgvFacturacion.RowCount - 1) > 0 Then
