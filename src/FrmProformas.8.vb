@@ -71,9 +71,7 @@ Partial Public Class FrmProformas
             Dim cb As New SqlCommandBuilder(SqlDataAdapter2)
             Dim tabla As New DataTable
             SqlDataAdapter2.Fill(tabla)
-            bs2.DataSource = tabla
-            ' Mono's DataGridView makes its columns only when its DataSource is set.
-            If dgvCProduccion.ColumnCount = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
+            rejilla.Asignar_Tabla(dgvCProduccion, bs2, tabla)
             With dgvCProduccion
                 For Each Columna As Integer In {0, 1, 2, 5, 6, 7, 8}
                     .Columns(Columna).Visible = False

@@ -328,9 +328,7 @@ Partial Public Class FrmProformasSC
             Dim tabla = New Data.DataTable
             SqlDataAdapter2.Fill(tabla)
 
-            bs2.DataSource = tabla
-            ' Mono's DataGridView makes its columns only when its DataSource is set.
-            If dgvCProduccion.ColumnCount = 0 Then dgvCProduccion.DataSource = Nothing : dgvCProduccion.DataSource = bs2
+            rejilla.Asignar_Tabla(dgvCProduccion, bs2, tabla)
 
             ' When the grid shows fewer than two rows, the totals are reset to 0. Columns are
             ' hidden in both branches because rebinding the table rebuilds them.
