@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
@@ -39,15 +38,10 @@ Public Class FacturacionTests
         caja.Text = ""
         For Each c In texto
             Dim e As New KeyPressEventArgs(c)
-            Lanzar(caja, "OnKeyPress", e)
+            Raise(caja, "OnKeyPress", e)
             If e.KeyChar <> ChrW(0) Then caja.Text &= e.KeyChar
         Next
         g.EndEdit()
-    End Sub
-
-    ''' <summary>Raises a control's event (OnClick, OnKeyPress, ...) as the user's mouse or key does.</summary>
-    Private Shared Sub Lanzar(ByVal control As Control, ByVal metodo As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
     End Sub
 
     ''' <summary>Invoice NA 1 of client 1, Contado, one line of 2 x 150 less 30 of discount, and proforma PR 1 of client 2.</summary>
@@ -160,7 +154,7 @@ Public Class FacturacionTests
         Teclear(6, "Libros")
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001'"))
 
-        Lanzar(f.dgvFacturacion, "OnClick", EventArgs.Empty)
+        Raise(f.dgvFacturacion, "OnClick")
         Dim costos = f.dgvCProduccion
         ' The layout leaves the cost grid 15 pixels high; Mono's grid cannot scroll to a row there.
         costos.Height = 400

@@ -112,7 +112,7 @@ Public Class MantenimientoTests
         Dim item = lista.ListViewProveedores.Items(1)
         item.Selected = True
         lista.ListViewProveedores.FocusedItem = item
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista.ListViewProveedores, {EventArgs.Empty})
+        Raise(lista.ListViewProveedores, "OnDoubleClick")
         Dim form = Application.OpenForms.OfType(Of FrmRProveedores).Single()
         Assert.AreEqual("Registro Modificar Proveedores", form.Text)
         Assert.AreEqual("Dimasa", form.txtproveedor.Text)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
@@ -22,25 +21,20 @@ Public Class NominaTests
         CloseForms()
     End Sub
 
-    ''' <summary>Raises a control's event as the user's mouse does (Click, DoubleClick).</summary>
-    Private Sub Raise(control As Control, evento As String)
-        control.GetType().GetMethod("On" & evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Nómina > Lista de Nóminas, then a double-click on the only open payroll, 7.</summary>
     Private Function AbrirNomina() As FrmDNomina
         Forms.MDIControl.ListNominaToolStripMenuItem.PerformClick()
         Dim lista = Forms.FrmListNomina
         Assert.AreEqual(1, lista.ListViewE.Items.Count)
         lista.ListViewE.Items(0).Selected = True
-        Raise(lista.ListViewE, "DoubleClick")
+        Raise(lista.ListViewE, "OnDoubleClick")
         Return Forms.FrmDNomina
     End Function
 
     ''' <summary>Picks an employee in FrmDNomina's list as a click does.</summary>
     Private Sub Elegir(detalle As FrmDNomina, fila As Integer)
         detalle.ListViewE.Items(fila).Selected = True
-        Raise(detalle.ListViewE, "Click")
+        Raise(detalle.ListViewE, "OnClick")
     End Sub
 
     <Test>
@@ -76,7 +70,7 @@ Public Class NominaTests
         Assert.AreEqual(" 500.00", detalle.txtOtros.Text)
         Assert.AreEqual(" 8,500.00", detalle.txtTDevengado.Text)
         detalle.ListViewOI.Items(0).Selected = True
-        Answer(Sub() Raise(detalle.ListViewOI, "DoubleClick"), "Yes")
+        Answer(Sub() Raise(detalle.ListViewOI, "OnDoubleClick"), "Yes")
         Assert.AreEqual(0, detalle.ListViewOI.Items.Count)
         Assert.AreEqual(" 8,000.00", detalle.txtTDevengado.Text)
     End Sub

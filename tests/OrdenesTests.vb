@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Orders (FrmOrdenes, from MDIControl's menu), the digital, cash and credit documents (FrmDigital,
 ''' opened by number as FrmrProforma's Modificar opens it) and the customer statement (FrmECuentasC).
@@ -16,11 +14,6 @@ Public Class OrdenesTests
     <TearDown>
     Public Sub Cerrar()
         CloseForms()
-    End Sub
-
-    ''' <summary>Raises a control's event as a user's action does (OnClick, OnDoubleClick, ...).</summary>
-    Private Sub Raise(ByVal control As Control, ByVal metodo As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
     End Sub
 
     ''' <summary>Document serie/numero of client 5 and seller 2 with two lines: 4 x 50 (item 001) and 10 x 4 (item 002).</summary>

@@ -259,8 +259,8 @@ Public Class ProformasTests
         Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
         Dim grid = f.dgvFacturacion
         grid.CurrentCell = grid.Rows(0).Cells(6)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(6, 0)})
-        CollectionAssert.AreEqual({"Desea eliminar este registro"}, Answer(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty}), "Yes"))
+        Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(6, 0))
+        CollectionAssert.AreEqual({"Desea eliminar este registro"}, Answer(Sub() Raise(grid, "OnDoubleClick"), "Yes"))
         Assert.AreEqual("002", grid.Rows(0).Cells(5).Value)
         Assert.AreEqual(0L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001'"))
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '002'"))
@@ -283,7 +283,7 @@ Public Class ProformasTests
         Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
         Dim grid = f.dgvFacturacion
         grid.CurrentCell = grid.Rows(0).Cells(6)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        Raise(grid, "OnClick")
         Assert.AreEqual("PAPEL1", f.dgvCProduccion.Rows(0).Cells(3).Value)
         Teclear(f.dgvCProduccion, 0, 4, "800")
         Assert.AreEqual(800D, Scalar("select Costo::numeric from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Trabajo = 'PAPEL1'"))

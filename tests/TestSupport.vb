@@ -120,4 +120,10 @@ Public Module TestSupport
         End Try
         Return shown
     End Function
+
+    ''' <summary>Raises a control's event as a user's action does (OnClick, OnDoubleClick, OnCellClick, ...).</summary>
+    Public Sub Raise(ByVal control As Control, ByVal metodo As String, Optional ByVal e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        control.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+    End Sub
 End Module

@@ -26,11 +26,6 @@ Public Class VentasTests
         Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
     End Function
 
-    ''' <summary>Raises an event of a control as the user's action does (OnDoubleClick, OnGotFocus, ...).</summary>
-    Private Sub Raise(control As Control, onEvent As String)
-        control.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
-    End Sub
-
     <Test>
     Public Sub ResumenDeVentas()
         Documento("NA", 1, Today, 1, 1, 1150, 1)
