@@ -120,6 +120,8 @@ Module monto_letras
                         ' Analizamos las decenas (2, 5 y 8)
                         'Concatenamos el valor detectado en la variable palabras:
                         Select Case Mid(entero, long0, 1)
+                            Case "0"
+                                flag = "N"
                             Case "1"
                                 If Mid(entero, long0 + 1, 1) = "0" Then
                                     flag = "S"
