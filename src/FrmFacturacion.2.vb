@@ -32,6 +32,7 @@ Partial Public Class FrmFacturacion
     Dim ISCERRAR As Integer = 0
     Dim VSiExistePR As String = ""
     Dim VSiEstado As String = ""
+    Dim VLIsExiste As Integer = 0
     Dim VIsPrecio As Integer = 0, VIsSubTotal As Integer = 0, VIsEditarPS As Integer = 0
     Dim VIsClicGrid As Integer = 0, VIsActualizarMG As Integer = 1, VLContarAlto As Integer = 0, VLTFuente As Integer = 0, VAFactura As String = ""
     Dim VSiexisteR As Integer = 0

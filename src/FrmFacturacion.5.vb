@@ -170,7 +170,7 @@ Partial Public Class FrmFacturacion
     End Sub
     ''' <summary>
     ''' Runs one statement on its own connection. Any exception is reported as an existing invoice
-    ''' number, and the caller continues.
+    ''' number and sets VLIsExiste, which the caller checks and resets.
     ''' </summary>
     Private Sub Trasladar_AFactura(ByVal vconsulta As String, ByVal parametros As SqlParameter())
         Dim Cmd As New SqlCommand(conexion.cn)
@@ -184,6 +184,7 @@ Partial Public Class FrmFacturacion
 
         Catch ex As Exception
             MsgBox("Mensaje: " & "La Factura digitada ya existe")
+            VLIsExiste = 1
         Finally
             Cmd.Connection.Close()
         End Try
@@ -203,9 +204,10 @@ Partial Public Class FrmFacturacion
                         ' The source is always Serie 'NA' under the loaded number, whatever series
                         ' is shown in cbserie.
                         VAFactura = "INSERT INTO VTFactura (Serie,NoFactura,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion) SELECT 'NA',@NoNuevo,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion FROM VTFactura WHERE NoFactura=@NoFactura and Serie='NA'"
-                        ' Header and lines are copied by separate calls with no transaction, so
-                        ' the lines insert still runs if the header insert fails.
+                        ' Header and lines are copied by separate calls; when the header copy
+                        ' fails the lines are not copied and the form stays open.
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNFact), New SqlParameter("@NoFactura", txtfactura.Text)})
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'NA',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='NA'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNFact), New SqlParameter("@NoFactura", txtfactura.Text)})
@@ -261,6 +263,7 @@ Partial Public Class FrmFacturacion
                         ' starts at 0.
                         VAFactura = "INSERT INTO VTFactura (Serie,NoFactura,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion,NFactura,FFactura,Estado) SELECT 'OT',@NoNuevo,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion,'FACT: ' + @NoFactura,@FFactura,0 FROM VTFactura WHERE NoFactura=@NoFactura and Serie='NA'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNOt), New SqlParameter("@NoFactura", txtfactura.Text), New SqlParameter("@FFactura", dtpfecha.Text)})
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'OT',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='NA'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNOt), New SqlParameter("@NoFactura", txtfactura.Text)})
@@ -349,7 +352,7 @@ Partial Public Class FrmFacturacion
                         ' in the text.
                         VAFactura = "INSERT INTO VTFactura (Serie,NoFactura,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion) SELECT 'RM',@NoNuevo,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion FROM VTFactura WHERE NoFactura=@NoFactura and Serie='" & varSerie & "'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNRem), New SqlParameter("@NoFactura", txtfactura.Text)})
-
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'RM',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='" & varSerie & "'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNRem), New SqlParameter("@NoFactura", txtfactura.Text)})

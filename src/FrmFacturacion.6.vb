@@ -18,6 +18,7 @@ Partial Public Class FrmFacturacion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.FloralWhite
             .DefaultCellStyle.BackColor = Color.Beige
             .DataSource = bs
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         End With
         With dgvCProduccion
             .AlternatingRowsDefaultCellStyle.BackColor = Color.White
@@ -25,7 +26,8 @@ Partial Public Class FrmFacturacion
             .DataSource = bs2
         End With
         cargar_DataList()
-        dgvFacturacion.Columns(6).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        ' As in FrmFacturacion2: the widths of cargar_DataList, rows as tall as the Cambria lines.
+        dgvFacturacion.RowTemplate.Height = 30
     End Sub
 
     ''' <summary>
@@ -75,8 +77,8 @@ Partial Public Class FrmFacturacion
                     .Columns(4).Width = 60 'Cantidad
                     .Columns(5).Width = 50 'Item
                     .Columns(6).Width = 530 'Descripcion
-                    .Columns(7).Width = 70 'PRECIO
-                    .Columns(13).Width = 90 'TOTAL S/I.
+                    .Columns(7).Width = 100 'PRECIO
+                    .Columns(13).Width = 110 'TOTAL S/I.
                 End With
             End If
         Catch ex1 As SqlException

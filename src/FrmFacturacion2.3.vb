@@ -53,6 +53,9 @@ Partial Public Class FrmFacturacion2
             .AlternatingRowsDefaultCellStyle.BackColor = Color.FloralWhite
             .DefaultCellStyle.BackColor = Color.Beige
             .DataSource = bs
+            ' Columns keep the widths cargar_DataList gives them: Mono gives a Fill column the grid's
+            ' whole width, which pushes Precio and SubTotal out of view.
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         End With
         rejilla.Preparar_FilaNueva(dgvFacturacion)
 
@@ -69,8 +72,8 @@ Partial Public Class FrmFacturacion2
         funciones.cargar_combobox(cbproducto, "select CodProducto,Nombre from CBServicios order by nombre", "Nombre", "Codproducto")
 
         dgvFacturacion.DefaultCellStyle.Font = New Font("Cambria", 12)
-        ' Column 6 (Descripción) exists only after cargar_DataList has bound the query columns.
-        dgvFacturacion.Columns(6).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        ' Mono draws no text in a row lower than its font.
+        dgvFacturacion.RowTemplate.Height = 30
 
         cbvendedor.Focus()
 
@@ -173,8 +176,8 @@ Partial Public Class FrmFacturacion2
                     .Columns(4).Width = 60 'Cantidad
                     .Columns(5).Width = 50 'Item
                     .Columns(6).Width = 530 'Descripcion
-                    .Columns(7).Width = 70 'PRECIO
-                    .Columns(13).Width = 90 'TOTAL S/I.
+                    .Columns(7).Width = 100 'PRECIO
+                    .Columns(13).Width = 110 'TOTAL S/I.
                 End With
 
             End If

@@ -71,10 +71,11 @@ Partial Public Class FrmFacturacion2
 
             Dim mnsje As String = MsgBox("Desea eliminar este registro", MsgBoxStyle.YesNo)
             If mnsje = vbYes Then
-                ' The delete reads the service code from column 4 of the current row, so it has to
+                ' The delete reads the item number from column 5 of the current row, so it has to
                 ' run before the row is removed below.
                 Eliminar_CProduccionD()
-                dgvFacturacion.Rows.RemoveAt(ItemServicio)
+                ' bs, not the grid: Mono's bound grid drops only its own row and leaves the line in the table.
+                bs.RemoveAt(ItemServicio)
                 Calular_Subtotal()
             Else : Exit Sub
             End If
@@ -91,7 +92,7 @@ Partial Public Class FrmFacturacion2
             Dim row As DataGridViewRow = dgvFacturacion.CurrentRow
             cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and CodServicio=@CodServicio", sqlCnx)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
-            cmd.Parameters.AddWithValue("@CodServicio", Convert.ToString(row.Cells(4).Value))
+            cmd.Parameters.AddWithValue("@CodServicio", Convert.ToString(row.Cells(5).Value))
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             If CnxSql.State = ConnectionState.Open Then CnxSql.Close()

@@ -44,6 +44,26 @@ Public Class FacturacionTests
         g.EndEdit()
     End Sub
 
+    ''' <summary>
+    ''' Cantidad, Descripción, Precio and SubTotal of the first line are drawn inside the grid: each cell
+    ''' shows more colours than its own background.
+    ''' </summary>
+    Private Sub VerLinea(ByVal g As DataGridView)
+        Using pantalla As New Drawing.Bitmap(g.Width, g.Height)
+            g.DrawToBitmap(pantalla, New Drawing.Rectangle(0, 0, g.Width, g.Height))
+            For Each col In {4, 6, 7, 13}
+                Dim celda = g.GetCellDisplayRectangle(col, 0, False)
+                Dim colores As New HashSet(Of Integer)
+                For x = celda.Left + 3 To celda.Right - 4
+                    For y = celda.Top + 3 To celda.Bottom - 4
+                        colores.Add(pantalla.GetPixel(x, y).ToArgb())
+                    Next
+                Next
+                Assert.Greater(colores.Count, 2, "text of column " & col & " on screen")
+            Next
+        End Using
+    End Sub
+
     ''' <summary>Invoice NA 1 of client 1, Contado, one line of 2 x 150 less 30 of discount, and proforma PR 1 of client 2.</summary>
     Private Sub FacturaGuardada()
         Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, FechaVencimiento, CodVendedor, CodCliente, SubTotal, IVA, Descuento, Total, TotalAbonado, Tipo, Estado, Exenta) values " &
@@ -76,6 +96,7 @@ Public Class FacturacionTests
         Teclear(6, "Volantes")
         Teclear(7, "61728.39")
         Assert.AreEqual(" 123,456.78", f.txtMonto.Text)
+        VerLinea(f.dgvFacturacion)
         f.txtPDesc.Text = "5"
         f.cbdiasF.Text = "30"
         f.txtPorcentajeC.Text = "5"
@@ -110,7 +131,7 @@ Public Class FacturacionTests
         ElegirVendedorYCliente()
         Teclear(4, "1")
         Teclear(6, "Tarjetas")
-        Teclear(7, "100")
+        Teclear(7, "8700")
         CollectionAssert.AreEqual({"FacturacionAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
 
         Dim visor = Forms.FrmrProforma
@@ -118,10 +139,10 @@ Public Class FacturacionTests
         Assert.AreEqual("Impresión Factura|1", visor.Text & "|" & visor.txtNProforma.Text)
         Dim informe = CType(visor.CRV1.ReportSource, ReportDocument)
         Assert.IsInstanceOf(Of CRFacturacionS)(informe)
-        Assert.AreEqual("SON:CIENTO QUINCE CORDOBAS", CType(informe.ReportDefinition.ReportObjects("txtMontoL"), TextObject).Text)
+        Assert.AreEqual("SON:DIEZ MIL CINCO CORDOBAS", CType(informe.ReportDefinition.ReportObjects("txtMontoL"), TextObject).Text)
         Dim tabla = CType(visor.CRV1.Controls.Find("VTIFactura", True).Single(), DataGridView)
         Dim linea = tabla.Rows.Cast(Of DataGridViewRow).Single(Function(r) "Tarjetas".Equals(r.Cells("NombreS").Value))
-        Assert.AreEqual("Imprenta Sol|115", linea.Cells("DCliente").Value.ToString.Trim & "|" & CDec(linea.Cells("Total").Value).ToString("0"))
+        Assert.AreEqual("Imprenta Sol|10005", linea.Cells("DCliente").Value.ToString.Trim & "|" & CDec(linea.Cells("Total").Value).ToString("0"))
     End Sub
 
     <Test>
@@ -134,8 +155,11 @@ Public Class FacturacionTests
         Forms.FrmrProforma.btnModificar.PerformClick()
 
         Dim a = Forms.FrmFacturacion
+        VerLinea(a.dgvFacturacion)
         Assert.AreEqual("Imprenta Sol|Volantes| 310.50|310.50", String.Join("|", a.cbcliente.Text, a.dgvFacturacion.Rows(0).Cells(6).Value, a.txttotal.Text, a.txtTPendiente.Text))
         Assert.AreEqual("1", a.ListFPendientes.Items(0).Text)
+        CollectionAssert.AreEqual({"Digite el Numero de Factura a Convertir", "Mensaje: La Factura digitada ya existe"}, Answer(Sub() a.btnCFact.PerformClick(), "1", "OK"))
+        Assert.AreEqual(1L, Scalar("select count(*) from VTDetalleFactura where Serie = 'NA' and NoFactura = 1"))
         CollectionAssert.AreEqual({"Digite el Numero de Factura a Convertir", "Factura Trasladada"}, Answer(Sub() a.btnCFact.PerformClick(), "9", "OK"))
         Assert.AreEqual("1|310.5000", Scalar("select concat_ws('|', CodCliente, Total) from VTFactura where Serie = 'NA' and NoFactura = 9"))
         Assert.AreEqual("Volantes", Scalar("select NombreS from VTDetalleFactura where Serie = 'NA' and NoFactura = 9"))
@@ -172,6 +196,25 @@ Public Class FacturacionTests
 
         Assert.AreEqual(" 180.00|90", f.txtMonto.Text & "|" & f.dgvFacturacion.CurrentRow.Cells(7).Value)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where Margen::numeric = 20"))
+    End Sub
+
+    <Test>
+    Public Sub LineaBorradaSeLlevaSusCostos()
+        ElegirVendedorYCliente()
+        Dim g = f.dgvFacturacion
+        For Each linea In {"Afiches", "Sobres", "Folders"}
+            g.CurrentCell = g.Rows(g.NewRowIndex).Cells(4)
+            Teclear(4, "1")
+            Teclear(6, linea)
+            Teclear(7, "10")
+        Next
+        g.CurrentCell = g.Rows(1).Cells(6)
+        Raise(g, "OnCellClick", New DataGridViewCellEventArgs(6, 1))
+        CollectionAssert.AreEqual({"Desea eliminar este registro"}, Answer(Sub() Raise(g, "OnDoubleClick"), "Yes"))
+        Assert.AreEqual(0L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '002'"))
+        Assert.AreEqual(30L, Scalar("select count(*) from VTCProduccion where NoFactura = 1"))
+        Answer(Sub() f.btguardar.PerformClick())
+        Assert.AreEqual("Afiches|Folders", Scalar("select string_agg(NombreS, '|' order by NombreS) from VTDetalleFactura"))
     End Sub
 
     <Test>
