@@ -180,6 +180,8 @@ Partial Public Class FrmProformas
         End If
     End Sub
     Private Sub dgvFacturacion_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvFacturacion.RowsRemoved
+        ' Mono clears the rows, and so raises this, while it disposes the closed form.
+        If Me.Disposing Then Exit Sub
         Calular_Subtotal()
     End Sub
     Private Sub cbdiasF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbdiasF.SelectedIndexChanged

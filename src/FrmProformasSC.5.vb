@@ -412,7 +412,9 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub dgvFacturacion_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvFacturacion.RowsRemoved
-        ' Totals are recomputed so that removed lines drop out of them.
+        ' Totals are recomputed so that removed lines drop out of them; not while Mono clears the
+        ' rows of the closed form it disposes.
+        If Me.Disposing Then Exit Sub
         Calular_Subtotal()
     End Sub
 

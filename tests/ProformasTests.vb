@@ -296,6 +296,19 @@ Public Class ProformasTests
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
+    Public Sub ConDescuentoSeGuardaEImprime(editor As String)
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
+        menu.PerformClick()
+        Dim f = Application.OpenForms(editor)
+        Llenar(CType(f.Controls.Find("cbvendedor", True)(0), ComboBox), CType(f.Controls.Find("cbcliente", True)(0), ComboBox), CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView))
+        f.Controls.Find("txtPDesc", True)(0).Text = "10"
+        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() CType(f.Controls.Find("btimprimir", True)(0), Button).PerformClick()))
+        Assert.IsTrue(Forms.FrmrProforma.Visible, "the print opens")
+        Assert.AreEqual("110.0000", Scalar("select Descuento::numeric::text from VTFactura where Serie = 'PR' and NoFactura = 1"))
+    End Sub
+    <TestCase("FrmProformas")>
+    <TestCase("FrmProformasSC")>
     Public Sub MontoGrandeConservaLosCentavos(editor As String)
         Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
         Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
