@@ -116,8 +116,11 @@ Partial Public Class FrmProformas
             CnxSql.Open()
             Dim vmgan As Object = cmd.ExecuteScalar()
             If vmgan Is Nothing Then Exit Sub
-            If vmgan IsNot DBNull.Value Then VCapMargen = 1
-            txtMGan.Text = If(vmgan Is DBNull.Value, 0, CDec(vmgan))
+            ' Marked as loaded, a line's own margin or its 0 alike: typed, txtMGan_TextChanged would
+            ' store it for the line clicked before (Capturarrow).
+            Dim vtexto As String = If(vmgan Is DBNull.Value, 0, CDec(vmgan))
+            If txtMGan.Text <> vtexto Then VCapMargen = 1
+            txtMGan.Text = vtexto
         Catch ex As Exception
         Finally
             If CnxSql.State <> ConnectionState.Closed Then CnxSql.Close()

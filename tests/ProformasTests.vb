@@ -293,6 +293,19 @@ Public Class ProformasTests
         f.txtMGan.Text = "25"
         Assert.AreEqual("1000", f.txtSubTotal.Text)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Margen = 25::money"))
+        ' Each line keeps its own margin through typing another line, saving and reopening.
+        Teclear(grid, grid.NewRowIndex, 4, "1")
+        Teclear(grid, 2, 6, "Folders")
+        Answer(Sub() f.btguardar.PerformClick())
+        Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001' and Margen = 25::money"))
+        Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
+        f = Forms.FrmProformas
+        f.txtfactura.Focus()
+        f.txtfactura.Text = "1"
+        grid = f.dgvFacturacion
+        grid.CurrentCell = grid.Rows(0).Cells(6)
+        Raise(grid, "OnClick")
+        Assert.AreEqual(" 800.00|25.0000|1,000.00", f.txtTotalCostos.Text & "|" & f.txtMGan.Text & "|" & f.txtSubTotal.Text.Trim)
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
