@@ -164,7 +164,7 @@ Partial Public Class FrmProformas
     ''' <summary>Binds the header fields of the proforma shown to its VTFactura row and seller.</summary>
     Sub Cargar_DatosProforma()
         If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
-        Dim Adp As New SqlDataAdapter("select *,Nombres + ' ' + Apellidos as Vendedor from  dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado where Serie=@Serie  and NoFactura= @NoFactura", Cnx)
+        Dim Adp As New SqlDataAdapter("select *,NMEmpleados.Nombres + ' ' + NMEmpleados.Apellidos as Vendedor,NRuc from  dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado INNER JOIN dbo.CCClientes ON dbo.VTFactura.CodCliente = dbo.CCClientes.CodCliente where Serie=@Serie  and NoFactura= @NoFactura", Cnx)
         Adp.SelectCommand.Parameters.AddWithValue("@Serie", cbserie.Text)
         Adp.SelectCommand.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
         Dim ds As New DataSet
@@ -180,7 +180,21 @@ Partial Public Class FrmProformas
             cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")
+            Cargar_Montos(ds.Tables("VTFactura").Rows(0))
+            txtRuc.Text = ds.Tables("VTFactura").Rows(0)("NRuc").ToString
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Payment, tax code, rate and discount as the proforma was saved (as FrmFacturacion2 keeps them),
+    ''' so that its totals and a save keep them; copied, not bound, as FrmFacturacion2 copies tax code and rate.
+    ''' </summary>
+    Sub Cargar_Montos(ByVal fila As DataRow)
+        cbfpago.Text = fila("Tipo").ToString
+        If fila("Exenta").ToString = "0" Then cbimpuesto.Text = "Grabado"
+        If fila("Exenta").ToString = "1" Then cbimpuesto.Text = "NGrabado"
+        txtTC.Text = fila("TC").ToString
+        txtDescuento.Text = Format(Val(fila("Descuento").ToString), " #,##0.00")
     End Sub
 
     Private Sub txtfactura_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtfactura.GotFocus
@@ -198,8 +212,8 @@ Partial Public Class FrmProformas
             If txtfactura.Text <> "" Then
                 Consultas = "Select Serie,NoFactura,IdDetalle,CodProducto as Servicio,Cantidad,CodServicio as Item,NombreS as Descripción,Precio,CostoProm,Exento,IVA,IVAExento,IVANGrabado,SubTotal,FechaAlta,SOUser,Estado from VTDetalleFactura where NoFactura='" & TextoLiteralSql(txtfactura.Text) & "' and Serie='" & TextoLiteralSql(cbserie.Text) & "'"
                 cargar_DataList()
-                Calular_Subtotal()
                 Cargar_DatosProforma()
+                Calular_Subtotal()
             End If
             If VSiExistePR = "" Then
                 ConsultasItem = "select * from VTCProduccion where NoFactura ='" & TextoLiteralSql(txtfactura.Text) & "' and CodServicio ='0'"

@@ -309,6 +309,23 @@ Public Class ProformasTests
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
+    Public Sub ReabiertaConservaImpuestoDescuentoTasaYPago(editor As String)
+        ProformaGuardada()
+        Exec("update VTFactura set Exenta = 0, Descuento = 61, TC = 36.5, Tipo = 'Contado'")
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
+        menu.PerformClick()
+        Dim f = Application.OpenForms(editor)
+        Dim caja = Function(nombre As String) f.Controls.Find(nombre, True)(0)
+        caja("txtfactura").Focus()
+        caja("txtfactura").Text = "1"
+        Assert.AreEqual("Grabado|Contado|36.5000| 61.00| 1,079.85", String.Join("|", caja("cbimpuesto").Text, caja("cbfpago").Text, caja("txtTC").Text, caja("txtDescuento").Text, caja("txttotal").Text))
+        If editor = "FrmProformas" Then Assert.AreEqual("J0310", caja("txtRuc").Text)
+        Answer(Sub() CType(caja("btimprimir"), Button).PerformClick())
+        Assert.AreEqual("0|61.0000|36.5000|Contado|1079.8500", Scalar("select concat_ws('|', Exenta, Descuento::numeric, TC::numeric, Tipo, Total::numeric) from VTFactura where Serie = 'PR' and NoFactura = 1"))
+    End Sub
+    <TestCase("FrmProformas")>
+    <TestCase("FrmProformasSC")>
     Public Sub ConDescuentoSeGuardaEImprime(editor As String)
         Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
         Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
