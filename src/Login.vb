@@ -112,12 +112,16 @@ Sub obtener_FechaLicencia()
     End Sub
 
 
-    ''' <summary>IDUser: the IdUsuario of the user who logged in, for the STNivelSeguridad checks.</summary>
+    ''' <summary>
+    ''' IDUser: the IdUsuario of the user who logged in, for the STNivelSeguridad checks; VGVendedor: the
+    ''' same number, since users are numbered as the employees they are (frmUsuarioMant's IDEmpleado).
+    ''' </summary>
     Private Sub obtener_IdUsuario()
         Dim comandmysql As New SqlCommand("select IdUsuario from usuarios where usuario = @usuario", CnxSql)
         comandmysql.Parameters.AddWithValue("@usuario", txtuser.Text)
         CnxSql.Open()
         IDUser = comandmysql.ExecuteScalar
+        VGVendedor = IDUser
         CnxSql.Close()
     End Sub
 

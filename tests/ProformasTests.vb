@@ -159,7 +159,7 @@ Public Class ProformasTests
         ProformaGuardada()
         Exec("insert into NMEmpleados(CodEmpleado, Nombres, Apellidos) values (6, 'Luis', 'Paz')")
         Exec("insert into VTFactura(Serie, NoFactura, FechaFactura, CodVendedor, CodCliente) values ('PR', 2, @p0, 6, 10)", Today)
-        VGVendedor = "5"
+        LogIn(5, "ana")
         Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
         Forms.MDIControl.NProformaToolStripMenuItem.PerformClick()
         Forms.FrmProformas.btnBuscar.PerformClick()

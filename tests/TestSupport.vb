@@ -62,10 +62,15 @@ Public Module TestSupport
     ''' </summary>
     Public Sub LogIn()
         ResetDatabase()
-        Exec("insert into Usuarios(IdUsuario, Usuario, Password, FechaFin, Estado) values (1, 'admin', 'clave', @p0, 0)", Today.AddYears(1))
+        LogIn(1, "admin")
+    End Sub
+
+    ''' <summary>Adds user idUsuario, whose licence runs until next year, and logs in as that user.</summary>
+    Public Sub LogIn(ByVal idUsuario As Integer, ByVal usuario As String)
+        Exec("insert into Usuarios(IdUsuario, Usuario, Password, FechaFin, Estado) values (@p0, @p1, 'clave', @p2, 0)", idUsuario, usuario, Today.AddYears(1))
         Dim login As Login = Forms.Login
         login.Show()
-        login.txtuser.Text = "admin"
+        login.txtuser.Text = usuario
         login.txtpassword.Text = "clave"
         login.OK.PerformClick()
         Assert.IsTrue(Forms.MDIControl.Visible, "MDIControl open after login")
