@@ -155,6 +155,12 @@ Partial Public Class FrmVentas
         End If
     End Sub
 
+    ''' <summary>The credit documents the program knows, the credit proformas (PC), listed as Mostrar lists them.</summary>
+    Private Sub btnNCreditos_Click(sender As Object, e As EventArgs) Handles btnNCreditos.Click
+        cbtiporesumen.Text = "Proformas Credito"
+        btnmostrar.PerformClick()
+    End Sub
+
     ''' <summary>Copies the proforma selected, with its lines, into the next proforma number, dated today.</summary>
     Private Sub btnproformas_Click(sender As Object, e As EventArgs) Handles btnproformas.Click
         If ListViewVentas.SelectedItems.Count > 0 AndAlso Trim(ListViewVentas.SelectedItems(0).Text) = "PR" Then

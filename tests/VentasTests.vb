@@ -62,6 +62,17 @@ Public Class VentasTests
     End Sub
 
     <Test>
+    Public Sub NotasDeCreditoListanLasProformasCredito()
+        Documento("PC", 6, Today, 1, 1, 230, 1)
+        Documento("PR", 7, Today, 1, 1, 115, 1)
+        Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmVentas
+        Raise(f.btnNCreditos, "OnClick")
+        Assert.AreEqual("Proformas Credito", f.cbtiporesumen.Text)
+        CollectionAssert.AreEqual({"6"}, Registros(f.ListViewVentas))
+    End Sub
+
+    <Test>
     Public Sub ResumenDeRemisiones()
         Documento("RM", 4, Today, 2, 3, 115, 1)
         Documento("RM", 8, Today.AddDays(-1), 2, 3, 230, 1)
