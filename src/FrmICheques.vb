@@ -3,7 +3,7 @@ Imports system.data.sqlclient
 
 Public Class FrmICheques
 
-    Private Sub btnicheque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnicheque.Click
+    Friend Sub btnicheque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnicheque.Click
         Dim Strsql As String
         Dim daippcheque As SqlDataAdapter
         Dim ds As DataSet

@@ -34,6 +34,7 @@ Partial Class MDIControl
     Friend WithEvents VencidasRToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CajaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TransCajaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChequeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContabilidadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BComprobacionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LibroDiarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -80,6 +81,7 @@ Partial Class MDIControl
         Me.VencidasRToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CajaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TransCajaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ChequeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContabilidadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BComprobacionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LibroDiarioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -203,7 +205,7 @@ Partial Class MDIControl
         '
         'CajaToolStripMenuItem
         '
-        Me.CajaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransCajaToolStripMenuItem})
+        Me.CajaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TransCajaToolStripMenuItem, Me.ChequeToolStripMenuItem})
         Me.CajaToolStripMenuItem.Name = "CajaToolStripMenuItem"
         Me.CajaToolStripMenuItem.Text = "Caja"
         '
@@ -211,6 +213,11 @@ Partial Class MDIControl
         '
         Me.TransCajaToolStripMenuItem.Name = "TransCajaToolStripMenuItem"
         Me.TransCajaToolStripMenuItem.Text = "Transacción de Caja"
+        '
+        'ChequeToolStripMenuItem
+        '
+        Me.ChequeToolStripMenuItem.Name = "ChequeToolStripMenuItem"
+        Me.ChequeToolStripMenuItem.Text = "Impresión de Cheque"
         '
         'ContabilidadToolStripMenuItem
         '

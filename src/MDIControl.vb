@@ -86,6 +86,21 @@ Public Class MDIControl
         Abrir(FrmTransCaja)
     End Sub
 
+    ''' <summary>
+    ''' Asks for the cheque's register number (VIDRegistro) and year (VCBPeriodo) and prints it through
+    ''' FrmICheques' own btnicheque; Cancel or an empty answer prints nothing.
+    ''' </summary>
+    Private Sub ChequeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChequeToolStripMenuItem.Click
+        Dim registro As String = InputBox("Digite el Numero de Registro del Cheque", "Impresión de Cheque")
+        If registro = "" Then Exit Sub
+        Dim periodo As String = InputBox("Digite el Año del Cheque", "Impresión de Cheque", Today.Year)
+        If periodo = "" Then Exit Sub
+        VIDRegistro = registro
+        VCBPeriodo = periodo
+        Abrir(FrmICheques)
+        FrmICheques.btnicheque_Click(FrmICheques.btnicheque, EventArgs.Empty)
+    End Sub
+
     Private Sub BComprobacionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BComprobacionToolStripMenuItem.Click
         Abrir(Dialogo_BComprobacion)
     End Sub

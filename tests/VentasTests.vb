@@ -151,11 +151,12 @@ Public Class VentasTests
     <Test>
     Public Sub ImpresionDeCheque()
         Exec("insert into CBCheques(IdRegistro, NoCheque, Fecha, PagueseA, MontoMN, MontoLtr) values (7, '1001', @p0, 'Papelera SA', 2500, 'DOS MIL QUINIENTOS')", New Date(2026, 3, 9))
-        VIDRegistro = "7"
-        VCBPeriodo = "2026"
+        Dim menu = Forms.MDIControl.ChequeToolStripMenuItem
+        Answer(Sub() menu.PerformClick())
+        Assert.IsFalse(Application.OpenForms.Cast(Of Form).Any(Function(v) TypeOf v Is FrmICheques), "Cancel prints nothing")
+        CollectionAssert.AreEqual({"Digite el Numero de Registro del Cheque", "Digite el Año del Cheque"}, Answer(Sub() menu.PerformClick(), "7", "2026"))
         Dim f = Forms.FrmICheques
-        f.Show()
-        Raise(f.btnicheque, "OnClick")
+        Assert.AreSame(Forms.MDIControl, f.MdiParent)
         Assert.IsInstanceOf(Of CRCBDFCord)(f.CRV1.ReportSource)
         Dim cheque = CType(CType(f.CRV1.Controls.Find("Imprimir_Cheque", True).Single(), DataGridView).DataSource, DataTable)
         Assert.AreEqual(1, cheque.Rows.Count)
