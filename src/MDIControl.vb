@@ -10,6 +10,18 @@ Public Class MDIControl
         f.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Shows a form that Facturación and Remisiones both open in the mode the menu chose (VMenuVentas: 0
+    ''' Facturación, 1 Remisiones); open in the other mode, it is closed first, so that it opens afresh and
+    ''' its Load runs in this one.
+    ''' </summary>
+    Private Sub Abrir(ByVal f As Func(Of Form), ByVal modo As Integer)
+        If f().Visible AndAlso Not modo.Equals(f().Tag) Then f().Close()
+        VMenuVentas = modo
+        Abrir(f())
+        f().Tag = modo
+    End Sub
+
     ''' <summary>Reads the company name for report headers (NEmpresa) from the STEmpresa row FrmREmpresa edits.</summary>
     Private Sub MDIControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim cmd As New SqlClient.SqlCommand("select Nombre from STEmpresa", New SqlClient.SqlConnection(cn))
@@ -43,43 +55,35 @@ Public Class MDIControl
     End Sub
 
     Private Sub VentasFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VentasFToolStripMenuItem.Click
-        VMenuVentas = 0
-        Abrir(FrmVentas)
+        Abrir(Function() FrmVentas, 0)
     End Sub
 
     Private Sub PendientesFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PendientesFToolStripMenuItem.Click
-        VMenuVentas = 0
-        Abrir(FrmEstadoPendientes)
+        Abrir(Function() FrmEstadoPendientes, 0)
     End Sub
 
     Private Sub ComisionesFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComisionesFToolStripMenuItem.Click
-        VMenuVentas = 0
-        Abrir(Dialogo_Comisiones)
+        Abrir(Function() Dialogo_Comisiones, 0)
     End Sub
 
     Private Sub VencidasFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VencidasFToolStripMenuItem.Click
-        VMenuVentas = 0
-        Abrir(Dialogo_FVencidas)
+        Abrir(Function() Dialogo_FVencidas, 0)
     End Sub
 
     Private Sub VentasRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VentasRToolStripMenuItem.Click
-        VMenuVentas = 1
-        Abrir(FrmVentas)
+        Abrir(Function() FrmVentas, 1)
     End Sub
 
     Private Sub PendientesRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PendientesRToolStripMenuItem.Click
-        VMenuVentas = 1
-        Abrir(FrmEstadoPendientes)
+        Abrir(Function() FrmEstadoPendientes, 1)
     End Sub
 
     Private Sub ComisionesRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ComisionesRToolStripMenuItem.Click
-        VMenuVentas = 1
-        Abrir(Dialogo_Comisiones)
+        Abrir(Function() Dialogo_Comisiones, 1)
     End Sub
 
     Private Sub VencidasRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VencidasRToolStripMenuItem.Click
-        VMenuVentas = 1
-        Abrir(Dialogo_FVencidas)
+        Abrir(Function() Dialogo_FVencidas, 1)
     End Sub
 
     Private Sub TransCajaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TransCajaToolStripMenuItem.Click

@@ -76,6 +76,8 @@ Public Class VentasTests
     Public Sub ResumenDeRemisiones()
         Documento("RM", 4, Today, 2, 3, 115, 1)
         Documento("RM", 8, Today.AddDays(-1), 2, 3, 230, 1)
+        ' Open from Facturación first: Remisiones shows it again in its own mode.
+        Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
         Forms.MDIControl.VentasRToolStripMenuItem.PerformClick()
         Dim f = Forms.FrmVentas
         Assert.AreEqual("Remisiones Insumos", f.cbtiporesumen.Text)
