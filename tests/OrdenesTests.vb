@@ -93,6 +93,7 @@ Public Class OrdenesTests
     <Test>
     Public Sub DigitalAbiertaPorNumeroDesdeModificar()
         Documento("OD", 8)
+        Exec("update VTFactura set Descripcion = 'Catálogo', Observaciones = 'urgente', Comision = 12 where Serie = 'OD'")
         Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 20, 0)")
         VImprSerie = "OD"
         Dim impresion = Forms.FrmrProforma
@@ -102,6 +103,7 @@ Public Class OrdenesTests
         Dim form = Forms.FrmDigital
         Assert.AreEqual("OD", form.cbserie.Text)
         Assert.AreEqual("Ana Ruiz", form.cbcliente.Text)
+        Assert.AreEqual("Luis Paz|5|Catálogo|urgente|12.0000", String.Join("|", form.cbvendedor.Text, form.txtcliente.Text, form.txtDescripcion.Text, form.txtobservacion.Text, form.txtcomision.Text))
         Assert.AreEqual(" 240.00", form.txtMonto.Text)
 
         form.cbimpuesto.Text = "Grabado"
