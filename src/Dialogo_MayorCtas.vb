@@ -4,7 +4,9 @@ Public Class Dialogo_MayorCtas
 
     Private Sub Dialogo_MayorCtas_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         funciones.cargar_combobox(cbGrupo, "select Nombre,CodGrupo from CTGruposCtas where Estado=0", "CodGrupo", "Nombre")
-        cbGrupo.Text = ""
+        ' No group chosen, by index: Mono keeps index 0 for an empty Text, and choosing the first group
+        ' then raised no change.
+        cbGrupo.SelectedIndex = -1
         txtcuenta.Text = ""
     End Sub
     Private Sub cbCuenta_GotFocus(sender As Object, e As System.EventArgs) Handles cbCuenta.GotFocus
@@ -37,6 +39,7 @@ Public Class Dialogo_MayorCtas
         ' Clears the previous account so Aceptar cannot run with an account from another group.
         cbCuenta.Text = ""
         txtcuenta.Text = ""
+        If cbGrupo.SelectedItem Is Nothing Then Exit Sub
         Me.txtcuenta.Text = cbGrupo.SelectedItem(0)
     End Sub
     Private Sub btncancelar_Click(sender As System.Object, e As System.EventArgs) Handles btncancelar.Click

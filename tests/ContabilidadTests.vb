@@ -89,13 +89,14 @@ Public Class ContabilidadTests
         Forms.MDIControl.MayorCtasToolStripMenuItem.PerformClick()
         Dim f = Forms.Dialogo_MayorCtas
         CollectionAssert.AreEqual({"Favor seleccione la cuenta"}, Answer(Sub() f.btnaceptar.PerformClick()))
-        f.cbGrupo.SelectedIndex = 1
-        Assert.AreEqual("Ventas", f.txtcuenta.Text)
+        ' The first group, as any other.
+        f.cbGrupo.SelectedIndex = 0
+        Assert.AreEqual("Activo Corriente", f.txtcuenta.Text)
         f.cbCuenta.Focus()
         f.cbCuenta.SelectedIndex = 0
-        Assert.AreEqual("Ventas de Contado", f.txtcuenta.Text)
+        Assert.AreEqual("Caja", f.txtcuenta.Text)
         f.btnaceptar.PerformClick()
-        CollectionAssert.AreEqual({"0 1000 -1000", "0 500 -1500"},
+        CollectionAssert.AreEqual({"1000 0 1000", "500 0 1500", "0 300 1200"},
             Filas(Tabla(f.CRVMCtas, "CTMayorCta"), "Debe", "Haber", "Saldo"))
     End Sub
 
