@@ -28,6 +28,9 @@ Public Class MDIControl
         cmd.Connection.Open()
         NEmpresa = Convert.ToString(cmd.ExecuteScalar())
         cmd.Connection.Close()
+        ' The designer's Maximized needs a window manager (Mono under Xvfb has none): the window covers the
+        ' screen's working area either way.
+        Bounds = Screen.FromControl(Me).WorkingArea
     End Sub
 
     Private Sub EmpresaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmpresaToolStripMenuItem.Click

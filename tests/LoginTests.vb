@@ -14,6 +14,7 @@ Public Class LoginTests
         Assert.AreEqual("admin", Forms.MDIControl.ToolStripStatusLabel.Text)
         Assert.AreEqual(CStr(Today.AddYears(1)), Forms.MDIControl.ToolStripFFLicenciaLabel.Text)
         Assert.AreEqual("1", IDUser)
+        Assert.IsTrue(Forms.MDIControl.Bounds.Contains(Screen.PrimaryScreen.WorkingArea), "the main window covers the screen")
     End Sub
 
     <TestCase("admin", "otra", 1)>
