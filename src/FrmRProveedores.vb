@@ -1,6 +1,6 @@
 ''' <summary>
-''' Registers a provider (IVProveedores). FrmLProveedores opens it filled, with FrmEstadoP = 1, to
-''' change the provider IdProvAuto; otherwise saving adds a new one with the next code.
+''' Changes a provider (IVProveedores): FrmLProveedores opens it filled, with FrmEstadoP = 1, for the
+''' provider IdProvAuto.
 ''' </summary>
 Public Class FrmRProveedores
 
@@ -8,12 +8,8 @@ Public Class FrmRProveedores
         If txtproveedor.Text <> "" Then
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = New SqlClient.SqlConnection(cn)
-            If FrmEstadoP = 1 Then
-                cmd.CommandText = "UPDATE IVProveedores SET Proveedor=@Proveedor,Contacto=@Contacto,Direccion=@Direccion,Pais=@Pais,Ciudad=@Ciudad,Telefono=@Telefono,Fax=@Fax,Email=@Email,Web=@Web,Estado=@Estado WHERE CodProveedor=@CodProveedor"
-                cmd.Parameters.AddWithValue("@CodProveedor", IdProvAuto)
-            Else
-                cmd.CommandText = "INSERT INTO IVProveedores(CodProveedor,Proveedor,Contacto,Direccion,Pais,Ciudad,Telefono,Fax,Email,Web,Estado) SELECT ISNULL(MAX(CodProveedor+0),0)+1,@Proveedor,@Contacto,@Direccion,@Pais,@Ciudad,@Telefono,@Fax,@Email,@Web,@Estado FROM IVProveedores"
-            End If
+            cmd.CommandText = "UPDATE IVProveedores SET Proveedor=@Proveedor,Contacto=@Contacto,Direccion=@Direccion,Pais=@Pais,Ciudad=@Ciudad,Telefono=@Telefono,Fax=@Fax,Email=@Email,Web=@Web,Estado=@Estado WHERE CodProveedor=@CodProveedor"
+            cmd.Parameters.AddWithValue("@CodProveedor", IdProvAuto)
             cmd.Parameters.AddWithValue("@Proveedor", txtproveedor.Text)
             cmd.Parameters.AddWithValue("@Contacto", txtcontacto.Text)
             cmd.Parameters.AddWithValue("@Direccion", txtdireccion.Text)

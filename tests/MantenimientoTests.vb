@@ -125,16 +125,6 @@ Public Class MantenimientoTests
         Assert.AreEqual("Dimasa", Scalar("select Proveedor from IVProveedores where CodProveedor = '10'"))
     End Sub
 
-    <Test>
-    Public Sub ProveedorNuevoTomaElCodigoSiguiente()
-        Exec("insert into IVProveedores(CodProveedor, Proveedor, Estado) values ('9', 'A', 0), ('10', 'B', 0)")
-        Dim form As New FrmRProveedores()
-        form.Show()
-        form.txtproveedor.Text = "Comercial Norte"
-        CollectionAssert.AreEqual({"Proveedor guardado satisfactoriamente"}, Answer(Sub() form.btncrear.PerformClick()))
-        Assert.AreEqual("Comercial Norte", Scalar("select Proveedor from IVProveedores where CodProveedor = '11'"))
-    End Sub
-
     Private Function Codigos(ByVal lv As ListView) As String()
         Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function
