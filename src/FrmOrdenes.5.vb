@@ -104,24 +104,7 @@ Partial Public Class FrmOrdenes
 
     ''' <summary>Shows the header of document txtfactura of series cbserie: seller, client, notes.</summary>
     Sub Cargar_DatosProforma()
-        If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
-        Dim Adp As New SqlClient.SqlDataAdapter("select *,Nombres + ' ' + Apellidos as Vendedor from dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado where Serie=@Serie and NoFactura=@NoFactura", Cnx)
-        Adp.SelectCommand.Parameters.AddWithValue("@Serie", cbserie.Text)
-        Adp.SelectCommand.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
-        Dim ds As New DataSet
-        Adp.Fill(ds, "VTFactura")
-        txtobservacion.DataBindings.Clear()
-        txtcomision.DataBindings.Clear()
-        cbvendedor.DataBindings.Clear()
-        txtcliente.DataBindings.Clear()
-        txtDescripcion.DataBindings.Clear()
-        If ds.Tables("VTFactura").Rows.Count > 0 Then
-            txtobservacion.DataBindings.Add("text", ds, "VTFactura.Observaciones")
-            txtcomision.DataBindings.Add("text", ds, "VTFactura.Comision")
-            cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
-            txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
-            txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")
-        End If
+        Cargar_Cabecera(cbserie.Text, txtfactura.Text, txtobservacion, txtcomision, cbvendedor, txtcliente, txtDescripcion)
     End Sub
 
     Private Sub dgvFacturacion_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFacturacion.CellClick

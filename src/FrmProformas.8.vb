@@ -180,21 +180,10 @@ Partial Public Class FrmProformas
             cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")
-            Cargar_Montos(ds.Tables("VTFactura").Rows(0))
+            ' Payment, tax code, rate and discount as saved, as FrmFacturacion2 keeps them.
+            Cargar_Montos(ds.Tables("VTFactura").Rows(0), cbfpago, cbimpuesto, txtTC, txtDescuento)
             txtRuc.Text = ds.Tables("VTFactura").Rows(0)("NRuc").ToString
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Payment, tax code, rate and discount as the proforma was saved (as FrmFacturacion2 keeps them),
-    ''' so that its totals and a save keep them; copied, not bound, as FrmFacturacion2 copies tax code and rate.
-    ''' </summary>
-    Sub Cargar_Montos(ByVal fila As DataRow)
-        cbfpago.Text = fila("Tipo").ToString
-        If fila("Exenta").ToString = "0" Then cbimpuesto.Text = "Grabado"
-        If fila("Exenta").ToString = "1" Then cbimpuesto.Text = "NGrabado"
-        txtTC.Text = fila("TC").ToString
-        txtDescuento.Text = Format(Val(fila("Descuento").ToString), " #,##0.00")
     End Sub
 
     Private Sub txtfactura_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtfactura.GotFocus

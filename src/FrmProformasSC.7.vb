@@ -179,7 +179,7 @@ Partial Public Class FrmProformasSC
             cbvendedor.DataBindings.Add("text", ds, "VTFactura.Vendedor")
             txtcliente.DataBindings.Add("text", ds, "VTFactura.CodCliente")
             txtDescripcion.DataBindings.Add("text", ds, "VTFactura.Descripcion")
-            Cargar_Montos(dt.Rows(0))
+            Cargar_Montos(dt.Rows(0), cbfpago, cbimpuesto, txtTC, txtDescuento)
         Else
             ' When nothing matches, the bindings are removed but the controls keep the last values
             ' shown.
@@ -190,14 +190,6 @@ Partial Public Class FrmProformasSC
             txtcliente.DataBindings.Clear()
             txtDescripcion.DataBindings.Clear()
         End If
-    End Sub
-    ''' <summary>Payment, tax code, rate and discount as the proforma was saved, as FrmProformas' twin.</summary>
-    Sub Cargar_Montos(ByVal fila As DataRow)
-        cbfpago.Text = fila("Tipo").ToString
-        If fila("Exenta").ToString = "0" Then cbimpuesto.Text = "Grabado"
-        If fila("Exenta").ToString = "1" Then cbimpuesto.Text = "NGrabado"
-        txtTC.Text = fila("TC").ToString
-        txtDescuento.Text = Format(Val(fila("Descuento").ToString), " #,##0.00")
     End Sub
     Private Sub txtTotalCostos_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotalCostos.TextChanged
 

@@ -1,9 +1,40 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Fills combo boxes and list views from a query.
+''' Fills combo boxes and list views from a query, and the header fields the document forms share.
 ''' </summary>
 Module funciones
+    ''' <summary>
+    ''' Binds the header of document serie/numero (its seller's name as Vendedor) to the order forms' fields,
+    ''' in this order: notes, commission, seller, client code, description. With no such document the
+    ''' fields are only unbound.
+    ''' </summary>
+    Public Sub Cargar_Cabecera(ByVal serie As String, ByVal numero As String, ByVal ParamArray campos() As Control)
+        If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
+        Dim Adp As New SqlDataAdapter("select *,Nombres + ' ' + Apellidos as Vendedor from dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado where Serie=@Serie and NoFactura=@NoFactura", Cnx)
+        Adp.SelectCommand.Parameters.AddWithValue("@Serie", serie)
+        Adp.SelectCommand.Parameters.AddWithValue("@NoFactura", numero)
+        Dim ds As New DataSet
+        Adp.Fill(ds, "VTFactura")
+        Dim columnas() As String = {"Observaciones", "Comision", "Vendedor", "CodCliente", "Descripcion"}
+        For i As Integer = 0 To campos.Length - 1
+            campos(i).DataBindings.Clear()
+            If ds.Tables("VTFactura").Rows.Count > 0 Then campos(i).DataBindings.Add("text", ds, "VTFactura." & columnas(i))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Payment type, tax code, rate and discount of a saved header row, copied into a proforma editor's
+    ''' fields (not bound, as FrmFacturacion2 copies tax code and rate), so that its totals and a save keep them.
+    ''' </summary>
+    Public Sub Cargar_Montos(ByVal fila As DataRow, ByVal fpago As Control, ByVal impuesto As Control, ByVal tc As Control, ByVal descuento As Control)
+        fpago.Text = fila("Tipo").ToString
+        If fila("Exenta").ToString = "0" Then impuesto.Text = "Grabado"
+        If fila("Exenta").ToString = "1" Then impuesto.Text = "NGrabado"
+        tc.Text = fila("TC").ToString
+        descuento.Text = Format(Val(fila("Descuento").ToString), " #,##0.00")
+    End Sub
+
     ''' <summary>
     ''' Binds the query's rows to the combo: each item is a row, so callers read SelectedItem(n)
     ''' by column position.
