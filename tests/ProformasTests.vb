@@ -73,6 +73,19 @@ Public Class ProformasTests
         Return Forms.FrmrProforma
     End Function
 
+    ''' <summary>The proforma editor named (FrmProformas or FrmProformasSC) from its menu, for a user with access to screen 53.</summary>
+    Private Function AbrirEditor(editor As String) As Form
+        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
+        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
+        menu.PerformClick()
+        Return Application.OpenForms(editor)
+    End Function
+
+    ''' <summary>The control of that name on form f.</summary>
+    Private Function Caja(f As Form, nombre As String) As Control
+        Return f.Controls.Find(nombre, True)(0)
+    End Function
+
     Private Function Reporte() As ReportDocument
         Return CType(Forms.FrmrProforma.CRV1.ReportSource, ReportDocument)
     End Function
@@ -312,42 +325,32 @@ Public Class ProformasTests
     Public Sub ReabiertaConservaImpuestoDescuentoTasaYPago(editor As String)
         ProformaGuardada()
         Exec("update VTFactura set Exenta = 0, Descuento = 61, TC = 36.5, Tipo = 'Contado'")
-        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
-        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
-        menu.PerformClick()
-        Dim f = Application.OpenForms(editor)
-        Dim caja = Function(nombre As String) f.Controls.Find(nombre, True)(0)
-        caja("txtfactura").Focus()
-        caja("txtfactura").Text = "1"
-        Assert.AreEqual("Grabado|Contado|36.5000| 61.00| 1,079.85", String.Join("|", caja("cbimpuesto").Text, caja("cbfpago").Text, caja("txtTC").Text, caja("txtDescuento").Text, caja("txttotal").Text))
-        If editor = "FrmProformas" Then Assert.AreEqual("J0310", caja("txtRuc").Text)
-        Answer(Sub() CType(caja("btimprimir"), Button).PerformClick())
+        Dim f = AbrirEditor(editor)
+        Caja(f, "txtfactura").Focus()
+        Caja(f, "txtfactura").Text = "1"
+        Assert.AreEqual("Grabado|Contado|36.5000| 61.00| 1,079.85", String.Join("|", Caja(f, "cbimpuesto").Text, Caja(f, "cbfpago").Text, Caja(f, "txtTC").Text, Caja(f, "txtDescuento").Text, Caja(f, "txttotal").Text))
+        If editor = "FrmProformas" Then Assert.AreEqual("J0310", Caja(f, "txtRuc").Text)
+        Answer(Sub() CType(Caja(f, "btimprimir"), Button).PerformClick())
         Assert.AreEqual("0|61.0000|36.5000|Contado|1079.8500", Scalar("select concat_ws('|', Exenta, Descuento::numeric, TC::numeric, Tipo, Total::numeric) from VTFactura where Serie = 'PR' and NoFactura = 1"))
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
     Public Sub ConDescuentoSeGuardaEImprime(editor As String)
-        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
-        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
-        menu.PerformClick()
-        Dim f = Application.OpenForms(editor)
-        Llenar(CType(f.Controls.Find("cbvendedor", True)(0), ComboBox), CType(f.Controls.Find("cbcliente", True)(0), ComboBox), CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView))
-        f.Controls.Find("txtPDesc", True)(0).Text = "10"
-        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() CType(f.Controls.Find("btimprimir", True)(0), Button).PerformClick()))
+        Dim f = AbrirEditor(editor)
+        Llenar(Caja(f, "cbvendedor"), Caja(f, "cbcliente"), Caja(f, "dgvFacturacion"))
+        Caja(f, "txtPDesc").Text = "10"
+        CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() CType(Caja(f, "btimprimir"), Button).PerformClick()))
         Assert.IsTrue(Forms.FrmrProforma.Visible, "the print opens")
         Assert.AreEqual("110.0000", Scalar("select Descuento::numeric::text from VTFactura where Serie = 'PR' and NoFactura = 1"))
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
     Public Sub MontoGrandeConservaLosCentavos(editor As String)
-        Exec("insert into STNivelSeguridad(IdUsuario, IdInterfazRegistro, Estado) values (1, 53, 0)")
-        Dim menu = If(editor = "FrmProformas", Forms.MDIControl.NProformaToolStripMenuItem, Forms.MDIControl.NProformaSCToolStripMenuItem)
-        menu.PerformClick()
-        Dim f = Application.OpenForms(editor)
-        Dim grid = CType(f.Controls.Find("dgvFacturacion", True)(0), DataGridView)
+        Dim f = AbrirEditor(editor)
+        Dim grid As DataGridView = Caja(f, "dgvFacturacion")
         Teclear(grid, grid.NewRowIndex, 4, "3")
         Teclear(grid, 0, 6, "Libros")
         Teclear(grid, 0, 7, "41152.26")
-        Assert.AreEqual(" 123,456.78", CType(f.Controls.Find("txtMonto", True)(0), TextBox).Text)
+        Assert.AreEqual(" 123,456.78", Caja(f, "txtMonto").Text)
     End Sub
 End Class
