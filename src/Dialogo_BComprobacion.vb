@@ -29,6 +29,9 @@ Public Class Dialogo_BComprobacion
             ElseIf (cbmostrar.SelectedItem = "Solo Saldos" Or cbmostrar.SelectedItem = "Sin Acumulados" Or cbmostrar.SelectedItem = "Con Acumulados") And cbtipo.Text = "Mayores" Then
                 totr = "SELECT TOP (100) PERCENT case when SAnterior is not null then SAnterior else 0 end as SAnterior,CodCuenta, NombreC, SUM(DebeC) AS DebeC, SUM(HaberC) AS HaberC,  case when (SUM(SDeudor)-SUM(SAcreedor))>0 then SUM(SDeudor)-SUM(SAcreedor)else 0 end AS SDeudor,case  when (SUM(SDeudor)-SUM(SAcreedor))>0 then 0 else -1*(SUM(SDeudor)-SUM(SAcreedor))end AS SAcreedor FROM dbo.CTBComprobacionP where (FechaAsiento >= CONVERT(DATETIME,@fi, 103))and (FechaAsiento <= CONVERT(DATETIME,@ff, 103)) GROUP BY CodCuenta, NombreC, SAnterior order by CodCuenta"
             End If
+            If totr = "" Then
+                Exit Sub
+            End If
             ' Style 103 in CONVERT reads @fi and @ff as dd/mm/yyyy text. @tc is passed even to the
             ' queries that do not use it.
             Dim dat As New SqlDataAdapter(totr, conexion.Cnx)
