@@ -38,6 +38,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub Refresh()
         End Sub
 
+        ''' <summary>Lets go of the data handed to SetDataSource; the viewer then shows none.</summary>
+        Public Sub Close()
+            data = Nothing
+        End Sub
+
         ''' <summary>The tables handed to SetDataSource, for the viewer.</summary>
         Friend Function Tables() As List(Of DataTable)
             Dim result As New List(Of DataTable)
