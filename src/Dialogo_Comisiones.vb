@@ -31,18 +31,24 @@ Public Class Dialogo_Comisiones
 
             ' Both queries read the pickers' text with style 103 (dd/mm/yyyy), so their short date
             ' format must follow that order.
+            Dim porcentaje As Decimal
+            If Not Decimal.TryParse(txtPorcentaje.Text, porcentaje) Then
+                MsgBox("Favor detallar porcentaje comisión", vbInformation, "SAIS")
+                Exit Sub
+            End If
+
             If VMenuVentas = 0 Then
 
                 ' The percentage is divided by 100, so 5 becomes 0.05 and a payment of 1000 earns
-                ' 50. CDec throws on non-numeric text.
-                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & CType(CDec(txtPorcentaje.Text) / 100, Decimal) & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
+                ' 50. Non-numeric text is rejected above.
+                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & CType(porcentaje / 100, Decimal) & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
                    "(FechaCobro >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and " &
                    "(FechaCobro <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) " &
                    "and Vendedor = @Vendedor" &
                    " and Serie = 'NA' and Tipo='Facturacion'"
             Else
 
-                sql = "select * from Cobro_Comisiones where " &
+                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & CType(porcentaje / 100, Decimal) & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
                   "(FechaCobro >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and " &
                   "(FechaCobro <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) " &
                   "and Vendedor = @Vendedor" &
@@ -63,7 +69,12 @@ Public Class Dialogo_Comisiones
             Ti.Text = "Del " & DtpFinicio.Text & " al  " & DtpFfin.Text
 
             F.SetDataSource(Ds)
+            Dim anterior As ReportDocument = TryCast(CRV1.ReportSource, ReportDocument)
             CRV1.ReportSource = F
+            If anterior IsNot Nothing Then
+                anterior.Close()
+                anterior.Dispose()
+            End If
             CRV1.Zoom(90)
 
 

@@ -215,6 +215,18 @@ Public Class ContabilidadTests
         f.btnmostrar.PerformClick()
         Assert.AreEqual("Del 1/3/2026 al  31/3/2026", Texto(f.CRV1, "txtfechas"))
         CollectionAssert.AreEqual({"Ana Ruiz NA 1 600 60"}, Filas(Tabla(f.CRV1, "Cobro_Comisiones"), "Vendedor", "Serie", "Registro", "MontoCobro", "Comision"))
+        ' A remission's commission takes the percentage typed too.
+        Exec("update VTFactura set Serie = 'RM'")
+        Exec("update CJDReciboCobro set SerieF = 'RM'")
+        Exec("update CCClientes set Tipo = 'Remision'")
+        Forms.MDIControl.ComisionesRToolStripMenuItem.PerformClick()
+        f = Forms.Dialogo_Comisiones
+        f.cbvendedor.Focus()
+        f.cbvendedor.SelectedIndex = 0
+        f.DtpFinicio.Value = #3/1/2026#
+        f.txtPorcentaje.Text = "10"
+        f.btnmostrar.PerformClick()
+        CollectionAssert.AreEqual({"Ana Ruiz RM 1 600 60"}, Filas(Tabla(f.CRV1, "Cobro_Comisiones"), "Vendedor", "Serie", "Registro", "MontoCobro", "Comision"))
     End Sub
 
     <Test>
