@@ -7,11 +7,12 @@ Public Class Dialogo_Compras
         ' before.
         If cbNFactura.Text = "" Then
         Else
-            Sql = "Select * from FacturasComprasM where NoFacturaCompra = @NoFacturaCompra"
+            Sql = "Select * from FacturasComprasM where NoFacturaCompra = @NoFacturaCompra and CodProveedor = @CodProveedor"
 
             Dim SqlDa As New SqlDataAdapter(Sql, Cnx)
             ' Trimmed so stray spaces around a typed or picked number still match.
             SqlDa.SelectCommand.Parameters.AddWithValue("@NoFacturaCompra", Trim(cbNFactura.Text))
+            SqlDa.SelectCommand.Parameters.AddWithValue("@CodProveedor", Trim(cbProveedor.SelectedItem(1)))
             Dim SqlDs As New DataSet()
 
             SqlDa.Fill(SqlDs, "FacturasComprasM")

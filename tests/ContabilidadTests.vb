@@ -192,6 +192,10 @@ Public Class ContabilidadTests
     <Test>
     Public Sub FacturaDeCompra()
         Compras()
+        ' Another supplier's invoice under the same number stays out.
+        Exec("insert into IVProveedores(CodProveedor, Proveedor) values ('2', 'Tintas del Norte')")
+        Exec("insert into IVFacturaCompras(CodProveedor, NoFacturaCompra, FechaFactura, Total) values ('2', 'F-10', '2026-02-03', 90)")
+        Exec("insert into IVMKardex(TipoMovimiento, NoDocumento, CodEntidad, CodProducto, Cantidad, Costo) values ('Entrada', 'F-10', '2', 'P9', 1, 90)")
         Forms.MDIControl.ComprasToolStripMenuItem.PerformClick()
         Dim f = Forms.Dialogo_Compras
         f.cbNFactura.Focus()
