@@ -18,6 +18,7 @@ Public Class Dialogo_FVencidas
     End Sub
 
     Private Sub btnaceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaceptar.Click
+        If cbclientes.SelectedItem Is Nothing Then Exit Sub
         ' Index 1 is CodCliente because the load query selects Cliente first; reordering those
         ' columns changes the key read here.
         Dim codcliente = Trim(cbclientes.SelectedItem.Item(1))
@@ -34,7 +35,9 @@ Public Class Dialogo_FVencidas
         da1.Fill(ds, "FVencidas")
         Dim Rp As New CRFVencidas
         Rp.SetDataSource(ds)
+        Dim anterior As IDisposable = TryCast(CRVFVencidas.ReportSource, IDisposable)
         CRVFVencidas.ReportSource = Rp
+        If anterior IsNot Nothing Then anterior.Dispose()
     End Sub
 
     Private Sub btncancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancelar.Click
