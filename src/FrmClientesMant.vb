@@ -6,22 +6,26 @@ Public Class FrmClientesMant
     ''' own connection and commits on its own, with no shared transaction.
     ''' </summary>
     Private Sub btnProcesar_Click(sender As Object, e As EventArgs) Handles btnProcesar.Click
-        VAFactura = "Update VTFactura set CodCLiente=@CodNuevo " & _
-                        "where codCliente=@CodAnterior "
-        ' txtCod2 holds the new code and txtCod1 the old one. Both are trimmed and passed in that
-        ' order.
-        Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
-        VAFactura = "Update CJReciboCobro set CodEntidad=@CodNuevo " & _
-                         "where codEntidad=@CodAnterior "
-        Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
-        VAFactura = "Update IVMKardex set CodEntidad=@CodNuevo " & _
-                         "where CodEntidad=@CodAnterior "
-        Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
-        VAFactura = "Delete from CCClientes " & _
-                         "where CodCliente=@CodAnterior "
-        Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
-        MsgBox("Cliente Actualizado", MsgBoxStyle.Information, "SAIS")
-        Me.Close()
+        Try
+            VAFactura = "Update VTFactura set CodCLiente=@CodNuevo " & _
+                            "where codCliente=@CodAnterior "
+            ' txtCod2 holds the new code and txtCod1 the old one. Both are trimmed and passed in that
+            ' order.
+            Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
+            VAFactura = "Update CJReciboCobro set CodEntidad=@CodNuevo " & _
+                             "where codEntidad=@CodAnterior "
+            Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
+            VAFactura = "Update IVMKardex set CodEntidad=@CodNuevo " & _
+                             "where CodEntidad=@CodAnterior "
+            Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
+            VAFactura = "Delete from CCClientes " & _
+                             "where CodCliente=@CodAnterior "
+            Trasladar_AFactura(VAFactura, Trim(txtCod2.Text), Trim(txtCod1.Text))
+            MsgBox("Cliente Actualizado", MsgBoxStyle.Information, "SAIS")
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "SAIS")
+        End Try
 
     End Sub
     Public Sub Trasladar_AFactura(vconsulta As String)
@@ -46,7 +50,7 @@ Public Class FrmClientesMant
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             cmd.Connection.Close()
         End Try

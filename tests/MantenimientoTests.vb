@@ -67,6 +67,10 @@ Public Class MantenimientoTests
         Exec("insert into IVMKardex(TipoMovimiento, CodEntidad, CodProducto) values ('Salida', '10', 'P1')")
         Forms.MDIControl.ClientesToolStripMenuItem.PerformClick()
         Forms.FrmClientesMant.txtCod1.Text = "10"
+        ' A new code mistyped moves nothing and deletes nothing.
+        Forms.FrmClientesMant.txtCod2.Text = "1l"
+        CollectionAssert.DoesNotContain(Answer(Sub() Forms.FrmClientesMant.btnProcesar.PerformClick()), "Cliente Actualizado")
+        Assert.AreEqual(1L, Scalar("select count(*) from CCClientes where CodCliente = 10"))
         Forms.FrmClientesMant.txtCod2.Text = "11"
         CollectionAssert.AreEqual({"Cliente Actualizado"}, Answer(Sub() Forms.FrmClientesMant.btnProcesar.PerformClick()))
         Assert.AreEqual(11, Scalar("select CodCliente from VTFactura"))
