@@ -97,6 +97,7 @@ Public Class FrmEstadoPendientes
             Next
             ' The shared RC values are already set, so FrmRecibosCobros can use them after this
             ' form closes.
+            VSINuevo = 0
             Me.Close()
             FrmRecibosCobros.Show()
         End If

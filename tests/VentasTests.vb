@@ -111,6 +111,9 @@ Public Class VentasTests
         Forms.MDIControl.PendientesFToolStripMenuItem.PerformClick()
         Dim pendientes = Forms.FrmEstadoPendientes
         Assert.AreEqual(" 1,955.00", pendientes.txtbalance.Text)
+        ' A new receipt opened and closed first leaves a listed document to open as that document.
+        pendientes.BtnNRC.PerformClick()
+        Forms.FrmRecibosCobros.Close()
         pendientes.ListViewFacturas.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "1").Selected = True
         Raise(pendientes.ListViewFacturas, "OnDoubleClick")
 
