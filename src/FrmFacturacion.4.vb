@@ -279,7 +279,7 @@ Partial Public Class FrmFacturacion
             If VFilas > 0 Then
                 With dgvCProduccion
                     .Refresh()
-                    .FirstDisplayedScrollingRowIndex = bs.Position
+                    If bs.Position >= 0 AndAlso bs.Position < .RowCount Then .FirstDisplayedScrollingRowIndex = bs.Position
 
                     .Columns(0).Visible = False
                     .Columns(1).Visible = False
@@ -423,7 +423,7 @@ Partial Public Class FrmFacturacion
         valor = 0
         Dim row As DataGridViewRow
         row = dgvFacturacion.CurrentRow
-        If CStr(row.Cells(5).Value) Is DBNull.Value Then
+        If row.Cells(5).Value Is DBNull.Value Then
 
         Else
             Dim valor2 As String = row.Cells(5).Value
@@ -440,8 +440,10 @@ Partial Public Class FrmFacturacion
                 cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
                 cmd.Parameters.AddWithValue("@CodServicio", If(valor2, ""))
                 CnxSql.Open()
-                If String.IsNullOrEmpty(cmd.ExecuteScalar().ToString) Then
+                If String.IsNullOrEmpty(Convert.ToString(cmd.ExecuteScalar())) Then
+                    ' A line without costs or margin shows 0, marked as loaded like a stored margin.
                     valor = 0
+                    If txtMGan.Text <> "0" Then VCapMargen = 1
                 Else
                     valor = CDec(cmd.ExecuteScalar.ToString) 'retorna el margen
                     ' Marks the margin as loaded from the database, so the txtMGan_TextChanged
@@ -616,6 +618,7 @@ Partial Public Class FrmFacturacion
 
     Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
         Dim objTextBox As TextBox = CType(e.Control, TextBox)
+        RemoveHandler objTextBox.KeyPress, AddressOf validar_KeypressCP
         AddHandler objTextBox.KeyPress, AddressOf validar_KeypressCP
         ' Saving when an editor opens flushes the previous cell's change before the next edit.
         If VCServicio <> "" Then
