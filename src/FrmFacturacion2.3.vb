@@ -95,9 +95,9 @@ Partial Public Class FrmFacturacion2
         fila = dgvFacturacion.CurrentRow
 
         ' A null cell leaves the service list cleared and VCostoP unchanged.
-        If fila.Cells(4).Value Is DBNull.Value Then
+        If fila.Cells(5).Value Is DBNull.Value Then
         Else
-            servico = fila.Cells(4).Value
+            servico = fila.Cells(5).Value
             funciones.mostrar_ListView(ListVServicios, "select Trabajo,Costo " + " from VTCProduccion where NoFactura = '" + Replace(txtfactura.Text, "'", "''") + "' and CodServicio = '" + Replace(servico, "'", "''") + "'Order by trabajo asc", "ais", "clientes")
 
             ' Widths are set after mostrar_ListView has created the columns.
