@@ -70,6 +70,7 @@ Partial Public Class FrmFacturacion2
 
     Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
         Dim txt As TextBox = CType(e.Control, TextBox)
+        RemoveHandler txt.KeyPress, AddressOf validar_KeypressCP
         AddHandler txt.KeyPress, New KeyPressEventHandler(AddressOf validar_KeypressCP)
         If VCServicio <> "" Then
 
@@ -143,7 +144,7 @@ Partial Public Class FrmFacturacion2
 
                 Consultas = "Select Serie,NoFactura,IdDetalle,CodProducto as Servicio,Cantidad,CodServicio as Item,NombreS as Descripción,Precio," & _
                             "CostoProm,Exento,IVA,IVAExento,IVANGrabado,SubTotal,FechaAlta,SOUser,Estado" & _
-                            " from VTDetalleFactura where NoFactura='" & Me.txtfactura.Text & "' and Serie='" & Me.cbserie.Text & "'"
+                            " from VTDetalleFactura where NoFactura='" & Me.txtfactura.Text.Replace("'", "''") & "' and Serie='" & Me.cbserie.Text.Replace("'", "''") & "'"
 
 
                 cargar_DataList()
@@ -161,7 +162,7 @@ Partial Public Class FrmFacturacion2
 
             If VSiExistePR = "" Then
 
-                ConsultasItem = "select * from VTCProduccion where NoFactura ='" & Me.txtfactura.Text & "' and CodServicio ='0'"
+                ConsultasItem = "select * from VTCProduccion where NoFactura ='" & Me.txtfactura.Text.Replace("'", "''") & "' and CodServicio ='0'"
                 cargar_DataList2()
                 Me.txtTotalCostos.Text = ""
                 VCapMargen = 1
@@ -189,6 +190,9 @@ Partial Public Class FrmFacturacion2
             sqlC = "select *,NMEmpleados.Nombres + ' ' + NMEmpleados.Apellidos as Vendedor,NRuc from  dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado " & _
                   "INNER JOIN  dbo.CCClientes ON dbo.VTFactura.CodCliente = dbo.CCClientes.CodCliente where Serie=@Serie  and " & _
                   "NoFactura= @NoFactura"
+        End If
+        If sqlC = "" Then
+            Exit Sub
         End If
 
         Dim Sqld As New SqlDataAdapter(sqlC, Cnx)
