@@ -7,6 +7,8 @@ Imports System.Windows.Forms
 Partial Public Class FrmProformas
     Inherits System.Windows.Forms.Form
 
+    Private FacturaGuardada As Boolean
+
     Public Sub Lista_CProduccion()
         If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
         ListVServicios.Clear()
@@ -75,6 +77,7 @@ Partial Public Class FrmProformas
         Catch ex As System.Data.SqlClient.SqlException
             MsgBox(ex.Message.ToString)
         Catch ex As System.Exception
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
     Public Sub Factura_Autonumerico()
@@ -301,7 +304,7 @@ Partial Public Class FrmProformas
             cmd.Parameters.Add("@FechaVencimiento", SqlDbType.DateTime).Value = dtpvencimiento.Text
             cmd.Parameters.Add("@Comision", SqlDbType.Money).Value = Format(Val(txtcomision.Text), " #,##0.00")
             Dim VComi As Decimal
-            VComi = (Val(CDec(txttotal.Text)) * (Val(cbvendedor.SelectedItem(2)) / 100))
+            If cbvendedor.SelectedItem IsNot Nothing Then VComi = (Val(CDec(txttotal.Text)) * (Val(cbvendedor.SelectedItem(2)) / 100))
             ' Tax treatment code stored on the header: Grabado 0, NGrabado 1, anything else 2.
             If cbimpuesto.Text = "Grabado" Then
                 cmd.Parameters.Add("@Exenta", SqlDbType.SmallInt).Value = 0
@@ -344,6 +347,7 @@ Partial Public Class FrmProformas
             Try
                 CnxSql.Open()
                 cmd.ExecuteNonQuery()
+                FacturaGuardada = True
                 MsgBox(cbTipoRegistro.Text & "Agregada satisfactoriamente", MsgBoxStyle.OkOnly, "LANVELIA")
                 If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
                 ' On a modification the old detail lines are removed before the current ones are
@@ -356,7 +360,7 @@ Partial Public Class FrmProformas
                 ' succeeded.
                 Guardar_Detalle()
                 Guardar_CProduccion()
-            Catch ws As SqlException
+            Catch ws As Exception
                 MsgBox("Verificar que los datos sean correctos", MsgBoxStyle.Information, "LANVELIA")
                 If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
             End Try
@@ -442,6 +446,7 @@ Partial Public Class FrmProformas
                 If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
             Catch ws As Exception
                 MsgBox("Verifique que los datos esten correctos" & ws.Message)
+                If CnxSql.State = ConnectionState.Open Then CnxSql.Close()
             End Try
         Next
 
@@ -479,7 +484,9 @@ Partial Public Class FrmProformas
                 ISCERRAR = 1
 
                 dgvFacturacion.Focus()
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
                 FocusTxtFactura = 0
                 Me.Close()
                 FrmVentas.Show()
