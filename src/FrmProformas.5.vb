@@ -128,7 +128,7 @@ Partial Public Class FrmProformas
                 End If
 
                 Dim vl_text1 As TextObject = CRVentas.ReportDefinition.ReportObjects("txtMontoL")
-                Dim VLMCobrarl As Decimal = Trim(Format(Val(txttotal.Text), " #,##0.00"))
+                Dim VLMCobrarl As Decimal = Trim(Format(CDec(txttotal.Text), " #,##0.00"))
                 vl_text1.Text = "SON:" + monto_letras.Letras(VLMCobrarl)
 
                 ' Oculta NombreS1
