@@ -176,6 +176,7 @@ Partial Public Class FrmProformas
             End If
 
         Catch ex As System.Exception
+            IdRegULT = 0
             MsgBox("query: " & vbNewLine & ex.Message)
         Finally
             SQL.Connection.Close()
