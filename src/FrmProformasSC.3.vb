@@ -86,10 +86,10 @@ Partial Public Class FrmProformasSC
         Me.ListVServicios.Clear()
         Dim codser As String
         Dim fila As DataGridViewRow = Me.dgvFacturacion.CurrentRow
-        ' A null fifth cell leaves the list empty and skips the cost total, so VCostoP keeps its
+        ' A null sixth cell leaves the list empty and skips the cost total, so VCostoP keeps its
         ' previous value.
-        If fila.Cells(4).Value Is DBNull.Value Then Exit Sub
-        codser = fila.Cells(4).Value
+        If fila.Cells(5).Value Is DBNull.Value Then Exit Sub
+        codser = fila.Cells(5).Value
         ' Only the first two columns of the list are used: Trabajo for display, Costo for the sum
         ' in carcular.
         funciones.mostrar_ListView(Me.ListVServicios, "select Trabajo,Costo  from VTCProduccion where NoFactura = '" & Replace(Me.txtfactura.Text, "'", "''") & "' and CodServicio = '" & Replace(codser, "'", "''") & "'Order by trabajo asc", "ais", "clientes")
