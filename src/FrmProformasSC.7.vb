@@ -66,6 +66,7 @@ Partial Public Class FrmProformasSC
         ' Every editable column of dgvCProduccion must use a text box editor, because any other
         ' editing control makes this cast throw.
         Dim tb As TextBox = CType(e.Control, TextBox)
+        RemoveHandler tb.KeyPress, AddressOf validar_KeypressCP
         AddHandler tb.KeyPress, AddressOf validar_KeypressCP
         If VCServicio <> "" Then
             ' Saves and recalculates whenever an edit starts, so the totals reflect the values
@@ -199,7 +200,7 @@ Partial Public Class FrmProformasSC
             If dgvFacturacion.RowCount > 0 And txttotal.Text <> 0 Then
                 Dim varfact As String = CStr(0)
                 varfact = InputBox("Digite el Numero de Factura a Convertir", "Nuevo Registro")
-                If varfact Is DBNull.Value = False Then
+                If varfact <> "" Then
                     ' Copies the header from series PR into series NA under the typed number. The
                     ' source series is always PR, whatever cbserie shows.
                     VAFactura = ("INSERT INTO VTFactura (Serie,NoFactura,FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion) SELECT 'NA','" & Replace(varfact, "'", "''") & "',FechaFactura,FechaVencimiento,CodVendedor,CodCliente,IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion FROM VTFactura WHERE NoFactura='" & Replace(txtfactura.Text, "'", "''") & "'and Serie='" & "PR" & "'")
@@ -215,7 +216,13 @@ Partial Public Class FrmProformasSC
                     ' inserts, so a failure here leaves the copied header in place.
                     VAFactura = ("INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'NA','" & Replace(varfact, "'", "''") & "',CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura='" & Replace(txtfactura.Text, "'", "''") & "'and Serie='" & "PR" & "'")
                     Trasladar_AFactura(VAFactura)
+                    If VLIsExiste = 1 Then
+                        VLIsExiste = 0
+                        Exit Sub
+                    End If
                     MsgBox("Proforma Actualizada a Factura", vbInformation, "LANVELIA")
+                Else
+                    Exit Sub
                 End If
                 Me.Close()
                 FrmVentas.Show()
@@ -231,8 +238,8 @@ Partial Public Class FrmProformasSC
         VLIsExiste = 0
     End Sub
     ''' <summary>
-    ''' Any SQL error, not only a duplicate number, is reported as an existing invoice and sets
-    ''' VLIsExiste to 1. The caller must reset it.
+    ''' A number already taken (key violation 2627) is reported as an existing invoice, any other
+    ''' error with its own message; both set VLIsExiste to 1. The caller must reset it.
     ''' </summary>
     Sub Trasladar_AFactura(ByVal vconsulta As String)
         Dim adoCommand As New SqlCommand(cn)
@@ -242,7 +249,7 @@ Partial Public Class FrmProformasSC
             adoCommand.Connection.Open()
             adoCommand.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox("Mensaje: La Factura digitada ya existe")
+            MsgBox("Mensaje: " & If(TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2627, "La Factura digitada ya existe", ex.Message))
             VLIsExiste = 1
         Finally
             ' Runs on failure too, so the connection is closed even when the insert throws.
