@@ -93,7 +93,7 @@ Public Class FrmTCambios
 
                 ' Rows with a blank rate are skipped; this includes the grid's empty new row,
                 ' whose value is Nothing and trims to "".
-                If (Trim(reg.Cells(1).Value) <> "") Then
+                If (Trim(Convert.ToString(reg.Cells(1).Value)) <> "") Then
                     Dim Elquery = ""
 
                     '-------------- Crear Query
