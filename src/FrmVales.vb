@@ -65,6 +65,7 @@ Public Class FrmVales
             MsgBox(ex.Message.ToString)
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
 
