@@ -443,15 +443,15 @@ Partial Public Class FrmrProforma
             If Seccion1.ReportObjects("DCliente1").Kind = CrystalDecisions.Shared.ReportObjectKind.FieldObject Then
 
                 Fieldobj = CType(Seccion1.ReportObjects("DCliente1"), CrystalDecisions.CrystalReports.Engine.FieldObject)
-                If txtTDescrip.Text <> "" Then
+                If txtTDescrip.Text <> "" AndAlso TxtTCliente.Text <> "" Then
                     If CDbl(txtTDescrip.Text) = 0 Then
                         txtTDescrip.Text = 1
                     End If
 
 
                     ' The size for this field comes from TxtTCliente, while the zero check above
-                    ' only touches txtTDescrip. TxtTCliente must therefore hold a positive number,
-                    ' because nothing here guards it against empty or zero.
+                    ' only touches txtTDescrip. TxtTCliente must therefore hold a positive number
+                    ' when filled; if it is empty, this field keeps its current font.
                     Dim NumeroF As Integer = CInt(TxtTCliente.Text)
                     ' The customer block is drawn in bold, unlike the detail lines, which use the
                     ' regular style.
@@ -472,7 +472,12 @@ Partial Public Class FrmrProforma
 
             ' Assigning the report to the viewer is what displays it. Until this line runs, the
             ' viewer keeps its previous report.
+            Dim rptAnterior As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRV1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             CRV1.ReportSource = rpt
+            If rptAnterior IsNot Nothing AndAlso rptAnterior IsNot rpt Then
+                rptAnterior.Close()
+                rptAnterior.Dispose()
+            End If
 
         Else
             ' This is shown when no detail font size was entered; the report is left unchanged.
