@@ -6,11 +6,16 @@ Public Class FrmEmpMant
     Private Sub btnProcesar_Click(sender As Object, e As EventArgs) Handles btnProcesar.Click
         ' Invoices move to the seller in txtCod2 before the delete, so no invoice still names the
         ' employee in txtCod1 once that row is gone.
-        VAFactura = "Update VTFactura set CodVendedor=@CodNuevo where codVendedor=@CodAnterior "
-        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodNuevo", Trim(txtCod2.Text)), New SqlParameter("@CodAnterior", Trim(txtCod1.Text))})
+        Try
+            VAFactura = "Update VTFactura set CodVendedor=@CodNuevo where codVendedor=@CodAnterior "
+            Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodNuevo", Trim(txtCod2.Text)), New SqlParameter("@CodAnterior", Trim(txtCod1.Text))})
 
-        VAFactura = "Delete from NMEmpleados where CodEmpleado=@CodEmpleado "
-        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodEmpleado", Trim(txtCod1.Text))})
+            VAFactura = "Delete from NMEmpleados where CodEmpleado=@CodEmpleado "
+            Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@CodEmpleado", Trim(txtCod1.Text))})
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "LANVELIA")
+            Exit Sub
+        End Try
         MsgBox("Empleado Actualizado", MsgBoxStyle.Information, "LANVELIA")
         Close()
     End Sub
@@ -33,7 +38,7 @@ Public Class FrmEmpMant
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             ' Runs whether or not the statement succeeded, so each call leaves its own connection
             ' closed.

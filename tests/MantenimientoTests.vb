@@ -53,6 +53,10 @@ Public Class MantenimientoTests
         Exec("insert into VTFactura(Serie, NoFactura, CodVendedor) values ('NA', 1, 5), ('NA', 2, 5), ('NA', 3, 6)")
         Forms.MDIControl.EmpleadosToolStripMenuItem.PerformClick()
         Forms.FrmEmpMant.txtCod1.Text = "5"
+        ' A new code mistyped moves nothing and deletes nothing.
+        Forms.FrmEmpMant.txtCod2.Text = "6y"
+        CollectionAssert.DoesNotContain(Answer(Sub() Forms.FrmEmpMant.btnProcesar.PerformClick()), "Empleado Actualizado")
+        Assert.AreEqual(1L, Scalar("select count(*) from NMEmpleados where CodEmpleado = 5"))
         Forms.FrmEmpMant.txtCod2.Text = "6"
         CollectionAssert.AreEqual({"Empleado Actualizado"}, Answer(Sub() Forms.FrmEmpMant.btnProcesar.PerformClick()))
         Assert.AreEqual(3L, Scalar("select count(*) from VTFactura where CodVendedor = 6"))
