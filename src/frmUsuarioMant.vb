@@ -6,11 +6,16 @@ Public Class FrmUsuarioMant
     Private Sub btnProcesar_Click(sender As Object, e As EventArgs) Handles btnProcesar.Click
         ' Security levels are deleted first, so no STNivelSeguridad row is left referring to a
         ' user that no longer exists.
-        VAFactura = "Delete from STNivelSeguridad where IdUsuario=@IdUsuario "
-        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@IdUsuario", Trim(txtCod1.Text))})
+        Try
+            VAFactura = "Delete from STNivelSeguridad where IdUsuario=@IdUsuario "
+            Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@IdUsuario", Trim(txtCod1.Text))})
 
-        VAFactura = "Delete from Usuarios where IdUsuario=@IdUsuario "
-        Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@IdUsuario", Trim(txtCod1.Text))})
+            VAFactura = "Delete from Usuarios where IdUsuario=@IdUsuario "
+            Trasladar_AFactura(VAFactura, New SqlParameter() {New SqlParameter("@IdUsuario", Trim(txtCod1.Text))})
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "LANVELIA")
+            Exit Sub
+        End Try
         MsgBox("Usuario Actualizado", MsgBoxStyle.Information, "LANVELIA")
         Close()
     End Sub
@@ -33,7 +38,7 @@ Public Class FrmUsuarioMant
             Command.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         Finally
             ' Runs whether or not the statement succeeded, so each call leaves its own connection
             ' closed.
