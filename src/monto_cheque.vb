@@ -115,8 +115,9 @@ Module monto_cheque
 
                 ' For tens, flag "S" means the tens word already covers the unit digit (10 to 15
                 ' and round tens), so the units case prints nothing; "N" lets the unit word
-                ' follow. A zero tens digit leaves flag as it was.
+                ' follow. A zero tens digit leaves flag at "N".
                 Case 2, 5, 8
+                    flag = "N"
 
                     Select Case Mid(entera, unidad, 1)
                         Case "1"
@@ -158,7 +159,7 @@ Module monto_cheque
                                 palabras = palabras + "VEINTE "
                                 flag = "S"
                             Else
-                                palabras = palabras + "VEINTI "
+                                palabras = palabras + "VEINTI"
                                 flag = "N"
                             End If
 
