@@ -169,8 +169,8 @@ Partial Public Class FrmFacturacion
         Trasladar_AFactura(vconsulta, New SqlParameter() {})
     End Sub
     ''' <summary>
-    ''' Runs one statement on its own connection. Any exception is reported as an existing invoice
-    ''' number and sets VLIsExiste, which the caller checks and resets.
+    ''' Runs one statement on its own connection. Any exception sets VLIsExiste, which the caller
+    ''' checks and resets; a broken key is reported as an existing invoice number, others as they are.
     ''' </summary>
     Private Sub Trasladar_AFactura(ByVal vconsulta As String, ByVal parametros As SqlParameter())
         Dim Cmd As New SqlCommand(conexion.cn)
@@ -183,7 +183,7 @@ Partial Public Class FrmFacturacion
             Cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-            MsgBox("Mensaje: " & "La Factura digitada ya existe")
+            MsgBox("Mensaje: " & If(TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2627, "La Factura digitada ya existe", ex.Message))
             VLIsExiste = 1
         Finally
             Cmd.Connection.Close()
@@ -211,6 +211,7 @@ Partial Public Class FrmFacturacion
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'NA',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='NA'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNFact), New SqlParameter("@NoFactura", txtfactura.Text)})
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         MsgBox("Factura Trasladada", MsgBoxStyle.Information, "LANVELIA")
                     Else
                         MsgBox("No se ha cargado ninguna Factura", MsgBoxStyle.Information, "LANVELIA")
@@ -267,6 +268,7 @@ Partial Public Class FrmFacturacion
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'OT',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='NA'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNOt), New SqlParameter("@NoFactura", txtfactura.Text)})
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         MsgBox("Factura Actualizada a Orden de Trabajo", MsgBoxStyle.Information, "LANVELIA")
 
                     Else
@@ -356,6 +358,7 @@ Partial Public Class FrmFacturacion
 
                         VAFactura = "INSERT INTO VTDetalleFactura (Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) SELECT 'RM',@NoNuevo,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura=@NoFactura and Serie='" & varSerie & "'"
                         Trasladar_AFactura(VAFactura, {New SqlParameter("@NoNuevo", varsNRem), New SqlParameter("@NoFactura", txtfactura.Text)})
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         MsgBox("'" & cbTipoRegistro.Text & " ' Trasladada a Remision", MsgBoxStyle.Information, "LANVELIA")
                     Else
                         MsgBox("No se ha cargado ningun registro", MsgBoxStyle.Information, "LANVELIA")

@@ -27,6 +27,7 @@ Partial Public Class FrmProformas
                             "(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) " &
                             "SELECT 'NA','" & VCRegistro & "',CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Fin traslado Fact
                         MsgBox("Proforma Actualizada a Factura", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
                         VAFactura = "UPDATE  VTFactura  SET estado=4 WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
@@ -78,6 +79,7 @@ Partial Public Class FrmProformas
                            "SELECT 'OV','" & VCRegistro & "',CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal " &
                            "FROM VTDetalleFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Fin traslado OV
                         MsgBox("Proforma Actualizada a Orden Vendedor", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
                         'Actualizamos Estado 5
@@ -126,6 +128,7 @@ Partial Public Class FrmProformas
                            "SELECT 'OT','" & VCRegistro & "',CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal " &
                            "FROM VTDetalleFactura WHERE NoFactura='" & VNProforma & "'and Serie='PR'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         'Fin traslado OT
                         MsgBox("Proforma Actualizada a Orden de Trabajo", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
                         'Actualizamos Estado 6
@@ -204,10 +207,12 @@ Partial Public Class FrmProformas
                             "SELECT 'RM','" & VCRegistro & "',FechaFactura,FechaVencimiento,CodVendedor,CodCliente," &
                             "IdlPrecios,SubTotal,IVA,IVAExento,IVANGrabado,Descuento,Total,TotalAbonado,Comision,Exenta,Observaciones,Tipo,TC,Descripcion FROM VTFactura WHERE NoFactura='" & VNProforma & "'and Serie='" & VTipoRegistro & "'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
                         VAFactura = "INSERT INTO VTDetalleFactura " &
                             "(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal) " &
                             "SELECT 'RM','" & VCRegistro & "'ss,CodProducto,CodServicio,NombreS,Precio,CostoProm,Cantidad,Exento,IVA,IVAExento,IVANGrabado,SubTotal FROM VTDetalleFactura WHERE NoFactura='" & VNProforma & "'and Serie='" & VTipoRegistro & "'"
                         Trasladar_AFactura(VAFactura)
+                        If VLIsExiste = 1 Then VLIsExiste = 0 : Exit Sub
 
                         MsgBox("Orden Trasladada a Remision", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "LANVELIA")
 

@@ -146,7 +146,7 @@ Partial Public Class FrmProformas
         End If
     End Sub
 
-    ''' <summary>Runs one copy statement; a failure is taken as an existing target number and sets VLIsExiste.</summary>
+    ''' <summary>Runs one copy statement; a failure sets VLIsExiste and is reported, as an existing target number when the key is broken.</summary>
     Sub Trasladar_AFactura(ByVal vconsulta As String)
         Dim conex As New SqlConnection(cn)
         Try
@@ -154,7 +154,7 @@ Partial Public Class FrmProformas
             adoCommand.Connection.Open()
             adoCommand.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox("Mensaje: La Factura digitada ya existe")
+            MsgBox("Mensaje: " & If(TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2627, "La Factura digitada ya existe", ex.Message))
             VLIsExiste = 1
         Finally
             conex.Close()
