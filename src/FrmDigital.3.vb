@@ -170,6 +170,7 @@ Partial Public Class FrmDigital
     Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
         ' The cast assumes every editable column uses a TextBox editor.
         Dim TxtEditor As TextBox = CType(e.Control, TextBox)
+        RemoveHandler TxtEditor.KeyPress, AddressOf validar_Keypress
         AddHandler TxtEditor.KeyPress, AddressOf validar_Keypress
         Dim Conteo As String
         Conteo = dgvFacturacion.Rows.Count

@@ -334,6 +334,7 @@ Partial Public Class FrmFacturacion2
     Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
 
         Dim txtxctl As TextBox = e.Control
+        RemoveHandler txtxctl.KeyPress, AddressOf validar_Keypress
         AddHandler txtxctl.KeyPress, AddressOf validar_Keypress
         '-------------------Limitar Detalle-----------------------------------'
 

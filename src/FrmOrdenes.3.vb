@@ -169,6 +169,7 @@ Partial Public Class FrmOrdenes
     Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
         ' The cast fails for any column whose editor is not a TextBox.
         Dim tb As TextBox = CType(e.Control, TextBox)
+        RemoveHandler tb.KeyPress, AddressOf validar_Keypress
         AddHandler tb.KeyPress, AddressOf validar_Keypress
 
         Dim lNroElementos As String = dgvFacturacion.Rows.Count

@@ -618,6 +618,7 @@ Partial Public Class FrmOrdenes
     Private Sub dgvCProduccion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
 
         Dim validar As TextBox = CType(e.Control, TextBox)
+        RemoveHandler validar.KeyPress, AddressOf validar_KeypressCP
         AddHandler validar.KeyPress, AddressOf validar_KeypressCP
 
         If VCServicio <> "" Then

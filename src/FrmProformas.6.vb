@@ -118,6 +118,7 @@ Partial Public Class FrmProformas
     Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
 
         Dim tb As TextBox = CType(e.Control, TextBox)
+        RemoveHandler tb.KeyPress, AddressOf validar_Keypress
         AddHandler tb.KeyPress, AddressOf validar_Keypress
 
         Dim cantidadR As String = dgvFacturacion.Rows.Count.ToString

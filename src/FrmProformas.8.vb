@@ -279,6 +279,7 @@ Partial Public Class FrmProformas
 
     Private Sub dgvCProduccion_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvCProduccion.EditingControlShowing
         Dim tb As TextBox = CType(e.Control, TextBox)
+        RemoveHandler tb.KeyPress, AddressOf validar_KeypressCP
         AddHandler tb.KeyPress, AddressOf validar_KeypressCP
         dgvCProduccion_CellEndEdit(sender, Nothing)
     End Sub

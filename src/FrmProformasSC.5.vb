@@ -356,6 +356,7 @@ Partial Public Class FrmProformasSC
 
     Private Sub dgvFacturacion_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvFacturacion.EditingControlShowing
         Dim CAlTexto As TextBox = CType(e.Control, TextBox)
+        RemoveHandler CAlTexto.KeyPress, AddressOf validar_Keypress
         AddHandler CAlTexto.KeyPress, AddressOf validar_Keypress
         Dim VContFac As String
         VContFac = dgvFacturacion.Rows.Count
