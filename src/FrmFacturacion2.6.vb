@@ -446,13 +446,13 @@ Partial Public Class FrmFacturacion2
                 command.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
                 command.Parameters.AddWithValue("@CodServicio", Convert.ToString(codserv))
                 CnxSql.Open()
-                ' A NULL margin reads as an empty string, so txtMGan shows 0. With no matching row
-                ' the scalar is Nothing and ToString throws. The empty catch then leaves txtMGan
-                ' and VCapMargen unchanged. Act_MargenCProduccion writes one value to every row of
-                ' the service, so distinct yields one margin.
-                If String.IsNullOrEmpty(command.ExecuteScalar.ToString) Then
+                ' A NULL margin or no matching row shows 0, marked as loaded like a stored margin.
+                ' Act_MargenCProduccion writes one value to every row of the service, so distinct
+                ' yields one margin.
+                If String.IsNullOrEmpty(Convert.ToString(command.ExecuteScalar())) Then
 
                     VCMargen = Nothing
+                    If txtMGan.Text <> "0" Then VCapMargen = 1
 
                 Else
                     VCMargen = command.ExecuteScalar.ToString

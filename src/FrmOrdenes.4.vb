@@ -429,11 +429,11 @@ Partial Public Class FrmOrdenes
 
                 CnxSql.Open()
 
-                ' A null Margen gives an empty string and margin 0. With no matching row
-                ' ExecuteScalar returns Nothing, ToString throws, and the empty Catch leaves
-                ' txtMGan unchanged.
-                If String.IsNullOrEmpty(cmd.ExecuteScalar().ToString()) Then
+                ' A null Margen or no matching row gives margin 0, marked as loaded like a stored
+                ' margin.
+                If String.IsNullOrEmpty(Convert.ToString(cmd.ExecuteScalar())) Then
                     VMargen = 0.00
+                    If txtMGan.Text <> "0" Then VCapMargen = 1
                 Else
 
                     VMargen = cmd.ExecuteScalar().ToString()

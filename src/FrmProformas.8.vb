@@ -115,10 +115,9 @@ Partial Public Class FrmProformas
             cmd.Parameters.AddWithValue("@CodServicio", Vrow.Cells(5).Value & "")
             CnxSql.Open()
             Dim vmgan As Object = cmd.ExecuteScalar()
-            If vmgan Is Nothing Then Exit Sub
-            ' Marked as loaded, a line's own margin or its 0 alike: typed, txtMGan_TextChanged would
-            ' store it for the line clicked before (Capturarrow).
-            Dim vtexto As String = If(vmgan Is DBNull.Value, 0, CDec(vmgan))
+            ' Marked as loaded, a line's own margin or its 0 alike (also with no cost rows): typed,
+            ' txtMGan_TextChanged would store it for the line clicked before (Capturarrow).
+            Dim vtexto As String = If(vmgan Is Nothing OrElse vmgan Is DBNull.Value, 0, CDec(vmgan))
             If txtMGan.Text <> vtexto Then VCapMargen = 1
             txtMGan.Text = vtexto
         Catch ex As Exception

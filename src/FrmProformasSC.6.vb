@@ -472,12 +472,11 @@ Partial Public Class FrmProformasSC
                 ObjCommand.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
                 ObjCommand.Parameters.AddWithValue("@CodServicio", VServicio & "")
                 CnxSql.Open()
-                ' With no matching row, ExecuteScalar returns Nothing and ToString throws, so the
-                ' Catch leaves txtMGan unchanged. A NULL Margen comes back as DBNull, whose text
-                ' is empty, so the margin becomes 0. The query is run a second time to read the
-                ' value.
-                If String.IsNullOrEmpty(ObjCommand.ExecuteScalar.ToString) Then
+                ' With no matching row or a NULL Margen the margin becomes 0, marked as loaded like
+                ' a stored margin. The query is run a second time to read the value.
+                If String.IsNullOrEmpty(Convert.ToString(ObjCommand.ExecuteScalar())) Then
                     vmgan = 0
+                    If txtMGan.Text <> "0" Then VCapMargen = 1
                 Else
                     vmgan = ObjCommand.ExecuteScalar.ToString
                     VCapMargen = 1

@@ -196,6 +196,17 @@ Public Class FacturacionTests
 
         Assert.AreEqual(" 180.00|90", f.txtMonto.Text & "|" & f.dgvFacturacion.CurrentRow.Cells(7).Value)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where Margen::numeric = 20"))
+        ' A line without costs shows margin 0 and leaves the first line's margin and price as they were.
+        f.dgvFacturacion.CurrentCell = f.dgvFacturacion.Rows(f.dgvFacturacion.NewRowIndex).Cells(4)
+        Teclear(4, "1")
+        Teclear(6, "Sobres")
+        Exec("delete from VTCProduccion where CodServicio = '002'")
+        For Each fila In {0, 1}
+            f.dgvFacturacion.CurrentCell = f.dgvFacturacion.Rows(fila).Cells(6)
+            Raise(f.dgvFacturacion, "OnClick")
+        Next
+        Assert.AreEqual("0|90|180", f.txtMGan.Text & "|" & f.dgvFacturacion.Rows(0).Cells(7).Value & "|" & f.dgvFacturacion.Rows(0).Cells(13).Value)
+        Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where Margen::numeric = 20"))
     End Sub
 
     <Test>
