@@ -19,14 +19,9 @@ Public Class Dialogo_CXPagar
         SqlDa.Fill(SqlDs, "EPagosProveedores")
 
         Dim fc As New CREPagosProv
-        Dim fcAnterior As CREPagosProv = TryCast(Me.CRVCXP.ReportSource, CREPagosProv)
 
         fc.SetDataSource(SqlDs)
-        Me.CRVCXP.ReportSource = fc
-        If fcAnterior IsNot Nothing Then
-            fcAnterior.Close()
-            fcAnterior.Dispose()
-        End If
+        Mostrar_Reporte(Me.CRVCXP, fc)
         Me.CRVCXP.Zoom(85)
     End Sub
 

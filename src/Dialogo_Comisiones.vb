@@ -69,12 +69,7 @@ Public Class Dialogo_Comisiones
             Ti.Text = "Del " & DtpFinicio.Text & " al  " & DtpFfin.Text
 
             F.SetDataSource(Ds)
-            Dim anterior As ReportDocument = TryCast(CRV1.ReportSource, ReportDocument)
-            CRV1.ReportSource = F
-            If anterior IsNot Nothing Then
-                anterior.Close()
-                anterior.Dispose()
-            End If
+            Mostrar_Reporte(CRV1, F)
             CRV1.Zoom(90)
 
 

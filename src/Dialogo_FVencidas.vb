@@ -35,9 +35,7 @@ Public Class Dialogo_FVencidas
         da1.Fill(ds, "FVencidas")
         Dim Rp As New CRFVencidas
         Rp.SetDataSource(ds)
-        Dim anterior As IDisposable = TryCast(CRVFVencidas.ReportSource, IDisposable)
-        CRVFVencidas.ReportSource = Rp
-        If anterior IsNot Nothing Then anterior.Dispose()
+        Mostrar_Reporte(CRVFVencidas, Rp)
     End Sub
 
     Private Sub btncancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancelar.Click

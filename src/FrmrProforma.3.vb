@@ -472,12 +472,7 @@ Partial Public Class FrmrProforma
 
             ' Assigning the report to the viewer is what displays it. Until this line runs, the
             ' viewer keeps its previous report.
-            Dim rptAnterior As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRV1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CRV1.ReportSource = rpt
-            If rptAnterior IsNot Nothing AndAlso rptAnterior IsNot rpt Then
-                rptAnterior.Close()
-                rptAnterior.Dispose()
-            End If
+            Mostrar_Reporte(CRV1, rpt)
 
         Else
             ' This is shown when no detail font size was entered; the report is left unchanged.

@@ -5,6 +5,18 @@ Imports System.Data.SqlClient
 ''' </summary>
 Module funciones
     ''' <summary>
+    ''' Shows reporte in visor and closes the report it showed before, so that printing again does not
+    ''' pile up report jobs.
+    ''' </summary>
+    Public Sub Mostrar_Reporte(ByVal visor As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal reporte As CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Dim anterior = TryCast(visor.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        visor.ReportSource = reporte
+        If anterior IsNot Nothing AndAlso anterior IsNot reporte Then
+            anterior.Close()
+            anterior.Dispose()
+        End If
+    End Sub
+    ''' <summary>
     ''' Binds the header of document serie/numero (its seller's name as Vendedor) to the order forms' fields,
     ''' in this order: notes, commission, seller, client code, description. With no such document the
     ''' fields are only unbound.
