@@ -84,7 +84,7 @@ Public Class Dialogo_BComprobacion
 
 
             reporteE.SetDataSource(Ds)
-            CRVMCtas.ReportSource = reporteE
+            Mostrar_Reporte(CRVMCtas, reporteE)
             CRVMCtas.Zoom(90)
 
         End If

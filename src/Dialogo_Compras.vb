@@ -20,7 +20,7 @@ Public Class Dialogo_Compras
             Dim fc As New CRFacturaComprasM
 
             fc.SetDataSource(SqlDs)
-            Me.CRVFComp.ReportSource = fc
+            Mostrar_Reporte(Me.CRVFComp, fc)
             Me.CRVFComp.Zoom(85)
         End If
     End Sub

@@ -20,7 +20,7 @@ Public Class Dialogo_LibroDiario
             da.Fill(ds, "CTLibroDiario")
             Dim crReporte As New CRLibroDiario
             crReporte.SetDataSource(ds)
-            CRVMCtas.ReportSource = crReporte
+            Mostrar_Reporte(CRVMCtas, crReporte)
             CRVMCtas.Zoom(Convert.ToInt32(80))
         End If
     End Sub

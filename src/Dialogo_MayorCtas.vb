@@ -29,7 +29,7 @@ Public Class Dialogo_MayorCtas
             da.Fill(ds, "CTMayorCta")
             Dim crReporte As New CRMayorCtas
             crReporte.SetDataSource(ds)
-            CRVMCtas.ReportSource = crReporte
+            Mostrar_Reporte(CRVMCtas, crReporte)
             CRVMCtas.Zoom(Convert.ToInt32(80))
         Else 
             MsgBox("Favor seleccione la cuenta", MsgBoxStyle.Information, "LANVELIA")

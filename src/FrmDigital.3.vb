@@ -360,7 +360,7 @@ Partial Public Class FrmDigital
             Reporte.Subreports(0).SetDataSource(DS2)
             Reporte.Subreports(1).SetDataSource(DS3)
             Reporte.Refresh()
-            FrmECuentasC.CRVResumenDC.ReportSource = Reporte
+            Mostrar_Reporte(FrmECuentasC.CRVResumenDC, Reporte)
             FrmECuentasC.CRVResumenDC.Zoom(80)
             ' OVendedores and OTrabajo get the orders title; every other type gets the remissions
             ' title.

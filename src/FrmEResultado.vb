@@ -30,7 +30,7 @@ Public Class FrmEResultado
         txtempresa.Text = NEmpresa
 
         crystalr.SetDataSource(ds2)
-        CRVER.ReportSource = crystalr
+        Mostrar_Reporte(CRVER, crystalr)
         CRVER.Zoom(90)
     End Sub
 

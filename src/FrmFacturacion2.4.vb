@@ -361,7 +361,7 @@ Partial Public Class FrmFacturacion2
                 conexion.FocusTxtFactura = 0
                 Me.Close()
                 conexion.ISCTipoRegistro = "Factura"
-                FrmrProforma.CRV1.ReportSource = rptDoc
+                Mostrar_Reporte(FrmrProforma.CRV1, rptDoc)
                 FrmrProforma.Text = "Impresión Factura"
                 FrmrProforma.Show()
             Else

@@ -21,7 +21,7 @@ Public Class FrmICheques
 
         cr = New CRCBDFCord()
         cr.SetDataSource(ds)
-        CRV1.ReportSource = cr
+        Mostrar_Reporte(CRV1, cr)
         CRV1.Zoom(Convert.ToInt32(80))
     End Sub
 

@@ -366,7 +366,7 @@ Partial Public Class FrmOrdenes
             reporte.Subreports.Item(1).SetDataSource(dataSet3)
             reporte.Refresh()
 
-            FrmECuentasC.CRVResumenDC.ReportSource = reporte
+            Mostrar_Reporte(FrmECuentasC.CRVResumenDC, reporte)
             FrmECuentasC.CRVResumenDC.Zoom(Convert.ToInt32(80))
             If cbTipoRegistro.Text = "OVendedores" Or cbTipoRegistro.Text = "OTrabajo" Then
                 FrmECuentasC.Text = "Estados de Cuentas Ordenes"

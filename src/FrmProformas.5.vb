@@ -170,7 +170,7 @@ Partial Public Class FrmProformas
                 End If
                 conexion.FocusTxtFactura = 0
                 Close()
-                FrmrProforma.CRV1.ReportSource = CRVentas
+                Mostrar_Reporte(FrmrProforma.CRV1, CRVentas)
                 FrmrProforma.txtTDescrip.Text = VLTFuente
                 ' Epson is selected before Imprimir_FuenteAC, which applies the size placed in
                 ' txtTDescrip.

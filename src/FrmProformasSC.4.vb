@@ -432,7 +432,7 @@ Partial Public Class FrmProformasSC
                 If Me IsNot Nothing Then Me.Close() 'cierra el formulario actual
                 FocusTxtFactura = 0
                 Me.Close()
-                FrmrProforma.CRV1.ReportSource = CR
+                Mostrar_Reporte(FrmrProforma.CRV1, CR)
                 ISCTipoRegistro = "Proforma"
                 FrmrProforma.Show()
             Else

@@ -220,7 +220,7 @@ Public Class FrmVales
         Rptd.SetDataSource(ds)
 
 
-        FRVRep.CRV1.ReportSource = Rptd
+        Mostrar_Reporte(FRVRep.CRV1, Rptd)
         FRVRep.CRV1.Zoom(90)
         FRVRep.Show()
     End Sub

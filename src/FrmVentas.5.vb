@@ -194,7 +194,7 @@ Partial Public Class FrmVentas
         da.Fill(ds, "VTLFacturas")
         Dim Rptd As ReportDocument = New CRResumenVentas
         Rptd.SetDataSource(ds)
-        FRVRep.CRV1.ReportSource = Rptd
+        Mostrar_Reporte(FRVRep.CRV1, Rptd)
         FRVRep.CRV1.Zoom(90)
         FRVRep.Show()
     End Sub
@@ -210,7 +210,7 @@ Partial Public Class FrmVentas
         Next
         Dim Rptd As ReportDocument = New CRResumenDetalle
         Rptd.SetDataSource(ds)
-        FRVRep.CRV1.ReportSource = Rptd
+        Mostrar_Reporte(FRVRep.CRV1, Rptd)
         FRVRep.CRV1.Zoom(90)
         FRVRep.Show()
     End Sub

@@ -428,7 +428,7 @@ Partial Public Class FrmrProforma
         ' The DataSet table is named VTIFactura, the name the report binds to. The data is
         ' attached only after all font and suppression changes.
         Rpt.SetDataSource(ds)
-        CRV1.ReportSource = Rpt
+        Mostrar_Reporte(CRV1, Rpt)
         ' Opens at 50 percent so the whole page fits in the viewer.
         CRV1.Zoom(50)
 

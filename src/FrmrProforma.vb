@@ -511,7 +511,7 @@ Partial Public Class FrmrProforma
 
 
             ' Assigning ReportSource shows the finished report in the viewer.
-            CRV1.ReportSource = oRD
+            Mostrar_Reporte(CRV1, oRD)
 
         Else
             MsgBox("Favor detallar el Tamaño", vbInformation, "LANVELIA")
@@ -616,7 +616,7 @@ Partial Public Class FrmrProforma
 
         oRD.SetDataSource(VLDSDetalle)
 
-        CRV1.ReportSource = oRD
+        Mostrar_Reporte(CRV1, oRD)
     End Sub
 
     Private Sub btnSTotal_Click(sender As Object, e As EventArgs) Handles btnSTotal.Click
