@@ -2,6 +2,8 @@ Imports System.Data.SqlClient
 Partial Public Class FrmFacturacion2
     Inherits System.Windows.Forms.Form
 
+    Private FacturaGuardada As Boolean
+
     Private Function Calculos() As Double
         VSubTotal = 0
         VIVA = 0
@@ -186,17 +188,18 @@ Partial Public Class FrmFacturacion2
             Try
                 conexion.CnxSql.Open()
                 cmd.ExecuteNonQuery()
+                FacturaGuardada = True
                 MsgBox(cbTipoRegistro.Text + "Agregada satisfactoriamente", MsgBoxStyle.OkOnly, "LANVELIA")
                 ' The connection is closed before the follow-up saves, so each of them can open a
                 ' connection again.
                 If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()
                 ' Old detail lines for this number are deleted before the lines are written again,
                 ' so saving an existing invoice again does not duplicate them. These steps run
-                ' only if the header procedure did not raise a SqlException.
+                ' only if the header procedure did not fail.
                 Eliminar_DFacturacion()
                 Guardar_Detalle()
                 Guardar_CProduccion()
-            Catch ex As SqlException
+            Catch ex As Exception
                 MsgBox("Verificar que los datos sean correctos", MsgBoxStyle.Information, "LANVELIA")
                 If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()
             End Try
@@ -296,7 +299,9 @@ Partial Public Class FrmFacturacion2
                 ' ISCERRAR 1 marks the invoice as kept before the form closes.
                 ISCERRAR = 1
                 dgvFacturacion.Focus()
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
                 conexion.FocusTxtFactura = 0
                 Me.Close()
                 FrmVentas.Show()
@@ -321,7 +326,9 @@ Partial Public Class FrmFacturacion2
                 ISCERRAR = 1
                 dgvFacturacion.Focus()
                 ' The invoice is saved first so that the report query below finds its rows.
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
                 If cbTipoRegistro.Text = "Remisiones Servicios" Then
                     ' CInt keeps the concatenated number numeric. Types other than these two leave
                     ' the query empty.

@@ -71,7 +71,9 @@ Partial Public Class FrmProformas
                 ' deleting its header.
                 ISCERRAR = 1
                 dgvFacturacion.Focus()
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
 
 
                 ' The query runs after Guardar_Facturas so it reads the rows just saved. It is

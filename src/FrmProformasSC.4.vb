@@ -3,6 +3,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmProformasSC
     Inherits System.Windows.Forms.Form
 
+    Private FacturaGuardada As Boolean
+
     ''' <summary>
     ''' Callers use the totals left in the fields and text boxes, not the return value. Every
     ''' line-item cell read here must hold a number, or CDec throws.
@@ -206,6 +208,7 @@ Partial Public Class FrmProformasSC
             Try
                 CnxSql.Open()
                 Cmd.ExecuteNonQuery()
+                FacturaGuardada = True
                 ' The header is committed before its lines are deleted and rewritten. If a later
                 ' step fails, the header stays saved.
                 MsgBox(cbTipoRegistro.Text & "Agregada satisfactoriamente", vbOKOnly, "SAIS")
@@ -218,7 +221,7 @@ Partial Public Class FrmProformasSC
                 'GuardarDetallesFACTURA
                 Guardar_Detalle()
 
-            Catch ex As SqlException
+            Catch ex As Exception
                 MsgBox("Verificar que los datos sean correctos", vbInformation, "SAIS")
                 If CnxSql.State = ConnectionState.Open Then
                     CnxSql.Close()
@@ -345,7 +348,9 @@ Partial Public Class FrmProformasSC
                 End If
                 ISCERRAR = 1
                 dgvFacturacion.Focus()
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
                 FocusTxtFactura = 0
                 Me.Close()
                 FrmVentas.Show()
@@ -373,7 +378,9 @@ Partial Public Class FrmProformasSC
                 End If
                 ISCERRAR = 1
                 dgvFacturacion.Focus()
+                FacturaGuardada = False
                 Guardar_Facturas()
+                If Not FacturaGuardada Then Exit Sub
 
 
                 'declaracion de variable Selectfactura para filtrar los datos  

@@ -345,6 +345,16 @@ Public Class ProformasTests
     End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
+    Public Sub GuardadoFallidoDejaLaProformaAbierta(editor As String)
+        Dim f = AbrirEditor(editor)
+        Llenar(Caja(f, "cbvendedor"), Caja(f, "cbcliente"), Caja(f, "dgvFacturacion"))
+        Caja(f, "txtDescuento").Text = ""
+        CollectionAssert.Contains(Answer(Sub() CType(Caja(f, "btimprimir"), Button).PerformClick()), "Verificar que los datos sean correctos")
+        Assert.IsTrue(f.Visible, "the proforma stays open")
+        Assert.AreEqual(0L, Scalar("select count(*) from VTFactura"))
+    End Sub
+    <TestCase("FrmProformas")>
+    <TestCase("FrmProformasSC")>
     Public Sub MontoGrandeConservaLosCentavos(editor As String)
         Dim f = AbrirEditor(editor)
         Dim grid As DataGridView = Caja(f, "dgvFacturacion")
