@@ -306,10 +306,9 @@ Partial Public Class FrmFacturacion
             End If
 
         Catch exSql As SqlException
-            ' Other exceptions reach the empty Catch below and are ignored, leaving columns and
-            ' totals as they were.
             MsgBox(exSql.Message.ToString)
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
 
     End Sub

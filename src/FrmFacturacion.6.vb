@@ -84,6 +84,7 @@ Partial Public Class FrmFacturacion
         Catch ex1 As SqlException
             MsgBox(ex1.Message.ToString)
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
 

@@ -187,6 +187,7 @@ Partial Public Class FrmFacturacion2
             MsgBox(ex1.Message.ToString)
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
 

@@ -86,6 +86,7 @@ Partial Public Class FrmProformas
         Catch ex2 As SqlException
             MsgBox(ex2.Message.ToString)
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
     End Sub
 

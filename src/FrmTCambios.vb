@@ -63,6 +63,7 @@ Public Class FrmTCambios
             MsgBox(ex.Message.ToString)
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
 
     End Sub
