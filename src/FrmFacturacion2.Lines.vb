@@ -247,13 +247,13 @@ Partial Public Class FrmFacturacion2
         For Each fila As DataGridViewRow In dgvFacturacion.Rows
             ' Rows whose column 1 is Nothing are not saved.
             If fila.Cells(1).Value IsNot Nothing Then
-                Dim CodigoServicio As String = ""
+                Dim Cantidad As String = ""
                 ' When column 4 is DBNull, the insert leaves out the Cantidad column.
                 If fila.Cells(4).Value Is DBNull.Value Then
-                    CodigoServicio = ""
+                    Cantidad = ""
                     lsql = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,SubTotal) values  ('NA',@NoFactura,@CodProducto,@CodServicio,@NombreS,@Precio,@SubTotal)"
                 Else
-                    CodigoServicio = fila.Cells(4).Value
+                    Cantidad = fila.Cells(4).Value
                     lsql = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,Cantidad,CodServicio,NombreS,Precio,SubTotal) values  ('NA',@NoFactura,@CodProducto,@Cantidad,@CodServicio,@NombreS,@Precio,@SubTotal)"
                 End If
                 Dim cm As New SqlClient.SqlCommand(cn)
@@ -267,7 +267,7 @@ Partial Public Class FrmFacturacion2
                     cm.Parameters.AddWithValue("@NoFactura", CStr(Val(txtfactura.Text)))
                     ' Appending "" turns a Nothing cell into an empty string.
                     cm.Parameters.AddWithValue("@CodProducto", fila.Cells(3).Value & "")
-                    cm.Parameters.AddWithValue("@Cantidad", Trim(CodigoServicio))
+                    cm.Parameters.AddWithValue("@Cantidad", Trim(Cantidad))
                     cm.Parameters.AddWithValue("@CodServicio", fila.Cells(5).Value & "")
                     cm.Parameters.AddWithValue("@NombreS", fila.Cells(6).Value & "")
                     cm.Parameters.AddWithValue("@Precio", fila.Cells(7).Value & "")

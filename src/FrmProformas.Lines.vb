@@ -12,12 +12,12 @@ Partial Public Class FrmProformas
         ' in part.
         For Each row As DataGridViewRow In dgvFacturacion.Rows
             If row.Cells(1).Value IsNot Nothing Then
-                Dim ProductoAdd As String = ""
+                Dim Cantidad As String = ""
                 ' When the quantity cell (4) is DBNull, the Cantidad column is left out of the
                 ' insert. The @Cantidad parameter is still added below, and this query does not
                 ' reference it.
                 If row.Cells(4).Value Is System.DBNull.Value Then
-                    ProductoAdd = ""
+                    Cantidad = ""
                     ' The number typed in txtfactura is used unless VSiexisteR is at least as
                     ' large, in which case all lines are filed under VSiexisteR.
                     If VSiexisteR >= Val(txtfactura.Text) Then
@@ -26,7 +26,7 @@ Partial Public Class FrmProformas
                         consulta = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,SubTotal) values  ('" & "PR" & "','" & Val(txtfactura.Text) & "',@CodProducto,@CodServicio,@NombreS,@Precio,@SubTotal)"
                     End If
                 Else
-                    ProductoAdd = row.Cells(4).Value
+                    Cantidad = row.Cells(4).Value
                     If VSiexisteR >= Val(txtfactura.Text) Then
                         consulta = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,Cantidad,CodServicio,NombreS,Precio,SubTotal) values  ('" & "PR" & "','" & VSiexisteR & "',@CodProducto,@Cantidad,@CodServicio,@NombreS,@Precio,@SubTotal)"
                     Else
@@ -40,7 +40,7 @@ Partial Public Class FrmProformas
                     ' Cell map: 3 product, 4 quantity, 5 service code, 6 name, 7 unit price, 13
                     ' line subtotal. All values are sent as strings.
                     cmd.Parameters.AddWithValue("@CodProducto", Convert.ToString(row.Cells(3).Value))
-                    cmd.Parameters.AddWithValue("@Cantidad", Trim(ProductoAdd))
+                    cmd.Parameters.AddWithValue("@Cantidad", Trim(Cantidad))
                     cmd.Parameters.AddWithValue("@CodServicio", Convert.ToString(row.Cells(5).Value))
                     cmd.Parameters.AddWithValue("@NombreS", Convert.ToString(row.Cells(6).Value))
                     cmd.Parameters.AddWithValue("@Precio", Convert.ToString(row.Cells(7).Value))

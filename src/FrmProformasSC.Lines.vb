@@ -255,14 +255,14 @@ Partial Public Class FrmProformasSC
         For Each orow As DataGridViewRow In dgvFacturacion.Rows
             ' Rows whose column 1 is empty are skipped.
             If Not orow.Cells(1).Value Is Nothing Then
-                Dim FechaCreacion As String = ""
+                Dim Cantidad As String = ""
                 ' When column 4 is empty, the Cantidad column is left out of the insert. Otherwise
                 ' its text is stored as Cantidad.
                 If orow.Cells(4).Value Is DBNull.Value Then
-                    FechaCreacion = ""
+                    Cantidad = ""
                     Vsql = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,CodServicio,NombreS,Precio,SubTotal) values  (" & "'" & "PR" & "',@NoFactura,@CodProducto,@CodServicio,@NombreS,@Precio,@SubTotal)"
                 Else
-                    FechaCreacion = CType(orow.Cells(4).Value, String)
+                    Cantidad = orow.Cells(4).Value
                     Vsql = "insert into VTDetalleFactura(Serie,NoFactura,CodProducto,Cantidad,CodServicio,NombreS,Precio,SubTotal) values  (" & "'" & "PR" & "',@NoFactura,@CodProducto,@Cantidad,@CodServicio,@NombreS,@Precio,@SubTotal)"
                 End If
 
@@ -274,7 +274,7 @@ Partial Public Class FrmProformasSC
                     ' there is none.
                     cmdEjecutor.Parameters.AddWithValue("@NoFactura", CStr(Val(Me.txtfactura.Text)))
                     cmdEjecutor.Parameters.AddWithValue("@CodProducto", "" & orow.Cells(3).Value)
-                    cmdEjecutor.Parameters.AddWithValue("@Cantidad", Trim(FechaCreacion))
+                    cmdEjecutor.Parameters.AddWithValue("@Cantidad", Trim(Cantidad))
                     cmdEjecutor.Parameters.AddWithValue("@CodServicio", "" & orow.Cells(5).Value)
                     cmdEjecutor.Parameters.AddWithValue("@NombreS", "" & orow.Cells(6).Value)
                     cmdEjecutor.Parameters.AddWithValue("@Precio", "" & orow.Cells(7).Value)
