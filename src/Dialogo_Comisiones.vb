@@ -41,14 +41,14 @@ Public Class Dialogo_Comisiones
 
                 ' The percentage is divided by 100, so 5 becomes 0.05 and a payment of 1000 earns
                 ' 50. Non-numeric text is rejected above.
-                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & CType(porcentaje / 100, Decimal) & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
+                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & porcentaje / 100 & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
                    "(FechaCobro >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and " &
                    "(FechaCobro <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) " &
                    "and Vendedor = @Vendedor" &
                    " and Serie = 'NA' and Tipo='Facturacion'"
             Else
 
-                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & CType(porcentaje / 100, Decimal) & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
+                sql = "select FechaFactura,Serie,Registro,Vendedor,Cliente,MFactura,FechaCobro,NoRecibo,MontoCobro,MontoCobro * '" & porcentaje / 100 & "' as Comision, CodEmpleado,Tipo from Cobro_Comisiones where " &
                   "(FechaCobro >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and " &
                   "(FechaCobro <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) " &
                   "and Vendedor = @Vendedor" &

@@ -367,7 +367,7 @@ Partial Public Class FrmOrdenes
             reporte.Refresh()
 
             Mostrar_Reporte(FrmECuentasC.CRVResumenDC, reporte)
-            FrmECuentasC.CRVResumenDC.Zoom(Convert.ToInt32(80))
+            FrmECuentasC.CRVResumenDC.Zoom(80)
             If cbTipoRegistro.Text = "OVendedores" Or cbTipoRegistro.Text = "OTrabajo" Then
                 FrmECuentasC.Text = "Estados de Cuentas Ordenes"
             Else
