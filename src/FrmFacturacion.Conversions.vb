@@ -183,7 +183,7 @@ Partial Public Class FrmFacturacion
             Cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-            MsgBox("Mensaje: " & If(TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2627, "La Factura digitada ya existe", ex.Message))
+            MsgBox(Mensaje_Traslado(ex))
             VLIsExiste = 1
         Finally
             Cmd.Connection.Close()

@@ -249,7 +249,7 @@ Partial Public Class FrmProformasSC
             adoCommand.Connection.Open()
             adoCommand.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox("Mensaje: " & If(TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2627, "La Factura digitada ya existe", ex.Message))
+            MsgBox(Mensaje_Traslado(ex))
             VLIsExiste = 1
         Finally
             ' Runs on failure too, so the connection is closed even when the insert throws.

@@ -16,6 +16,16 @@ Module funciones
             anterior.Dispose()
         End If
     End Sub
+
+    ''' <summary>
+    ''' What a failed copy of a document tells the user: a number already taken (key violation 2627)
+    ''' as an existing invoice, any other error as it is.
+    ''' </summary>
+    Public Function Mensaje_Traslado(ByVal ex As Exception) As String
+        Dim errorSql = TryCast(ex, SqlException)
+        Return "Mensaje: " & If(errorSql IsNot Nothing AndAlso errorSql.Number = 2627, "La Factura digitada ya existe", ex.Message)
+    End Function
+
     ''' <summary>
     ''' Binds the header of document serie/numero (its seller's name as Vendedor) to the order forms' fields,
     ''' in this order: notes, commission, seller, client code, description. With no such document the
