@@ -36,11 +36,12 @@ Public Class FrmEResultado
 
     Private Sub DtpFinicio_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtpFinicio.ValueChanged
 
-        ' A start date after the end date is rejected and reset to today. Setting Value raises this
-        ' event again. (Value, not Text: Mono's picker reads Text only in its own short format.)
+        ' A start date after the end date is rejected and reset to today, or to the end date when
+        ' that lies in the past. Setting Value raises this event again. (Value, not Text: Mono's
+        ' picker reads Text only in its own short format.)
         If CDate(DtpFinicio.Text) > CDate(DtpFfin.Text) Then
             MsgBox("Rango Invalido", MsgBoxStyle.Information, "LANVELIA")
-            DtpFinicio.Value = Now
+            DtpFinicio.Value = If(DtpFfin.Value < Now, DtpFfin.Value, Now)
         End If
 
     End Sub

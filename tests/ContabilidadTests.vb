@@ -108,6 +108,9 @@ Public Class ContabilidadTests
         Assert.AreEqual(Today, f.DtpFinicio.Value.Date)
         f.DtpFinicio.Value = #1/1/2026#
         f.DtpFfin.Value = #2/28/2026#
+        CollectionAssert.AreEqual({"Rango Invalido"}, Answer(Sub() f.DtpFinicio.Value = #3/15/2026#))
+        Assert.AreEqual(#2/28/2026#, f.DtpFinicio.Value.Date)
+        f.DtpFinicio.Value = #1/1/2026#
         f.btnaceptar.PerformClick()
         Assert.AreEqual("Del 1/1/2026 al  28/2/2026", Texto(f.CRVER, "txtfechas"))
         CollectionAssert.AreEquivalent({"4101 Ingreso 1500", "6101 Gasto 300"},
