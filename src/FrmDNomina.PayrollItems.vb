@@ -139,8 +139,10 @@ Partial Public Class FrmDNomina
 
     Private Sub txtHNLaboradas_TextChanged(sender As Object, e As EventArgs) Handles txtHNLaboradas.TextChanged
         ' This adds the current value onto the running total already in txtHNALaboradas rather
-        ' than replacing it.
-        txtHNALaboradas.Text = Val(txtHNALaboradas.Text) + Val(txtHNLaboradas.Text)
+        ' than replacing it; the value added before (kept in Tag) comes off first, so each
+        ' keystroke does not add again.
+        txtHNALaboradas.Text = Val(txtHNALaboradas.Text) - Val(txtHNLaboradas.Tag & "") + Val(txtHNLaboradas.Text)
+        txtHNLaboradas.Tag = txtHNLaboradas.Text
     End Sub
 
 

@@ -56,6 +56,9 @@ Public Class NominaTests
         Assert.AreEqual(" 8,000.00", detalle.txtTDevengado.Text)
         detalle.txt2INSS.Text = "420"
         Assert.AreEqual(7580D, CDec(detalle.txtNCobrar.Text))
+        detalle.txtHNLaboradas.Text = "1"
+        detalle.txtHNLaboradas.Text = "12"
+        Assert.AreEqual("12", detalle.txtHNALaboradas.Text)
     End Sub
 
     <Test>
