@@ -15,13 +15,12 @@ Public Class FrmRClasificacion
                 cmd.Connection.Open()
                 cmd.ExecuteNonQuery()
                 MsgBox("Clasificación agregado satisfactoriamente", MsgBoxStyle.OkOnly, "LANVELIA")
+                ' Only a saved classification closes the window; after a failure the entries stay.
+                Close()
             Catch ex As Exception
                 MsgBox("query: " & vbCrLf & ex.Message)
             Finally
-                ' Runs after success and after failure alike, so the window closes even when the
-                ' insert fails and the entered values are lost.
                 cmd.Connection.Close()
-                Close()
             End Try
         Else
             MsgBox("Favor revisar campos requeridos")
