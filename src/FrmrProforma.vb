@@ -602,13 +602,16 @@ Partial Public Class FrmrProforma
                 If Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.FieldObject _
                 Or Celda.Kind = CrystalDecisions.[Shared].ReportObjectKind.TextObject Then
 
-                    'Obtengo el tamaño de la letra a cambiar 
-                    Dim nSize As Integer = CInt(txtTDescrip.Text)
+                    ' An empty size box keeps the report's fonts, as the other print handlers do.
+                    If txtTDescrip.Text <> "" Then
+                        'Obtengo el tamaño de la letra a cambiar 
+                        Dim nSize As Integer = CInt(txtTDescrip.Text)
 
-                    Me.Label1.Font = New Font("Calibri", nSize, FontStyle.Regular)
+                        Me.Label1.Font = New Font("Calibri", nSize, FontStyle.Regular)
 
-                    'Asigno las nuevas fuentes al report. 
-                    Celda.Font.Size = Me.Label1.Size
+                        'Asigno las nuevas fuentes al report. 
+                        Celda.ApplyFont(Me.Label1.Font)
+                    End If
                 End If
                 Celda = Nothing
             Next
