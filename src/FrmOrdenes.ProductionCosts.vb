@@ -415,7 +415,7 @@ Partial Public Class FrmOrdenes
         Dim VMargen As Decimal = 0.00
         Dim row As DataGridViewRow = dgvFacturacion.CurrentRow
 
-        If CType(row.Cells(5).Value, String) IsNot DBNull.Value Then
+        If row.Cells(5).Value IsNot DBNull.Value Then
             Dim VCodServicio As String = CType(row.Cells(5).Value, String)
 
             Dim Query = "select distinct Margen from VTCProduccion where NoFactura = @NoFactura and CodServicio = @CodServicio"
