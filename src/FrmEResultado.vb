@@ -50,7 +50,8 @@ Public Class FrmEResultado
 
         If CDate(DtpFinicio.Text) > CDate(DtpFfin.Text) Then
             MsgBox("Rango Invalido", MsgBoxStyle.Information, "LANVELIA")
-            DtpFfin.Value = Now
+            ' Today, or the start date when that lies ahead, as the start's check does.
+            DtpFfin.Value = If(DtpFinicio.Value > Now, DtpFinicio.Value, Now)
         End If
 
     End Sub

@@ -110,7 +110,12 @@ Public Class ContabilidadTests
         f.DtpFfin.Value = #2/28/2026#
         CollectionAssert.AreEqual({"Rango Invalido"}, Answer(Sub() f.DtpFinicio.Value = #3/15/2026#))
         Assert.AreEqual(#2/28/2026#, f.DtpFinicio.Value.Date)
+        f.DtpFfin.Value = Today.AddDays(10)
+        f.DtpFinicio.Value = Today.AddDays(5)
+        CollectionAssert.AreEqual({"Rango Invalido"}, Answer(Sub() f.DtpFfin.Value = Today.AddDays(2)))
+        Assert.AreEqual(Today.AddDays(5), f.DtpFfin.Value.Date)
         f.DtpFinicio.Value = #1/1/2026#
+        f.DtpFfin.Value = #2/28/2026#
         f.btnaceptar.PerformClick()
         Assert.AreEqual("Del 1/1/2026 al  28/2/2026", Texto(f.CRVER, "txtfechas"))
         CollectionAssert.AreEquivalent({"4101 Ingreso 1500", "6101 Gasto 300"},
