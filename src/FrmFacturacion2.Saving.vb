@@ -278,6 +278,7 @@ Partial Public Class FrmFacturacion2
                 If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()
             Catch ex As Exception
                 MsgBox("Verifique que los datos esten correctos" & ex.Message)
+                If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()
             End Try
         Next
     End Sub
@@ -330,10 +331,10 @@ Partial Public Class FrmFacturacion2
                 Guardar_Facturas()
                 If Not FacturaGuardada Then Exit Sub
                 If cbTipoRegistro.Text = "Remisiones Servicios" Then
-                    ' CInt keeps the concatenated number numeric. Types other than these two leave
-                    ' the query empty.
+                    ' CInt keeps the concatenated number numeric. Every other type (Facturacion,
+                    ' Proformas) prints its series' document of CTipo Facturacion.
                     vconsulta = "Select * from VTIFactura where Registro ='" & CInt(txtfactura.Text) & "' and Serie =@Serie and CTipo='Remision' "
-                ElseIf cbTipoRegistro.Text = "Facturacion" Then
+                Else
                     vconsulta = "Select * from VTIFactura where Registro ='" & CInt(txtfactura.Text) & "' and Serie =@Serie and CTipo='Facturacion' "
                 End If
                 Dim SqlDataAdapter = New SqlDataAdapter(vconsulta, conexion.Cnx)

@@ -150,10 +150,13 @@ Partial Public Class FrmProformasSC
             CnxSql.Close()
         End If
         Dim Sqlfac As String = ""
-        ' Only the "Proformas" type builds a query. With any other type the command text stays
-        ' empty and Fill throws.
+        ' Only the "Proformas" type builds a query; with any other type nothing is loaded, as in
+        ' FrmFacturacion2.
         If Trim(cbTipoRegistro.Text) = "Proformas" Then
             Sqlfac = "select *,Nombres + ' ' + Apellidos as Vendedor from  dbo.VTFactura INNER JOIN dbo.NMEmpleados ON dbo.VTFactura.CodVendedor = dbo.NMEmpleados.CodEmpleado where Serie=@Serie  and NoFactura= @NoFactura"
+        End If
+        If Sqlfac = "" Then
+            Exit Sub
         End If
         Dim Adp As New SqlDataAdapter(Sqlfac, Cnx)
         Adp.SelectCommand.Parameters.AddWithValue("@Serie", cbserie.Text)

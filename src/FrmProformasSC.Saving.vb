@@ -321,6 +321,9 @@ Partial Public Class FrmProformasSC
                 End If
             Catch ex As Exception
                 MsgBox("Verifique que los datos esten correctos" & ex.Message)
+                If CnxSql.State = ConnectionState.Open Then
+                    CnxSql.Close()
+                End If
             End Try
         Next
     End Sub
@@ -386,7 +389,7 @@ Partial Public Class FrmProformasSC
                 'declaracion de variable Selectfactura para filtrar los datos  
                 If cbTipoRegistro.Text = "Remisiones Servicios" Then
                     Query = "Select * from VTIFactura where Registro =@Registro and Serie =@Serie and CTipo='Remision' "
-                ElseIf cbTipoRegistro.Text = "Proformas" Then
+                Else
                     Query = "Select * from VTIFactura where Registro =@Registro and Serie =@Serie and CTipo='Facturacion' "
                 End If
                 Dim ad As New SqlDataAdapter(Query, Cnx) 'llenado de datos
