@@ -257,6 +257,8 @@ Partial Public Class FrmProformas
             End If
 
         Catch ex As Exception
+            ' A failed check refuses, as in FrmrProforma, rather than keep an earlier grant.
+            VFrmEstadoVT = 1
             MsgBox("query: " & vbCrLf & ex.Message)
         Finally
             cmd.Connection.Close()
