@@ -106,7 +106,7 @@ Partial Public Class FrmDigital
     ''' below Rows.Count or the row indexer throws.
     ''' </summary>
     Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvFacturacion.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And ItemServicio + 1 < dgvFacturacion.RowCount Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
         End If
@@ -143,7 +143,7 @@ Partial Public Class FrmDigital
     End Sub
 
     Private Sub dgvFacturacion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvFacturacion.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(13) And ItemServicio + 1 < dgvFacturacion.RowCount Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
         End If

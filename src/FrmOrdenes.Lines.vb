@@ -102,9 +102,9 @@ Partial Public Class FrmOrdenes
         Next r
     End Sub
     Private Sub dgvFacturacion_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvFacturacion.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And ItemServicio + 1 < dgvFacturacion.RowCount Then
             ' Enter moves to column 4 of the row after ItemServicio, so ItemServicio must hold the
-            ' current row index and a next row must exist.
+            ' current row index; on the last row Enter stays where it is.
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
         End If
@@ -143,7 +143,7 @@ Partial Public Class FrmOrdenes
         End If
     End Sub
     Private Sub dgvFacturacion_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles dgvFacturacion.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(13) And ItemServicio + 1 < dgvFacturacion.RowCount Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
 

@@ -56,7 +56,7 @@ Partial Public Class FrmProformas
         Next
     End Sub
     Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvFacturacion.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And ItemServicio + 1 < dgvFacturacion.RowCount Then
             ' Enter moves editing to the quantity cell of the row after ItemServicio.
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
@@ -93,7 +93,7 @@ Partial Public Class FrmProformas
 
     End Sub
     Private Sub dgvFacturacion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvFacturacion.KeyPress
-        If e.KeyChar = ChrW(Keys.Enter) Then
+        If e.KeyChar = ChrW(Keys.Enter) And ItemServicio + 1 < dgvFacturacion.RowCount Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
         End If

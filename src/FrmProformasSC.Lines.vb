@@ -293,7 +293,7 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub dgvFacturacion_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvFacturacion.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And ItemServicio + 1 < dgvFacturacion.RowCount Then
             ' Enter moves editing to column 4 of the row after the last clicked or edited row.
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
@@ -329,7 +329,7 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub dgvFacturacion_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvFacturacion.KeyPress
-        If e.KeyChar = Chr(Keys.Enter) Then
+        If e.KeyChar = Chr(Keys.Enter) And ItemServicio + 1 < dgvFacturacion.RowCount Then
             dgvFacturacion.CurrentCell = dgvFacturacion.Rows(ItemServicio + 1).Cells(4)
             dgvFacturacion.BeginEdit(True)
         End If

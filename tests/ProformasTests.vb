@@ -120,6 +120,10 @@ Public Class ProformasTests
         Forms.MDIControl.NProformaSCToolStripMenuItem.PerformClick()
         Dim f = Forms.FrmProformasSC
         Llenar(f.cbvendedor, f.cbcliente, f.dgvFacturacion)
+        ' Enter on the last row has no row to go to.
+        Raise(f.dgvFacturacion, "OnCellClick", New DataGridViewCellEventArgs(4, f.dgvFacturacion.NewRowIndex))
+        Raise(f.dgvFacturacion, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Raise(f.dgvFacturacion, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         CollectionAssert.AreEqual({"ProformasAgregada satisfactoriamente"}, Answer(Sub() f.btimprimir.PerformClick()))
 
         Assert.AreEqual(1265D, Scalar("select Total from VTFactura where Serie = 'PR' and NoFactura = 1"))
