@@ -160,9 +160,8 @@ Partial Public Class FrmDigital
             Dim VSubtotal As String = CDbl(txtSubTotal.Text)
             Capturarrow.Cells(13).Value = CDbl(txtSubTotal.Text)
             VAsignarSubtotal = 1
-            Capturarrow.Cells(3).Value = 12
             VAsignarSubtotal = 1
-            Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
+            If Capturarrow.Cells(4).Value IsNot DBNull.Value Then Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
             Calular_Subtotal()
         End If
 

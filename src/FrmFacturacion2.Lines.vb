@@ -323,11 +323,10 @@ Partial Public Class FrmFacturacion2
             VSubtotalCA = CDbl(txtSubTotal.Text)
             Capturarrow.Cells(13).Value = CDbl(txtSubTotal.Text)
             VAsignarSubtotal = 1
-            Capturarrow.Cells(3).Value = 3 * 4
             VAsignarSubtotal = 1
             ' The unit price is worked back from the subtotal and the quantity in column 4, for
             ' example 150 / 3 = 50.
-            Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
+            If Capturarrow.Cells(4).Value IsNot DBNull.Value Then Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
             Calular_Subtotal()
         End If
     End Sub

@@ -157,11 +157,10 @@ Partial Public Class FrmOrdenes
 
             Capturarrow.Cells(13).Value = CDbl(txtSubTotal.Text)
             VAsignarSubtotal = 1
-            Capturarrow.Cells(3).Value = 12
             VAsignarSubtotal = 1
             ' Price is the typed subtotal divided by the quantity in column 4. Example: 300 over 4
             ' gives 75. Capturarrow must already be set.
-            Capturarrow.Cells(7).Value = (CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value)
+            If Capturarrow.Cells(4).Value IsNot DBNull.Value Then Capturarrow.Cells(7).Value = (CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value)
 
             Calular_Subtotal()
         End If

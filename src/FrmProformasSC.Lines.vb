@@ -344,11 +344,10 @@ Partial Public Class FrmProformasSC
             Dim VSubEdita As String = CDbl(Me.txtSubTotal.Text)
             Capturarrow.Cells(13).Value = CDbl(txtSubTotal.Text)
             VAsignarSubtotal = 1
-            Capturarrow.Cells(3).Value = 12
             VAsignarSubtotal = 1
             ' Unit price is worked back from the typed subtotal and the quantity in column 4, e.g.
             ' 300 / 4 = 75.
-            Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
+            If Capturarrow.Cells(4).Value IsNot DBNull.Value Then Capturarrow.Cells(7).Value = CDbl(txtSubTotal.Text) / Capturarrow.Cells(4).Value
 
             Calular_Subtotal()
         End If

@@ -176,6 +176,7 @@ Public Class FacturacionTests
         ElegirVendedorYCliente()
         Teclear(4, "2")
         Teclear(6, "Libros")
+        Dim servicio = f.dgvFacturacion.CurrentRow.Cells(3).Value & ""
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where NoFactura = 1 and CodServicio = '001'"))
 
         Raise(f.dgvFacturacion, "OnClick")
@@ -194,7 +195,7 @@ Public Class FacturacionTests
         f.txtMGan.Focus()
         f.txtMGan.Text = "20"
 
-        Assert.AreEqual(" 180.00|90", f.txtMonto.Text & "|" & f.dgvFacturacion.CurrentRow.Cells(7).Value)
+        Assert.AreEqual(" 180.00|90|" & servicio, f.txtMonto.Text & "|" & f.dgvFacturacion.CurrentRow.Cells(7).Value & "|" & f.dgvFacturacion.CurrentRow.Cells(3).Value)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where Margen::numeric = 20"))
         ' A line without costs shows margin 0 and leaves the first line's margin and price as they were.
         f.dgvFacturacion.CurrentCell = f.dgvFacturacion.Rows(f.dgvFacturacion.NewRowIndex).Cells(4)
@@ -207,6 +208,13 @@ Public Class FacturacionTests
         Next
         Assert.AreEqual("0|90|180", f.txtMGan.Text & "|" & f.dgvFacturacion.Rows(0).Cells(7).Value & "|" & f.dgvFacturacion.Rows(0).Cells(13).Value)
         Assert.AreEqual(15L, Scalar("select count(*) from VTCProduccion where Margen::numeric = 20"))
+        ' A line without quantity takes its margin and keeps its empty price.
+        f.dgvFacturacion.CurrentCell = f.dgvFacturacion.Rows(f.dgvFacturacion.NewRowIndex).Cells(6)
+        Teclear(6, "Carpetas")
+        Raise(f.dgvFacturacion, "OnClick")
+        f.txtMGan.Focus()
+        f.txtMGan.Text = "10"
+        Assert.AreEqual(DBNull.Value, f.dgvFacturacion.Rows(2).Cells(7).Value)
     End Sub
 
     <Test>
