@@ -113,7 +113,7 @@ Partial Public Class FrmDigital
     End Sub
 
     Public Sub Calular_Subtotal()
-        Dim VTot As Single
+        Dim VTot As Decimal
         Dim J As Integer
         J = 13
         For Each fila As DataGridViewRow In dgvFacturacion.Rows

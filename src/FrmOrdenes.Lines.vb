@@ -115,7 +115,7 @@ Partial Public Class FrmOrdenes
     ''' and total 264.50 when Grabado.
     ''' </summary>
     Public Sub Calular_Subtotal()
-        Dim iTotal As Single
+        Dim iTotal As Decimal
 
         Dim col As Integer = 13 'columna donde revisará el valor
         For Each r As DataGridViewRow In dgvFacturacion.Rows

@@ -70,6 +70,8 @@ Public Class OrdenesTests
         Assert.AreEqual(" 60.00", form.txtMonto.Text)
         Assert.AreEqual(0L, Scalar("select count(*) from VTCProduccion where CodServicio = '001'"))
         Assert.AreEqual(1L, Scalar("select count(*) from VTCProduccion where CodServicio = '002'"))
+        Precio(form.dgvFacturacion, 0, "123456.78")
+        Assert.AreEqual(" 1,234,567.80", form.txtMonto.Text)
     End Sub
 
     <Test>
