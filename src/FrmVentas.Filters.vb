@@ -190,6 +190,7 @@ Partial Public Class FrmVentas
     ''' <summary>Prints the list shown (Consultas2).</summary>
     Private Sub btnifiltro_Click(sender As Object, e As EventArgs) Handles btnifiltro.Click
         Dim da As New SqlDataAdapter(Consultas2, Cnx)
+        da.SelectCommand.Parameters.AddRange(Parametros())
         Dim ds As New DataSet
         da.Fill(ds, "VTLFacturas")
         Dim Rptd As ReportDocument = New CRResumenVentas

@@ -7,6 +7,7 @@ Partial Public Class FrmVentas
         Dim estado As Integer
         Dim Serie As String = ""
         Dim tipo As String = ""
+        Filtro2 = {cbfactura.Text, cbvendedor.Text, cbcliente.Text}
         If conexion.CnxSql.State = ConnectionState.Open Then conexion.CnxSql.Close()
         If cbestados.Text = "Contado" Then estado = 0 _
            Else If cbestados.Text = "Credito" Then estado = 1 _
@@ -50,84 +51,84 @@ Partial Public Class FrmVentas
         If ckbFactura.Checked = True Then
             If cbtiporesumen.Text = "Facturacion" Then
                 If CbMoneda.Text = "C$" Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='NA') and TC is null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='NA') and TC is null"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='NA') and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='NA') and TC is null"
                 ElseIf CbMoneda.Text = "USD $" Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='NA') and TC is not null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='NA') and TC is not null"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='NA') and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='NA') and TC is not null"
                 End If
             ElseIf cbtiporesumen.Text = "Proformas" Then
-                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='PR') order by Registro DESC", "ais", "Ventas")
-                Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='PR')"
+                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='PR') order by Registro DESC", "ais", "Ventas", Parametros())
+                Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='PR')"
             ElseIf cbtiporesumen.Text = "Orden Vendedores" Then
                 If CkbRM.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Remisionado=0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Remisionado=0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OV')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV')"
                 ElseIf CkbSRem.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Remisionado>0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Remisionado>0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OV')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV')"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OV')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OV')"
                 End If
 
             ElseIf cbtiporesumen.Text = "Orden de Trabajo" Then
                 If CkbRM.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OT')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT')"
                 ElseIf CkbSRem.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OT')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT')"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OT')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OT')"
                 End If
 
             ElseIf cbtiporesumen.Text = "Ordenes Digital" Then
                 If CkbRM.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OD')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD')"
                 ElseIf CkbSRem.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OD')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD')"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OD')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OD')"
                 End If
             ElseIf cbtiporesumen.Text = "Ordenes Contado" Then
                 If CkbRM.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC')"
                 ElseIf CkbSRem.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC')"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='OC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='OC')"
                 End If
 
             ElseIf cbtiporesumen.Text = "Proformas Credito" Then
                 If CkbRM.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='PC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado=0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC')"
                 ElseIf CkbSRem.Checked Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='PC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where  remisionado>0 and Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC')"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='PC')"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC') order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='PC')"
                 End If
 
             ElseIf cbtiporesumen.Text = "Remisiones Insumos" Then
-                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "' and Tipo='" & tipo & "'  and (serie='RM') order by Registro DESC", "ais", "Ventas")
-                Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='RM')"
+                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "' and Tipo='" & tipo & "'  and (serie='RM') order by Registro DESC", "ais", "Ventas", Parametros())
+                Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='RM')"
             ElseIf cbtiporesumen.Text = "Remisiones Servicios" Then
-                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='RM') order by Registro DESC", "ais", "Ventas")
-                Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='RM')"
+                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='RM') order by Registro DESC", "ais", "Ventas", Parametros())
+                Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='RM')"
 
             ElseIf cbtiporesumen.Text = "Remisiones Vendedores" Then
-                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = '" & cbfactura.Text & "' and Tipo='" & tipo & "'  and (serie='RMV') order by Registro DESC", "ais", "Ventas")
-                Consultas2 = "select * from VTLFacturas where Registro = '" & cbfactura.Text & "'and Tipo='" & tipo & "'  and (serie='RMV')"
+                mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='RMV') order by Registro DESC", "ais", "Ventas", Parametros())
+                Consultas2 = "select * from VTLFacturas where Registro = @Registro and Tipo='" & tipo & "'  and (serie='RMV')"
             End If
             If cbtiporesumen.Text = "Orden Vendedores" Or cbtiporesumen.Text = "Orden de Trabajo" Or cbtiporesumen.Text = "Ordenes Digital" Or cbtiporesumen.Text = "Ordenes Contado" Or cbtiporesumen.Text = "Proformas Credito" Then
                 Cambiar_EstadoOrden()
@@ -140,31 +141,31 @@ Partial Public Class FrmVentas
             If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
 
                 If CbMoneda.Text = "C$" Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is null order by Registro DESC"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and Estado = '" & estado & "' and TC is null order by Registro DESC"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is not null order by Registro DESC"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and Estado = '" & estado & "' and TC is not null order by Registro DESC"
                 End If
 
             ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
 
 
                 If CbMoneda.Text = "C$" Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is null order by Registro DESC"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and Estado = '" & estado & "' and TC is null order by Registro DESC"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "' and Estado = '" & estado & "' and TC is not null order by Registro DESC"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and Estado = '" & estado & "' and TC is not null order by Registro DESC"
                 End If
             ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
 
                 If CbMoneda.Text = "C$" Then
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and Estado = '" & estado & "' and TC is null"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Estado = '" & estado & "' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Estado = '" & estado & "' and TC is null"
                 Else
-                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas")
-                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and Estado = '" & estado & "' and TC is not null"
+                    mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Estado = '" & estado & "' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                    Consultas2 = "select * from VTLFacturas where Serie='" & Serie & "' and Tipo='" & tipo & "' and  (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Estado = '" & estado & "' and TC is not null"
                 End If
             Else
                 If CbMoneda.Text = "C$" Then
@@ -189,27 +190,27 @@ Partial Public Class FrmVentas
 
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
                         If CbMoneda.Text = "C$" Then
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
                         Else
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
                         End If
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
                         If CbMoneda.Text = "C$" Then
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
                         Else
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where Cliente = '" & cbcliente.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
                         End If
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
                         If CbMoneda.Text = "C$" Then
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC"
                         Else
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas")
-                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "' and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC"
                         End If
 
                     Else
@@ -224,28 +225,28 @@ Partial Public Class FrmVentas
                     '==================
                 ElseIf cbtiporesumen.Text = "Proformas" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='PR' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='PR' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PR' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PR' and Tipo='Facturacion'"
                     End If
                 ElseIf cbtiporesumen.Text = "Orden Vendedores" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OV' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = '" & cbvendedor.Text & "'  and serie='OV' and Tipo='Facturacion' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = @Vendedor  and serie='OV' and Tipo='Facturacion' and (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OV' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OV' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OV' and Tipo='Facturacion'"
@@ -254,14 +255,14 @@ Partial Public Class FrmVentas
 
 
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OT' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OT' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OT' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OT' and Tipo='Facturacion'"
@@ -269,28 +270,28 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Ordenes Digital" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OD' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OD' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OD' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OD' and Tipo='Facturacion'"
                     End If
                 ElseIf cbtiporesumen.Text = "Ordenes Contado" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='OC' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OC' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='OC' and Tipo='Facturacion'"
@@ -298,14 +299,14 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Proformas Credito" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='PC' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='PC' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PC' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='PC' and Tipo='Facturacion'"
@@ -314,14 +315,14 @@ Partial Public Class FrmVentas
                     '==========
                 ElseIf cbtiporesumen.Text = "Remisiones Insumos" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RM' and Tipo='Remision' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RM' and Tipo='Remision' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Remision' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Remision' order by Registro DESC", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Remision' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' and Tipo='Remision'", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' and Tipo='Remision'"
@@ -329,14 +330,14 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Remisiones Servicios" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM'"
@@ -344,14 +345,14 @@ Partial Public Class FrmVentas
 
                 ElseIf cbtiporesumen.Text = "Remisiones Vendedores" Then
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = '" & cbcliente.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = '" & cbvendedor.Text & "'  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RMV' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RMV' and Tipo='Facturacion' order by Registro DESC"
                     Else
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RMV' order by Registro DESC", "ais", "Ventas")
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RMV'"
@@ -365,5 +366,10 @@ Partial Public Class FrmVentas
             End If
         End If
     End Sub
+
+    ''' <summary>The invoice, seller and client the list was asked for, as its query's parameters.</summary>
+    Private Function Parametros() As SqlClient.SqlParameter()
+        Return {New SqlClient.SqlParameter("@Registro", Filtro2(0)), New SqlClient.SqlParameter("@Vendedor", Filtro2(1)), New SqlClient.SqlParameter("@Cliente", Filtro2(2))}
+    End Function
 
 End Class

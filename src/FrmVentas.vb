@@ -63,6 +63,7 @@ Partial Public Class FrmVentas
     Dim VIVANGrabado As Decimal
     Dim VIVAExento As Decimal
     Dim Consultas2 As String = ""
+    Dim Filtro2 As String() = {"", "", ""}
     Dim VTransaccionSM As String = ""
     Dim VNoFactura As Integer
     Dim VMovimiento As String = ""

@@ -72,11 +72,13 @@ Module funciones
 
     ''' <summary>
     ''' Shows the query in the list view: one column per field, one item per row, the first field
-    ''' as the item's text and the others as its subitems. db and tabla name the DataSet table only.
+    ''' as the item's text and the others as its subitems. db and tabla name the DataSet table only;
+    ''' parametros are the query's parameters.
     ''' </summary>
-    Public Sub mostrar_ListView(ByVal lv As ListView, ByVal sql As String, ByVal db As String, ByVal tabla As String)
+    Public Sub mostrar_ListView(ByVal lv As ListView, ByVal sql As String, ByVal db As String, ByVal tabla As String, ByVal ParamArray parametros() As SqlParameter)
         Dim datos As New DataSet
         Dim adaptador As New SqlDataAdapter(sql, CnxSql)
+        adaptador.SelectCommand.Parameters.AddRange(parametros)
         adaptador.Fill(datos, tabla)
         lv.Clear()
         For Each columna As DataColumn In datos.Tables(tabla).Columns

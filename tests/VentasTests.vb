@@ -62,6 +62,26 @@ Public Class VentasTests
     End Sub
 
     <Test>
+    Public Sub ResumenEnDolaresDeUnVendedorYUnCliente()
+        Exec("insert into CCClientes(CodCliente, Nombres, Apellidos, Tipo) values (4, 'Rosa', 'D''Arce', 'Facturacion')")
+        Documento("NA", 5, Today, 2, 4, 115, 1)
+        Documento("NA", 6, Today, 1, 4, 230, 1)
+        Exec("update VTFactura set TC = 36.6")
+        Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
+        Dim f = Forms.FrmVentas
+        f.CbMoneda.Text = "USD $"
+        f.ckbvendedor.Checked = True
+        f.cbvendedor.Focus()
+        f.cbvendedor.Text = "Eva Ruiz"
+        f.ckbcliente.Checked = True
+        f.cbcliente.Focus()
+        f.cbcliente.Text = "Rosa D'Arce"
+        CollectionAssert.AreEqual({"5"}, Registros(f.ListViewVentas))
+        f.btnifiltro.PerformClick()
+        Assert.AreEqual(1, CType(Forms.FRVRep.CRV1.Controls.Find("VTLFacturas", True)(0), DataGridView).RowCount)
+    End Sub
+
+    <Test>
     Public Sub NotasDeCreditoListanLasProformasCredito()
         Documento("PC", 6, Today, 1, 1, 230, 1)
         Documento("PR", 7, Today, 1, 1, 115, 1)
