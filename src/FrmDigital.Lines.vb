@@ -149,9 +149,9 @@ Partial Public Class FrmDigital
         End If
     End Sub
     ''' <summary>
-    ''' Writes the typed subtotal into cell 13, sets cell 3 to 12 and derives the unit price from
-    ''' quantity cell 4. Example: subtotal 300 with quantity 4 gives price 75. Cell 4 must hold a
-    ''' non-zero number.
+    ''' Writes the typed subtotal into cell 13 and derives the unit price from quantity cell 4.
+    ''' Example: subtotal 300 with quantity 4 gives price 75. An empty cell 4 leaves the price; a
+    ''' filled one must be non-zero.
     ''' </summary>
     Public Sub asignar_Subtotal()
         If txtSubTotal.Text <> "" Then

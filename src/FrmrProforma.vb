@@ -586,7 +586,7 @@ Partial Public Class FrmrProforma
         FontForm = Me.Font
         Dim VLFila As Integer
         Dim VLColum As Integer
-        ' Declared as Object, so Kind and Font are resolved through late binding at run time; this
+        ' Declared as Object, so Kind and ApplyFont are resolved through late binding at run time; this
         ' needs Option Strict Off.
         Dim Celda As Object
         Dim oSection As CrystalDecisions.CrystalReports.Engine.Section
