@@ -399,8 +399,8 @@ Partial Public Class FrmFacturacion2
         Dim cmd As New SqlCommand(conexion.cn)
         Dim SQLConn = New SqlConnection(conexion.cn)
         Try
-            ' This deletes every row with this number, whatever the series.
-            cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura", SQLConn)
+            ' Costs are keyed by number alone: those of a number saved in any series stay.
+            cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and NoFactura not in (select NoFactura from VTFactura)", SQLConn)
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()

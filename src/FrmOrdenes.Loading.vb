@@ -63,7 +63,7 @@ Partial Public Class FrmOrdenes
     End Sub
 
     Public Sub Eliminar_CProduccion()
-        Dim cmd As New SqlClient.SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura", New SqlClient.SqlConnection(cn))
+        Dim cmd As New SqlClient.SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and NoFactura not in (select NoFactura from VTFactura)", New SqlClient.SqlConnection(cn))
         Try
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             cmd.Connection.Open()

@@ -211,15 +211,16 @@ Partial Public Class FrmProformas
     End Sub
 
     ''' <summary>
-    ''' Deletes every VTCProduccion row with this NoFactura, whatever the serie. Errors are
-    ''' shown in a message and not passed on. The command's own connection is closed in Finally.
+    ''' Deletes the VTCProduccion rows of this NoFactura unless a document of any serie is saved
+    ''' under it (costs are keyed by number alone). Errors are shown in a message and not passed
+    ''' on. The command's own connection is closed in Finally.
     ''' </summary>
     Sub Eliminar_CProduccion()
         Dim COM As New SqlCommand(cn)
         Dim CON As New SqlConnection(cn)
 
         Try
-            COM = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura", CON)
+            COM = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and NoFactura not in (select NoFactura from VTFactura)", CON)
             COM.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             COM.Connection.Open()
             COM.ExecuteNonQuery()

@@ -477,8 +477,8 @@ Partial Public Class FrmProformasSC
         Dim cnx As New SqlConnection(cn)
         Try
             'Borramos los datos por el  codigo del producto-------------------------------------------------
-            cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura", cnx)
-            ' This matches on NoFactura alone, so rows for this number are deleted in every serie.
+            cmd = New SqlCommand("delete from VTCProduccion WHERE NoFactura=@NoFactura and NoFactura not in (select NoFactura from VTFactura)", cnx)
+            ' Costs are keyed by number alone: those of a number saved in any serie stay.
             cmd.Parameters.AddWithValue("@NoFactura", txtfactura.Text)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()

@@ -357,6 +357,15 @@ Public Class ProformasTests
         Assert.IsTrue(f.Visible, "the proforma stays open")
         Assert.AreEqual(0L, Scalar("select count(*) from VTFactura"))
     End Sub
+    <Test>
+    Public Sub SalirSinGuardarDejaLosCostosDeOtraSerie()
+        Exec("insert into VTFactura(Serie, NoFactura, CodVendedor, CodCliente) values ('NA', 1, 5, 10)")
+        Exec("insert into VTCProduccion(NoFactura, CodServicio, Trabajo, Costo) values (1, '001', 'PAPEL1', 20)")
+        Dim f = AbrirEditor("FrmProformasSC")
+        Assert.AreEqual("1", Caja(f, "txtfactura").Text)
+        CType(Caja(f, "btsalir"), Button).PerformClick()
+        Assert.AreEqual(1L, Scalar("select count(*) from VTCProduccion where NoFactura = 1"))
+    End Sub
     <TestCase("FrmProformas")>
     <TestCase("FrmProformasSC")>
     Public Sub MontoGrandeConservaLosCentavos(editor As String)
