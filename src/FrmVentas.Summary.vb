@@ -190,19 +190,19 @@ Partial Public Class FrmVentas
 
                     If ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
                         If CbMoneda.Text = "C$" Then
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
-                            Consultas2 = "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
                         Else
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
-                            Consultas2 = "select * from VTLFacturas where Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
                         End If
                     ElseIf ckbvendedor.Checked = False And cbcliente.Text <> "Cliente" And ckbcliente.Checked = True Then
                         If CbMoneda.Text = "C$" Then
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
-                            Consultas2 = "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is null"
                         Else
-                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
-                            Consultas2 = "select * from VTLFacturas where Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
+                            mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null order by Registro DESC", "ais", "Ventas", Parametros())
+                            Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Cliente = @Cliente and (serie='NA') and Tipo='Facturacion' and TC is not null"
                         End If
                     ElseIf ckbvendedor.Checked = True And cbvendedor.Text <> "Vendedor" And ckbcliente.Checked = False Then
                         If CbMoneda.Text = "C$" Then
@@ -339,8 +339,8 @@ Partial Public Class FrmVentas
                         mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Facturacion'", "ais", "Ventas", Parametros())
                         Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103)) and Vendedor = @Vendedor  and serie='RM' and Tipo='Facturacion' order by Registro DESC"
                     Else
-                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' order by Registro DESC", "ais", "Ventas")
-                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM'"
+                        mostrar_ListView(ListViewVentas, "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' and Tipo='Facturacion' order by Registro DESC", "ais", "Ventas")
+                        Consultas2 = "select * from VTLFacturas where (Fecha >= CONVERT(DATETIME,'" & DtpFinicio.Text & "', 103)) and (Fecha <= CONVERT(DATETIME,'" & DtpFfin.Text & "', 103))  and serie='RM' and Tipo='Facturacion'"
                     End If
 
                 ElseIf cbtiporesumen.Text = "Remisiones Vendedores" Then

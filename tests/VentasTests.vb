@@ -66,6 +66,7 @@ Public Class VentasTests
         Exec("insert into CCClientes(CodCliente, Nombres, Apellidos, Tipo) values (4, 'Rosa', 'D''Arce', 'Facturacion')")
         Documento("NA", 5, Today, 2, 4, 115, 1)
         Documento("NA", 6, Today, 1, 4, 230, 1)
+        Documento("NA", 7, Today.AddDays(-30), 2, 4, 115, 1)
         Exec("update VTFactura set TC = 36.6")
         Forms.MDIControl.VentasFToolStripMenuItem.PerformClick()
         Dim f = Forms.FrmVentas
@@ -114,12 +115,17 @@ Public Class VentasTests
     Public Sub FiltroDeVendedorGuardaElRangoDeFechas()
         Documento("RM", 2, Today.AddDays(-30), 2, 1, 500, 1)
         Documento("RM", 3, Today, 2, 1, 460, 1)
+        Documento("RM", 4, Today, 1, 3, 115, 1)
         Forms.MDIControl.VentasRToolStripMenuItem.PerformClick()
         Dim f = Forms.FrmVentas
         f.cbtiporesumen.Text = "Remisiones Servicios"
         f.ckbvendedor.Checked = True
         f.cbvendedor.Focus()
         f.cbvendedor.Text = "Eva Ruiz"
+        CollectionAssert.AreEqual({"3"}, Registros(f.ListViewVentas))
+        ' Without a seller the list keeps to service remissions (client of type Facturacion).
+        f.ckbvendedor.Checked = False
+        f.btnmostrar.PerformClick()
         CollectionAssert.AreEqual({"3"}, Registros(f.ListViewVentas))
     End Sub
 
