@@ -481,9 +481,9 @@ Partial Public Class FrmFacturacion
     End Sub
 
     Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs) Handles txtPorcentajeC.TextChanged
-        If txtPorcentajeC.Text <> "" Then
-            ' Commission is subtotal × percentage / 100; for example, 1,000 at 5 gives 50. Only
-            ' the percentage is checked for empty text.
+        If IsNumeric(txtPorcentajeC.Text) And IsNumeric(txtstotal.Text) Then
+            ' Commission is subtotal × percentage / 100; for example, 1,000 at 5 gives 50. Both
+            ' boxes must hold a number.
             txtcomision.Text = CDec(txtstotal.Text) * (CDec(txtPorcentajeC.Text) / 100)
         End If
     End Sub

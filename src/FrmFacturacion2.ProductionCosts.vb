@@ -518,7 +518,7 @@ Partial Public Class FrmFacturacion2
     Private Sub txtPorcentajeC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorcentajeC.TextChanged
 
 
-        If txtPorcentajeC.Text <> "" Then
+        If IsNumeric(txtPorcentajeC.Text) And IsNumeric(txtstotal.Text) Then
             ' The commission is subtotal × percentage / 100, so 1,800.00 at 5 gives 90. Only a
             ' change to the percentage recomputes it, and the result is stored unformatted.
             txtcomision.Text = CDec(txtstotal.Text) * (CDec(txtPorcentajeC.Text) / 100)

@@ -482,10 +482,10 @@ Partial Public Class FrmOrdenes
 
 
     Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs) Handles txtPorcentajeC.TextChanged
-        If txtPorcentajeC.Text <> "" Then
+        If IsNumeric(txtPorcentajeC.Text) And IsNumeric(txtstotal.Text) Then
 
-            ' Commission = txtstotal * percent / 100, e.g. 1,000.00 at 5 gives 50.00. CDec throws
-            ' on text that is not a number, such as a lone "-".
+            ' Commission = txtstotal * percent / 100, e.g. 1,000.00 at 5 gives 50.00. Text that is
+            ' not a number yet, such as a lone "-", or an empty total leaves it as it is.
             txtcomision.Text = CDec(txtstotal.Text) * (CDec(txtPorcentajeC.Text) / 100)
 
         End If

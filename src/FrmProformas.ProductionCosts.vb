@@ -248,7 +248,7 @@ Partial Public Class FrmProformas
     End Sub
 
     Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs) Handles txtPorcentajeC.TextChanged
-        If txtPorcentajeC.Text <> "" Then
+        If IsNumeric(txtPorcentajeC.Text) And IsNumeric(txtstotal.Text) Then
             txtcomision.Text = CDec(txtstotal.Text) * (CDec(txtPorcentajeC.Text) / 100)
         End If
     End Sub

@@ -510,7 +510,7 @@ Partial Public Class FrmProformasSC
     End Sub
 
     Private Sub txtPorcentajeC_TextChanged(sender As Object, e As EventArgs) Handles txtPorcentajeC.TextChanged
-        If txtPorcentajeC.Text <> "" Then
+        If IsNumeric(txtPorcentajeC.Text) And IsNumeric(txtstotal.Text) Then
             ' The commission is a percentage of the discounted subtotal, so 900 at 5% gives 45.
             ' The result is not formatted.
             txtcomision.Text = CDec(txtstotal.Text) * (CDec(txtPorcentajeC.Text) / 100)

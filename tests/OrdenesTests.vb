@@ -55,6 +55,7 @@ Public Class OrdenesTests
         form.txtPDesc.Text = "10"
         Assert.AreEqual(" 26.00", form.txtDescuento.Text)
         Assert.AreEqual(" 234.00", form.txttotal.Text)
+        form.txtPorcentajeC.Text = "."
         form.txtPorcentajeC.Text = "5"
         Assert.AreEqual(11.7D, CDec(form.txtcomision.Text))
         form.cbdiasF.SelectedIndex = 2
