@@ -444,14 +444,13 @@ Partial Public Class FrmrProforma
 
                 Fieldobj = CType(Seccion1.ReportObjects("DCliente1"), CrystalDecisions.CrystalReports.Engine.FieldObject)
                 If txtTDescrip.Text <> "" AndAlso TxtTCliente.Text <> "" Then
-                    If CDbl(txtTDescrip.Text) = 0 Then
-                        txtTDescrip.Text = 1
+                    If CDbl(TxtTCliente.Text) = 0 Then
+                        TxtTCliente.Text = 1
                     End If
 
 
-                    ' The size for this field comes from TxtTCliente, while the zero check above
-                    ' only touches txtTDescrip. TxtTCliente must therefore hold a positive number
-                    ' when filled; if it is empty, this field keeps its current font.
+                    ' The size for this field comes from TxtTCliente, 0 taken as 1 as for
+                    ' txtTDescrip; if it is empty, this field keeps its current font.
                     Dim NumeroF As Integer = CInt(TxtTCliente.Text)
                     ' The customer block is drawn in bold, unlike the detail lines, which use the
                     ' regular style.

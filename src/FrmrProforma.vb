@@ -485,14 +485,15 @@ Partial Public Class FrmrProforma
                 Dim ootxt As CrystalDecisions.CrystalReports.Engine.FieldObject
                 ootxt = oSection.ReportObjects.Item("DCliente1")
 
-                If txtTDescrip.Text <> "" Then
-                    If CDbl(txtTDescrip.Text) = 0 Then
-                        txtTDescrip.Text = 1
+                If txtTDescrip.Text <> "" AndAlso TxtTCliente.Text <> "" Then
+                    If CDbl(TxtTCliente.Text) = 0 Then
+                        TxtTCliente.Text = 1
                     End If
 
                     Dim VLTam As Integer
-                    ' The customer block takes its size from TxtTCliente rather than txtTDescrip,
-                    ' and it is printed bold, unlike the detail fields.
+                    ' The customer block takes its size from TxtTCliente rather than txtTDescrip
+                    ' (empty keeps its font, 0 is taken as 1), and it is printed bold, unlike the
+                    ' detail fields.
                     VLTam = TxtTCliente.Text
                     Label1.Font = New Font("Calibri", VLTam, FontStyle.Bold)
 

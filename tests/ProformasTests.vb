@@ -214,6 +214,13 @@ Public Class ProformasTests
         Assert.IsTrue(rpt.ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Bold)
         Assert.AreEqual(11, rpt.ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Size)
         Assert.AreEqual(1, CType(r.CRV1.Controls.Find("Subreports(0).VTIFactura", True)(0), DataGridView).RowCount)
+        ' An empty customer size leaves that block's font; 0 is taken as 1.
+        r.TxtTCliente.Text = ""
+        CType(r.Controls.Find(boton, True)(0), Button).PerformClick()
+        Assert.IsFalse(Reporte().ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Bold)
+        r.TxtTCliente.Text = "0"
+        CType(r.Controls.Find(boton, True)(0), Button).PerformClick()
+        Assert.AreEqual(1, Reporte().ReportDefinition.Sections("Section2").ReportObjects("DCliente1").Font.Size)
     End Sub
 
     <Test>
