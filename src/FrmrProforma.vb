@@ -552,8 +552,8 @@ Partial Public Class FrmrProforma
 
     ''' <summary>
     ''' Builds the on-screen report for the current series: "NA" loads CRFacturacionS and "PR" loads
-    ''' CRProformasS. Only the main report is bound here, to a single DataSet, and no subreport is
-    ''' touched.
+    ''' CRProformasS; other series leave the report shown. Only the main report is bound here, to a
+    ''' single DataSet, and no subreport is touched.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim VLQuery As String
@@ -573,6 +573,9 @@ Partial Public Class FrmrProforma
             oRD = New CRFacturacionS
         ElseIf VImprSerie = "PR" Then
             oRD = New CRProformasS
+        Else
+            ' No layout for other series here: the report shown stays.
+            Exit Sub
         End If
 
         Total_Factura()

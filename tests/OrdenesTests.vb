@@ -128,6 +128,19 @@ Public Class OrdenesTests
     End Sub
 
     <Test>
+    Public Sub OrdenImpresaConservaSuReporteAlReimprimir()
+        Documento("OT", 7)
+        VImprSerie = "OT"
+        Dim impresion = Forms.FrmrProforma
+        impresion.txtNProforma.Text = "7"
+        impresion.Imprimir_FuenteAC()
+        impresion.Show()
+        impresion.txtTDescrip.Text = "9"
+        impresion.Button1.PerformClick()
+        Assert.IsInstanceOf(Of CROTrabajo)(impresion.CRV1.ReportSource)
+    End Sub
+
+    <Test>
     Public Sub EstadoDeCuentaDesdeLasRemisiones()
         Exec("insert into STEmpresa(Nombre) values ('Imprenta Sol')")
         Forms.MDIControl.Close()
