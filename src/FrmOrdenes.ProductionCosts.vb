@@ -172,7 +172,7 @@ Partial Public Class FrmOrdenes
         Dim row As DataGridViewRow = dgvFacturacion.CurrentRow
         Dim VCodServicio As String
         If row IsNot Nothing Then
-            If row.Cells(4).Value IsNot DBNull.Value Then
+            If row.Cells(5).Value IsNot DBNull.Value Then
                 VCodServicio = Trim(row.Cells(5).Value)
                 Dim VFacturaSql As String = Replace(txtfactura.Text, "'", "''")
                 Dim VCodServicioSql As String = Replace(VCodServicio, "'", "''")
