@@ -134,7 +134,7 @@ Partial Public Class FrmDigital
             If VIsPrecio = 1 Then
                 'calculo el subtotal Precio * Cant
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value IsNot DBNull.Value Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsPrecio = 0
                 End If
             End If
@@ -142,7 +142,7 @@ Partial Public Class FrmDigital
             If VIsSubTotal = 1 Then
                 'calculo el precio  Precio = Subtotal / Cant
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value IsNot DBNull.Value Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
             End If
@@ -158,19 +158,19 @@ Partial Public Class FrmDigital
                 End If
 
                 If cbimpuesto.Text = "Grabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If

@@ -57,9 +57,9 @@ Partial Public Class FrmFacturacion
                 'verificar existe precio 
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value Is DBNull.Value Then
                 Else
-                    ' Column 13 is column 7 times column 4 of row Item; for example, 2.50 × 40 =
+                    ' Column 13 is column 7 times column 4 of the same row; for example, 2.50 × 40 =
                     ' 100.
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsPrecio = 0
                 End If
             End If
@@ -67,9 +67,9 @@ Partial Public Class FrmFacturacion
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value Is DBNull.Value Then
 
                 Else
-                    ' Reverse of the step above: column 7 is column 13 divided by column 4 of row
-                    ' Item, for example 100 / 40 = 2.50.
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    ' Reverse of the step above: column 7 is column 13 divided by column 4 of the
+                    ' same row, for example 100 / 40 = 2.50.
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
 
@@ -103,19 +103,19 @@ Partial Public Class FrmFacturacion
                 ' of cbimpuesto. The other two columns are set to 0. Any other text leaves all
                 ' three at 0. For example, 100 × 0.15 = 15.
                 If cbimpuesto.Text = "Grabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If

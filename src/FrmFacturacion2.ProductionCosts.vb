@@ -123,9 +123,9 @@ Partial Public Class FrmFacturacion2
         If dgvFacturacion.Rows(ItemServicio).Cells(4).Value IsNot DBNull.Value Then
             If VIsPrecio = 1 Then
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value IsNot DBNull.Value Then
-                    ' Column 13 = column 7 × column 4 of row Item, so 2.50 × 400 = 1,000. The flag
+                    ' Column 13 = column 7 × column 4 of the same row, so 2.50 × 400 = 1,000. The flag
                     ' is cleared so the next edit does not recompute it.
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsPrecio = 0
                 End If
             End If
@@ -135,7 +135,7 @@ Partial Public Class FrmFacturacion2
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value IsNot DBNull.Value Then
                     ' This is the inverse of the rule above: column 7 = column 13 / column 4, so
                     ' 1,000 / 400 = 2.50.
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
 
@@ -168,17 +168,17 @@ Partial Public Class FrmFacturacion2
                 If cbimpuesto.Text = "Grabado" Then
                     ' Only the column matching the tax category gets 15% of column 7 × column 4,
                     ' so 2.50 × 400 × 0.15 = 150. The other two tax columns are set to 0.
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else : dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else : dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else : dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If
 

@@ -18,9 +18,9 @@ Partial Public Class FrmOrdenes
             If VIsPrecio = 1 Then
                 'calculo el subtotal Precio * Cant
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value IsNot DBNull.Value Then
-                    ' Subtotal = price * quantity, e.g. 2.50 * 40 = 100.00. Quantity is read from
-                    ' row Item, while the price and subtotal cells belong to row ItemServicio.
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    ' Subtotal = price * quantity, e.g. 2.50 * 40 = 100.00. Quantity, price
+                    ' and subtotal are all cells of row ItemServicio.
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     ' The flag is cleared only after the recalculation runs, so it stays set while
                     ' the price cell is empty.
                     VIsPrecio = 0
@@ -31,7 +31,7 @@ Partial Public Class FrmOrdenes
                 'calculo el precio  Precio = Subtotal / Cant
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value IsNot DBNull.Value Then
                     ' Reverse direction: price = subtotal / quantity, e.g. 100.00 / 40 = 2.50.
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
             End If
@@ -59,20 +59,20 @@ Partial Public Class FrmOrdenes
                 ' 12 take it for "Grabado", "Exento" and "NGrabado", and the other two are set to
                 ' 0. Any other text sets all three to 0.
                 If cbimpuesto.Text = "Grabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
 
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If

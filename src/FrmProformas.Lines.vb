@@ -347,9 +347,9 @@ Partial Public Class FrmProformas
             If VIsPrecio = 1 Then
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value Is System.DBNull.Value = True Then
                 Else
-                    ' A price edit sets subtotal = price × quantity, e.g. 75 × 4 = 300. The
-                    ' quantity is read from row Item, while the other cells use row ItemServicio.
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    ' A price edit sets subtotal = price × quantity, e.g. 75 × 4 = 300. All the
+                    ' cells are those of row ItemServicio.
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsPrecio = 0
                 End If
             End If
@@ -358,7 +358,7 @@ Partial Public Class FrmProformas
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value Is System.DBNull.Value = True Then
                 Else
                     ' A subtotal edit sets price = subtotal / quantity, e.g. 300 / 4 = 75.
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
             End If
@@ -385,20 +385,20 @@ Partial Public Class FrmProformas
                 ' Only the cell for the chosen tax class (10 Grabado, 11 Exento, 12 NGrabado) gets
                 ' price × quantity × 0.15. The other two are set to 0.
                 If cbimpuesto.Text = "Grabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
 
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If

@@ -111,9 +111,9 @@ Partial Public Class FrmProformasSC
             If VIsPrecio = 1 Then
                 If dgvFacturacion.Rows(ItemServicio).Cells(7).Value IsNot DBNull.Value Then
                     ' The subtotal is price times quantity, with the quantity read from cell 4 of
-                    ' row Item. For example, 2.50 × 400 gives 1000. Each flag is cleared once used
+                    ' the same row. For example, 2.50 × 400 gives 1000. Each flag is cleared once used
                     ' so the next edit does not repeat the step.
-                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(13).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsPrecio = 0
                 End If
             End If
@@ -122,7 +122,7 @@ Partial Public Class FrmProformasSC
                 If dgvFacturacion.Rows(ItemServicio).Cells(13).Value IsNot DBNull.Value Then
                     ' This is the reverse step, where price is subtotal divided by quantity. For
                     ' example, 1000 / 400 gives 2.50.
-                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(Item).Cells(4).Value
+                    dgvFacturacion.Rows(ItemServicio).Cells(7).Value = dgvFacturacion.Rows(ItemServicio).Cells(13).Value / dgvFacturacion.Rows(ItemServicio).Cells(4).Value
                     VIsSubTotal = 0
                 End If
             End If
@@ -151,21 +151,21 @@ Partial Public Class FrmProformasSC
                 ' Only the column for the selected tax type gets 15% of price times quantity, so
                 ' 1000 gives 150; the other two columns are set to 0.
                 If cbimpuesto.Text = "Grabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(10).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(10).Value = 0
                 End If
 
                 'ivaex
                 If cbimpuesto.Text = "Exento" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = (dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value) * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(11).Value = (dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value) * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(11).Value = 0
                 End If
 
                 'ivang
                 If cbimpuesto.Text = "NGrabado" Then
-                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(Item).Cells(4).Value * 0.15
+                    dgvFacturacion.Rows(ItemServicio).Cells(12).Value = dgvFacturacion.Rows(ItemServicio).Cells(7).Value * dgvFacturacion.Rows(ItemServicio).Cells(4).Value * 0.15
                 Else
                     dgvFacturacion.Rows(ItemServicio).Cells(12).Value = 0
                 End If
